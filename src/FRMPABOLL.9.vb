@@ -53,7 +53,7 @@ Partial Public Class FRMPABOLL
             ' Enter opens the document only with a positive number and only while Open is enabled.
             If e.KeyCode = Keys.Enter And Val(edNumDoc.Text) > 0 And tlbApri.Enabled = True Then
                 tlbApri_ItemClick(Me, Nothing)
-                SOLNONEXKeyDownEnterNotEmulateTabNow()
+                NTSKeyDownEnterNotEmulateTabNow()
             End If
         Catch ex As Exception
             Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
@@ -101,7 +101,7 @@ Partial Public Class FRMPABOLL
             bInLoadDoc = True
             Me.Cursor = Cursors.WaitCursor
             'inizializzo i dataobject
-            SOLNONEXFormClearDataBinding(Me)
+            NTSFormClearDataBinding(Me)
             'inizializza il dataset e collega il datagrid
             If dsBoll.Tables("TESTA").Columns.Count = 0 Then
                 If oCleBoll.ApriDoc(DittaCorrente, True, "1", 0, " ", 0, dsBoll) = False Then Exit Sub
@@ -119,7 +119,7 @@ Partial Public Class FRMPABOLL
             ' Type "2" is a fee notice. A new one must be linked to an invoice chosen in the
             ' FRMPASEDO dialog.
             If cbTipoDoc.SelectedValue = "2" Then 'Se parcella sono in inserimento allora me la faccio dire quale fattura Enasarco associare
-                frmZoom = SOLNONEXNewFormModal("FRMPASEDO")
+                frmZoom = NTSNewFormModal("FRMPASEDO")
                 dPar = New CLE__CLDP
                 dPar.strPar1 = "1"
                 dPar.strPar2 = ""
@@ -205,7 +205,7 @@ Partial Public Class FRMPABOLL
             Me.Cursor = Cursors.WaitCursor
             bInLoadDoc = True
             'inizializzo i dataobject
-            SOLNONEXFormClearDataBinding(Me)
+            NTSFormClearDataBinding(Me)
             'inizializza il dataset e collega il datagrid
             If oCleBoll.ApriDoc(DittaCorrente, _
                         False, _
@@ -323,14 +323,14 @@ Partial Public Class FRMPABOLL
             bInLoadDoc = False
             ' Bindings are dropped while CalcolaTotali updates the data and are restored
             ' afterwards, so the controls show the recalculated totals.
-            SOLNONEXFormClearDataBinding(Me)
+            NTSFormClearDataBinding(Me)
             oCleBoll.CalcolaTotali()
             Bindcontrols()
             ' Notes are shown only when strVisNoteContoApertura is "S". Account notes are taken
             ' from row 0 of dttEt_conto and shown only if not blank.
             If oCleBoll.strVisNoteContoApertura = "S" Then
                 frmMessaggio = Nothing
-                frmMessaggio = SOLNONEXNewFormModal("FRM__MSG1")
+                frmMessaggio = NTSNewFormModal("FRM__MSG1")
                 frmMessaggio.Init(oMenu, Nothing, DittaCorrente, Nothing)
                 frmMessaggio.cmdZoom.Visible = False
                 frmMessaggio.cmdAnnulla.Visible = False
@@ -348,7 +348,7 @@ Partial Public Class FRMPABOLL
                     oMenu.ValCodiceDb(NTSCInt(oCleBoll.dttET.Rows(0).Item("et_coddest")).ToString, DittaCorrente, "DESTDIV", "N", "", dt, oCleBoll.lContoCF.ToString, "", "")
                     If dt.Rows.Count > 0 Then
                         If NTSCStr(dt.Rows(0).Item("dd_note")).Trim <> "" Then
-                            frmMessaggio = SOLNONEXNewFormModal("FRM__MSG1")
+                            frmMessaggio = NTSNewFormModal("FRM__MSG1")
                             frmMessaggio.Init(oMenu, Nothing, DittaCorrente, Nothing)
                             frmMessaggio.cmdZoom.Visible = False
                             frmMessaggio.cmdAnnulla.Visible = False
@@ -364,7 +364,7 @@ Partial Public Class FRMPABOLL
 
             grvRighe.LeftCoord = 0
             grvRighe.FocusedColumn = ec_codvpar
-            grvRighe_SOLNONEXFocusedRowChanged(grvRighe, Nothing)
+            grvRighe_NTSFocusedRowChanged(grvRighe, Nothing)
             ' This is reset after the grid calls above, so a freshly opened document starts with
             ' no pending header changes.
             oCleBoll.bHasChangesET = False
@@ -399,7 +399,7 @@ Partial Public Class FRMPABOLL
                     Me.Cursor = Cursors.WaitCursor
                     ' A grid row that was added and never saved is discarded first. The delete is
                     ' skipped if that fails.
-                    If Not grvRighe.SOLNONEXGetCurrentDataRow Is Nothing AndAlso grvRighe.SOLNONEXGetCurrentDataRow.RowState = DataRowState.Added Then
+                    If Not grvRighe.NTSGetCurrentDataRow Is Nothing AndAlso grvRighe.NTSGetCurrentDataRow.RowState = DataRowState.Added Then
                         If oCleBoll.RecordRipristina(dcBollRighe.Position, dcBollRighe.Filter) = False Then Exit Sub
                     End If
                     ' SalvaDocumento with "D" deletes the document. On failure the form stays in

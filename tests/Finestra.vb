@@ -1,0 +1,104 @@
+' Test helpers: a fresh database for each test, the application object whose message boxes and
+' dialogs a test answers, and FRMPABOLL opened the way the host example opens it. Every form
+' call runs on one UI thread with its message loop.
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class TestApp
+  Inherits CLE__APP
+  Public Messaggi As New List(Of String)
+  Public Risposte As New Queue(Of DialogResult)
+  Public Input As New Queue(Of String)
+  ''' <summary>Answers the dialogs the window opens; Nothing fails the test on any dialog.</summary>
+  Public OnModal As Func(Of FRM__CHIL, DialogResult)
+
+  Public Overrides Sub MsgBoxErr(ByVal strMsg As String)
+    Messaggi.Add("ERR:" & strMsg)
+  End Sub
+  Public Overrides Sub MsgBoxInfo(ByVal strMsg As String)
+    Messaggi.Add("INFO:" & strMsg)
+  End Sub
+  Public Overrides Function MsgBoxInfoYesNo_DefYes(ByVal strMsg As String) As DialogResult
+    Messaggi.Add("ASK:" & strMsg)
+    Return If(Risposte.Count > 0, Risposte.Dequeue(), DialogResult.Yes)
+  End Function
+  Public Overrides Function MsgBoxInfoYesNoCancel_DefYes(ByVal strMsg As String) As DialogResult
+    Return MsgBoxInfoYesNo_DefYes(strMsg)
+  End Function
+  Public Overrides Function InputBoxNew(ByVal strMsg As String, ByVal strDefault As String, ByVal bPassword As Boolean) As String
+    Messaggi.Add("INPUT:" & strMsg)
+    Return If(Input.Count > 0, Input.Dequeue(), "")
+  End Function
+  Public Overrides Function ShowModal(ByVal frm As FRM__CHIL) As DialogResult
+    If OnModal Is Nothing Then Throw New InvalidOperationException("Dialog not answered: " & frm.GetType.Name)
+    Return OnModal(frm)
+  End Function
+  Public Function Errori() As List(Of String)
+    Return Messaggi.Where(Function(s) s.StartsWith("ERR:")).ToList()
+  End Function
+End Class
+
+Public Module Ui
+  Private ctl As Control
+  Private ReadOnly pronto As New ManualResetEvent(False)
+
+  Sub New()
+    Dim t As New Thread(Sub()
+                          ctl = New Control
+                          ctl.CreateControl()
+                          pronto.Set()
+                          Application.Run()
+                        End Sub)
+    t.IsBackground = True
+    t.SetApartmentState(ApartmentState.STA)
+    t.Start()
+    pronto.WaitOne()
+    CLN__DB.ConnectionString = If(Environment.GetEnvironmentVariable("SYTAVAN_TEST_DB"), _
+      "Host=localhost;Username=sytavan;Password=sytavan;Database=sytavan_test")
+  End Sub
+
+  ''' <summary>Runs the test body on the UI thread; its exceptions reach the test.</summary>
+  Public Sub Run(ByVal a As Action)
+    Dim err As Exception = Nothing
+    ctl.Invoke(New MethodInvoker(Sub()
+                                   Try
+                                     a()
+                                   Catch ex As Exception
+                                     err = ex
+                                   End Try
+                                 End Sub))
+    If err IsNot Nothing Then Throw New Exception(err.Message, err)
+  End Sub
+
+  Public Sub Pump()
+    For i As Integer = 1 To 10
+      Application.DoEvents()
+    Next
+  End Sub
+
+  ''' <summary>The schema and the demo data again, on an empty database.</summary>
+  Public Sub ResetDb()
+    Dim sql As String = "DROP SCHEMA public CASCADE; CREATE SCHEMA public; " & Risorsa("schema.sql") & vbLf & Risorsa("demo.sql")
+    CLN__DB.Exec(sql)
+  End Sub
+
+  Private Function Risorsa(ByVal strNome As String) As String
+    Using s As IO.Stream = GetType(FRMPABOLL).Assembly.GetManifestResourceStream(strNome), r As New IO.StreamReader(s)
+      Return r.ReadToEnd()
+    End Using
+  End Function
+
+  ''' <summary>Opens FRMPABOLL as the host example does, on a fresh database.</summary>
+  Public Function Apri(ByVal app As TestApp, Optional ByVal strParam As String = Nothing) As FRMPABOLL
+    ResetDb()
+    Dim oMenu As New CLE__MENU(app)
+    Dim oParam As CLE__CLDP = Nothing
+    If strParam IsNot Nothing Then oParam = New CLE__CLDP With {.strParam = strParam}
+    Dim frm As New FRMPABOLL
+    If Not frm.Init(oMenu, oParam, app.Ditta) Then Throw New Exception("Init failed: " & String.Join("; ", app.Messaggi))
+    frm.Show()
+    Pump()
+    Return frm
+  End Function
+End Module
