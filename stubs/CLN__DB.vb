@@ -1,6 +1,5 @@
 ' Stand-in for the ERP's data access layer (stubs/): PostgreSQL through Npgsql.
 ' Values are always passed as parameters, named @p0, @p1, ... in the SQL text.
-Imports Npgsql
 
 Public Class CLN__DB
   ''' <summary>Connection string: the SYTAVAN_DB environment variable, else this machine's default.</summary>

@@ -1,7 +1,5 @@
 ' Stand-in for the ERP framework's standard functions (stubs/): tolerant conversions, error
 ' handling, creation of business entities by name, rounding and report formula helpers.
-Imports System.Globalization
-Imports System.Reflection
 
 Public NotInheritable Class CLN__STD
   Private Sub New()

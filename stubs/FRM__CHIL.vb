@@ -1,7 +1,6 @@
 ' Stand-in for the ERP framework's child-window base class (stubs/): the application and menu
 ' objects, binding of the NTS controls to the document tables, creation of dialogs by class name,
 ' the control rules (Gctl*) and the standard zoom. The menu program shows these windows.
-Imports System.Reflection
 
 Public Class FRM__CHIL
   Inherits Form

@@ -1,7 +1,6 @@
 ' Test helpers: a fresh database for each test, the application object whose message boxes and
 ' dialogs a test answers, and FRMPABOLL opened the way the host example opens it. Every form
 ' call runs on one UI thread with its message loop.
-Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
