@@ -4,7 +4,7 @@
 set -e
 cd "$(dirname "$0")"
 ./dbsetup.sh sytavan
-[ -f src/bin/Debug/net48/SytaVan.exe ] || dotnet build src/SytaVan.vbproj -nologo -v q
+dotnet build src/SytaVan.vbproj -nologo -v q
 export MONO_IOMAP=all SYTAVAN_DB="${SYTAVAN_DB:-Host=localhost;Username=sytavan;Password=sytavan;Database=sytavan}"
 if [ -z "$DISPLAY" ]; then exec xvfb-run -a mono src/bin/Debug/net48/SytaVan.exe "$@"; fi
 exec mono src/bin/Debug/net48/SytaVan.exe "$@"

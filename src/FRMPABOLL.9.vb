@@ -317,8 +317,8 @@ Partial Public Class FRMPABOLL
             'enasarco 
             With oCleBoll.dttET.Rows(0)
                 ' The Enasarco percentage is et_altriprev over et_compens, rounded to 2 decimals.
-                ' For example 80 over 1000 gives 8.00.
-                edPercEnasarco.Text = Format(ArrDbl(NTSCDec(.Item("et_altriprev")) / NTSCDec(.Item("et_compens")) * 100, 2), oApp.FormatSconti)
+                ' For example 80 over 1000 gives 8.00; 0 when there are no fees.
+                edPercEnasarco.Text = Format(If(NTSCDec(.Item("et_compens")) = 0, 0, ArrDbl(NTSCDec(.Item("et_altriprev")) / NTSCDec(.Item("et_compens")) * 100, 2)), oApp.FormatSconti)
             End With
             bInLoadDoc = False
             ' Bindings are dropped while CalcolaTotali updates the data and are restored

@@ -50,6 +50,7 @@ Public Class NTSEventArgs
   Inherits EventArgs
   Public TipoEvento As String = ""
   Public Message As String = ""
+  Public Handled As Boolean
   Public Sub New()
   End Sub
   Public Sub New(ByVal strTipoEvento As String, ByVal strMessage As String)

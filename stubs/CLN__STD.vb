@@ -79,7 +79,7 @@ Public NotInheritable Class CLN__STD
   Public Shared Function NTSIstanziaDll(ByVal strServerDir As String, ByVal strNetDir As String, ByVal strDllNet As String, ByVal strDllBe As String, _
                                         ByRef oObj As Object, ByRef strErr As String, ByVal bRemoting As Boolean, _
                                         ByVal strRemoteServer As String, ByVal strRemotePort As String) As Boolean
-    Dim strClasse As String = "SytaVan.CL" & strDllBe
+    Dim strClasse As String = "SytaVan.CL" & strDllBe.Substring(1)
     For Each asm As Assembly In AppDomain.CurrentDomain.GetAssemblies()
       Dim t As Type = asm.GetType(strClasse, False, True)
       If t IsNot Nothing Then

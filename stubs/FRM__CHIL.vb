@@ -17,6 +17,10 @@ Public Class FRM__CHIL
   Public GctlTipoDoc As String = ""
   ''' <summary>Longest document series.</summary>
   Public SerieMaxLen As Integer = 3
+  ''' <summary>Pop-up notices of the window (appearance only) and its SmartArt table.</summary>
+  Public frmPopup As New NTSAlertControl, frmAuto As New NTSAlertControl
+  Public dttSmartArt As New DataTable
+  Public NTSLastControlFocussed As Control
 
   Public Event ActivatedFirst(ByVal sender As Object, ByVal e As EventArgs)
   Private bActivatedFirst As Boolean = False
@@ -211,4 +215,8 @@ Public Class FRM__CHIL
     If strSerie.Length > SerieMaxLen Then Return strSerie.Substring(0, SerieMaxLen)
     Return strSerie
   End Function
+End Class
+
+Public Class NTSAlertControl
+  Public ReadOnly Appearance As New DevExpress.Utils.AppearanceObject
 End Class
