@@ -22,7 +22,7 @@ Partial Public Class CLEPABOLL
   ''' <summary>
   ''' Prepares et_tippaga_n, et_datsca_n, et_impsca_n for FRMPADTSC: when the document has none they
   ''' are computed from the payment code's instalments (tabrpag; none: one cash instalment) on the
-  ''' amount to pay, from the first payment date (else the document date).
+  ''' amount to pay, from the document date (from the chosen first payment date for tb_decpaga 4).
   ''' </summary>
   Public Overridable Function ApriScadenze() As Boolean
     Dim dr As DataRow
@@ -239,7 +239,7 @@ Partial Public Class CLEPABOLL
     Return "SELECT testparc.*, movpar.* FROM testparc LEFT JOIN movpar ON movpar.codditt = testparc.codditt AND movpar.mm_tipork = testparc.et_tipork" & _
            " AND movpar.mm_anno = testparc.et_anno AND movpar.mm_serie = testparc.et_serie AND movpar.mm_numdoc = testparc.et_numdoc" & _
            " WHERE testparc.codditt = " & SqlStr(strDittaCorrente) & " AND testparc.et_tipork = " & SqlStr(strTipo) & " AND testparc.et_anno = " & nAnno.ToString & _
-           " AND testparc.et_serie = " & SqlStr(strSerie) & " AND testparc.et_numdoc = " & lNumdoc.ToString & " ORDER BY movpar.mm_riga"
+           " AND testparc.et_serie = " & SqlStr(Serie(strSerie)) & " AND testparc.et_numdoc = " & lNumdoc.ToString & " ORDER BY movpar.mm_riga"
   End Function
 
   ''' <summary>The same query for the PDF program, on the open document.</summary>

@@ -82,7 +82,9 @@ Public Class FRM__CHIL
 
   ''' <summary>Commits the value being edited in the focused control.</summary>
   Public Sub ValidaLastControl()
-    Me.Validate()
+    Dim c As Control = NTSFindControlForZoom()
+    If TypeOf c Is NTSGrid Then CType(c, NTSGrid).MainView.PostEditor()
+    NTSBinding.ValidaAttivo(Me)
   End Sub
 #End Region
 
@@ -197,6 +199,7 @@ Public Class FRM__CHIL
       Dim ed As NTSTextBox = CType(c, NTSTextBox)
       If ed.NTSTabella = 0 Then Return
       NTSZOOM.strIn = ed.Text
+      If ed.CliePerDestdiv IsNot Nothing Then oPar.lContoCF = CLN__STD.NTSCInt(ed.CliePerDestdiv.Text)
       NTSZOOM.ZoomStrIn(ed.NTSTabella.ToString, DittaCorrente, oPar)
       If NTSZOOM.strIn <> ed.Text Then ed.NTSTextDB = NTSZOOM.strIn
     Else

@@ -1,7 +1,7 @@
 ' Stand-in for the ERP framework's binding of the NTS controls to the document tables (stubs/):
 ' a control whose NTSDbField is "table.column" (check boxes: NTSText.NTSDbField) is bound to that
 ' column when the BindingSource lists that table. Text boxes, memos and labels show Text, combos
-' SelectedValue, check boxes NTSValue. A value goes back to the row on validation, and at once when
+' and check boxes NTSValue. A value goes back to the row on validation, and at once when
 ' the program changes an unfocused control (or sets NTSTextDB), only when it differs from the
 ' field's. DBNull shows as empty (numbers as 0).
 Public NotInheritable Class NTSBinding
@@ -68,9 +68,7 @@ Public NotInheritable Class NTSBinding
   End Function
 
   Private Shared Function Proprieta(ByVal c As Control) As String
-    If TypeOf c Is NTSCheckBox Then Return "NTSValue"
-    If TypeOf c Is NTSComboBox Then Return "SelectedValue"
-    Return "Text"
+    Return If(TypeOf c Is NTSCheckBox OrElse TypeOf c Is NTSComboBox, "NTSValue", "Text")
   End Function
 
   Private Shared Sub Aggancia(ByVal c As Control, ByVal bAdd As Boolean)
@@ -91,12 +89,6 @@ Public NotInheritable Class NTSBinding
   ''' <summary>What the control shows for a value of the field.</summary>
   Private Shared Function Mostra(ByVal c As Control, ByVal o As Object) As Object
     If TypeOf c Is NTSTextBox Then Return CType(c, NTSTextBox).NTSFormatValue(o)
-    If TypeOf c Is NTSComboBox Then
-      Dim dt As DataTable = TryCast(CType(c, NTSComboBox).DataSource, DataTable)
-      Dim strVal As String = CType(c, NTSComboBox).ValueMember
-      If IsDBNull(o) OrElse dt Is Nothing OrElse Not dt.Columns.Contains(strVal) Then Return o
-      Return Convert.ChangeType(o, dt.Columns(strVal).DataType)
-    End If
     Return CLN__STD.NTSCStr(o)
   End Function
 

@@ -294,10 +294,15 @@ Public Class NTSComboBox
     strNomeCampo = strCaption
   End Sub
 
-  ''' <summary>The value is taken in the type of the ValueMember column ("1" finds code 1).</summary>
+  Public Shadows Event SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+  Public Shadows Event SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+  Private bSaltato As Boolean
+
+  ''' <summary>The value as text (Nothing when none is chosen); set, it is taken in the ValueMember column's type.</summary>
   Public Shadows Property SelectedValue As Object
     Get
-      Return MyBase.SelectedValue
+      If SelectedIndex < 0 OrElse Not Pronto() Then Return Nothing
+      Return CLN__STD.NTSCStr(MyBase.SelectedValue)
     End Get
     Set(ByVal value As Object)
       Dim dt As DataTable = TryCast(DataSource, DataTable)
@@ -310,6 +315,33 @@ Public Class NTSComboBox
       MyBase.SelectedValue = value
     End Set
   End Property
+
+  Public Property NTSValue As String
+    Get
+      Return CLN__STD.NTSCStr(SelectedValue)
+    End Get
+    Set(ByVal value As String)
+      SelectedValue = value
+    End Set
+  End Property
+
+  ''' <summary>False while the list is set but its ValueMember not yet: no change events then.</summary>
+  Private Function Pronto() As Boolean
+    Return DataSource Is Nothing OrElse (ValueMember <> "" AndAlso Not TypeOf MyBase.SelectedValue Is DataRowView)
+  End Function
+
+  Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
+    MyBase.OnSelectedIndexChanged(e)
+    bSaltato = Not Pronto()
+    If Not bSaltato Then RaiseEvent SelectedIndexChanged(Me, e)
+  End Sub
+
+  Protected Overrides Sub OnSelectedValueChanged(ByVal e As EventArgs)
+    MyBase.OnSelectedValueChanged(e)
+    If Not Pronto() Then Return
+    RaiseEvent SelectedValueChanged(Me, e)
+    If bSaltato Then bSaltato = False : RaiseEvent SelectedIndexChanged(Me, e)
+  End Sub
 End Class
 
 Public Class NTSButton

@@ -40,12 +40,15 @@ End Class
 
 Public Module Ui
   Private ctl As Control
-  Private ReadOnly pronto As New ManualResetEvent(False)
+  Private pronto As New ManualResetEvent(False)
 
-  Sub New()
+  ''' <summary>Starts the UI thread once (not from a type initializer: the thread reads this module).</summary>
+  Private Sub Avvia()
+    If ctl IsNot Nothing Then Return
     Dim t As New Thread(Sub()
-                          ctl = New Control
-                          ctl.CreateControl()
+                          Dim c As New Control
+                          Dim h As IntPtr = c.Handle
+                          ctl = c
                           pronto.Set()
                           Application.Run()
                         End Sub)
@@ -59,6 +62,7 @@ Public Module Ui
 
   ''' <summary>Runs the test body on the UI thread; its exceptions reach the test.</summary>
   Public Sub Run(ByVal a As Action)
+    Avvia()
     Dim err As Exception = Nothing
     ctl.Invoke(New MethodInvoker(Sub()
                                    Try
@@ -99,5 +103,32 @@ Public Module Ui
     frm.Show()
     Pump()
     Return frm
+  End Function
+End Module
+
+Public Module Azioni
+  ''' <summary>Types a value in a field of the window and leaves it, as a user does.</summary>
+  Public Sub Scrivi(ByVal frm As FRM__CHIL, ByVal ctl As Control, ByVal strTesto As String)
+    ctl.Focus()
+    ctl.Text = strTesto
+    frm.ValidaLastControl()
+    Pump()
+  End Sub
+
+  ''' <summary>Enters a row in the grid of the "Righe" tab: column field names and values in pairs.</summary>
+  Public Function Riga(ByVal frm As FRMPABOLL, ByVal ParamArray valori() As Object) As Boolean
+    frm.tsBoll.SelectedTabPageIndex = 1
+    Pump()
+    frm.grRighe.Focus()
+    frm.grvRighe.NTSNuovo("")
+    For i As Integer = 0 To valori.Length - 1 Step 2
+      frm.grvRighe.FocusedColumn = frm.grvRighe.Columns(CStr(valori(i)))
+      frm.grvRighe.SetFocusedValue(valori(i + 1))
+    Next
+    Return frm.grvRighe.UpdateCurrentRow()
+  End Function
+
+  Public Function Valore(ByVal strSql As String, ByVal ParamArray args() As Object) As Object
+    Return CLN__DB.Scalar(Nothing, strSql, args)
   End Function
 End Module
