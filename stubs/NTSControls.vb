@@ -49,6 +49,8 @@ Public Class NTSTextBox
 
   Private Sub AggiornaZoom()
     lbZoom.Visible = NTSTabella <> 0 OrElse bForzaVisZoom OrElse NTSZoomName <> ""
+    ' The zoom button covers the right edge: text beside it starts on the left.
+    If lbZoom.Visible Then TextAlign = HorizontalAlignment.Left
   End Sub
 
   Public Sub NTSSetParamTabe(ByVal oMenu As Object, ByVal strCaption As String, ByVal nTabella As Integer, Optional ByVal bControlla As Boolean = True)
