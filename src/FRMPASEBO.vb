@@ -6,12 +6,13 @@ Public Class FRMPASEBO
   Public oCallParams As CLE__CLDP
   Public oCleBoll As CLEPABOLL
   Public bOk As Boolean = False
-  Public cbTipo As ComboBox
+  Public cbTipo As NTSComboBox
   Public edAnno As TextBox
   Public edSerie As TextBox
   Public edNumero As TextBox
   Public cmdOk As Button
   Public cmdAnnulla As Button
+  Private strProposto As String = ""
 
   Public Overloads Function Init(ByRef Menu As CLE__MENU, ByRef Param As CLE__CLDP, Optional ByVal Ditta As String = "", Optional ByRef SharedControls As CLE__EVNT = Nothing) As Boolean
     Dim nY As Integer = 12
@@ -19,9 +20,8 @@ Public Class FRMPASEBO
     oApp = oMenu.App
     oCallParams = Param
     DittaCorrente = If(Ditta <> "", Ditta, oApp.Ditta)
-    cbTipo = New ComboBox : edAnno = New TextBox : edSerie = New TextBox : edNumero = New TextBox
+    cbTipo = New NTSComboBox : edAnno = New TextBox : edSerie = New TextBox : edNumero = New TextBox
     cmdOk = New Button : cmdAnnulla = New Button
-    cbTipo.DropDownStyle = ComboBoxStyle.DropDownList
     edSerie.CharacterCasing = CharacterCasing.Upper
     edSerie.MaxLength = SerieMaxLen
     Me.ClientSize = New Size(340, 165)
@@ -42,6 +42,9 @@ Public Class FRMPASEBO
     Me.AcceptButton = cmdOk : Me.CancelButton = cmdAnnulla
     AddHandler cmdOk.Click, AddressOf cmdOk_Click
     AddHandler cmdAnnulla.Click, AddressOf cmdAnnulla_Click
+    AddHandler cbTipo.SelectedValueChanged, AddressOf Proponi
+    AddHandler edAnno.Validated, AddressOf Proponi
+    AddHandler edSerie.Validated, AddressOf Proponi
     Return True
   End Function
 
@@ -63,12 +66,16 @@ Public Class FRMPASEBO
     Me.Close()
   End Sub
 
-  ''' <summary>Proposes the next number of the numbering of type, year and series when none is given.</summary>
-  Private Sub FRMPASEBO_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+  ''' <summary>
+  ''' Proposes the next number of the numbering of type, year and series when none is given, on
+  ''' showing and again when one of them changes while the number is still the proposed one.
+  ''' </summary>
+  Private Sub Proponi(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
     Try
-      If edNumero.Text.Trim = "" AndAlso cbTipo.SelectedValue IsNot Nothing AndAlso oCleBoll IsNot Nothing Then
+      If (edNumero.Text.Trim = "" OrElse edNumero.Text = strProposto) AndAlso cbTipo.SelectedValue IsNot Nothing AndAlso oCleBoll IsNot Nothing Then
         Dim lNum As Integer = oCleBoll.LegNuma(CLN__STD.NTSCStr(cbTipo.SelectedValue), edSerie.Text, CLN__STD.NTSCInt(edAnno.Text))
-        If lNum > 0 Then edNumero.Text = lNum.ToString
+        strProposto = If(lNum > 0, lNum.ToString, "")
+        edNumero.Text = strProposto
       End If
     Catch ex As Exception
       CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
