@@ -644,6 +644,10 @@ Partial Public Class CLEPABOLL
           drIns.Delete() : drIns.AcceptChanges()
         End If
       End If
+      ' The grid hands a detached copy: the deleted rows of the table go out too.
+      For Each drD As DataRow In dttEC.Select("", "", DataViewRowState.Deleted)
+        drD.AcceptChanges()
+      Next
       bRigheCambiate = True
       CalcolaTotali()
       Return True

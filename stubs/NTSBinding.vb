@@ -3,7 +3,7 @@
 ' column when the BindingSource lists that table. Text boxes, memos and labels show Text, combos
 ' and check boxes NTSValue. A value goes back to the row on validation, and at once when
 ' the program changes an unfocused control (or sets NTSTextDB), only when it differs from the
-' field's. DBNull shows as empty (numbers as 0).
+' field's. DBNull shows as empty (numbers as 0); the program's changes of the current row show at once.
 Public NotInheritable Class NTSBinding
   Private Sub New()
   End Sub
@@ -22,6 +22,21 @@ Public NotInheritable Class NTSBinding
       AddHandler b.Format, AddressOf Formatta
       c.DataBindings.Add(b)
       Aggancia(c, True)
+    Next
+    If Not Moduli.ContainsKey(bs) Then AddHandler bs.ListChanged, AddressOf Aggiorna
+    Moduli(bs) = frm
+  End Sub
+
+  Private Shared ReadOnly Moduli As New Dictionary(Of BindingSource, Control)
+
+  ''' <summary>A change of the current row's values (by the program) shows in the bound controls.</summary>
+  Private Shared Sub Aggiorna(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+    Dim bs As BindingSource = CType(sender, BindingSource)
+    If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemChanged OrElse e.NewIndex <> bs.Position Then Return
+    For Each c As Control In Tutti(Moduli(bs))
+      For Each b As Binding In c.DataBindings
+        If b.DataSource Is bs Then b.ReadValue()
+      Next
     Next
   End Sub
 
