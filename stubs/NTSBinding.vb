@@ -3,7 +3,7 @@
 ' column when the BindingSource lists that table. Text boxes, memos and labels show Text, combos
 ' and check boxes NTSValue. A value goes back to the row on validation, and at once when
 ' the program changes an unfocused control (or sets NTSTextDB), only when it differs from the
-' field's. DBNull shows as empty (numbers as 0).
+' field's; a field the program changes in the current row is shown again. DBNull shows as empty (numbers as 0).
 Public NotInheritable Class NTSBinding
   Private Sub New()
   End Sub
@@ -18,7 +18,7 @@ Public NotInheritable Class NTSBinding
       If i < 0 OrElse Not strField.Substring(0, i).Equals(dv.Table.TableName, StringComparison.OrdinalIgnoreCase) Then Continue For
       Dim strCol As String = strField.Substring(i + 1)
       If Not dv.Table.Columns.Contains(strCol) Then Continue For
-      Dim b As New Binding(Proprieta(c), bs, dv.Table.Columns(strCol).ColumnName, True, DataSourceUpdateMode.Never)
+      Dim b As New Legame(Proprieta(c), bs, dv.Table.Columns(strCol))
       AddHandler b.Format, AddressOf Formatta
       c.DataBindings.Add(b)
       Aggancia(c, True)
@@ -28,6 +28,9 @@ Public NotInheritable Class NTSBinding
   Public Shared Sub ClearBindings(ByVal frm As Control)
     For Each c As Control In Tutti(frm)
       If Campo(c) Is Nothing Then Continue For
+      For Each b As Legame In c.DataBindings.OfType(Of Legame)()
+        b.Stacca()
+      Next
       c.DataBindings.Clear()
       Aggancia(c, False)
     Next
@@ -50,6 +53,26 @@ Public NotInheritable Class NTSBinding
     c.GetType.GetMethod("OnValidated", bf).Invoke(c, New Object() {EventArgs.Empty})
     Return True
   End Function
+
+  ''' <summary>A binding that shows again its field when the program changes it in the current row.</summary>
+  Private Class Legame
+    Inherits Binding
+    Private ReadOnly dt As DataTable
+    Public Sub New(ByVal strProp As String, ByVal bs As BindingSource, ByVal dc As DataColumn)
+      MyBase.New(strProp, bs, dc.ColumnName, True, DataSourceUpdateMode.Never)
+      dt = dc.Table
+      AddHandler dt.ColumnChanged, AddressOf Cambiata
+    End Sub
+    Public Sub Stacca()
+      RemoveHandler dt.ColumnChanged, AddressOf Cambiata
+    End Sub
+    Private Sub Cambiata(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs)
+      Dim bm As BindingManagerBase = BindingManagerBase
+      If bm Is Nothing OrElse bm.Position < 0 OrElse bm.Position >= bm.Count OrElse e.Column.ColumnName <> BindingMemberInfo.BindingField Then Return
+      Dim drv As DataRowView = TryCast(bm.Current, DataRowView)
+      If drv IsNot Nothing AndAlso drv.Row Is e.Row Then ReadValue()
+    End Sub
+  End Class
 
   Private Shared Iterator Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
     For Each ch As Control In c.Controls

@@ -23,6 +23,8 @@ Public Class NTSTextBox
   Public NTSDbField As String = ""
   Public NTSOldValue As String = ""
   Public NTSTabella As Integer
+  ''' <summary>A coded field checks its code on validation (NTSSetParamTabe bControlla).</summary>
+  Public NTSControllaCodice As Boolean
   Public strNomeCampo As String = ""
   Public nMaxLen As Integer
   ''' <summary>Customer field whose destinations a destination code refers to.</summary>
@@ -52,7 +54,7 @@ Public Class NTSTextBox
   End Sub
 
   Public Sub NTSSetParamTabe(ByVal oMenu As Object, ByVal strCaption As String, ByVal nTabella As Integer, Optional ByVal bControlla As Boolean = True)
-    strNomeCampo = strCaption : NTSTabella = nTabella : AggiornaZoom()
+    strNomeCampo = strCaption : NTSTabella = nTabella : NTSControllaCodice = bControlla : AggiornaZoom()
   End Sub
 
   Public Sub NTSSetParamZoom(ByVal strZoom As String)
@@ -91,6 +93,33 @@ Public Class NTSTextBox
   Protected Sub Errore(ByVal strMsg As String)
     Dim frm As FRM__CHIL = TryCast(FindForm(), FRM__CHIL)
     If frm IsNot Nothing AndAlso frm.oApp IsNot Nothing Then frm.oApp.MsgBoxErr(strMsg) Else MessageBox.Show(strMsg)
+  End Sub
+
+  ''' <summary>Focusing a field on a tab page not shown first shows that page, as the tab control does.</summary>
+  Public Shadows Function Focus() As Boolean
+    Dim c As Control = Me
+    While c.Parent IsNot Nothing
+      If TypeOf c.Parent Is NTSTabControl AndAlso CType(c.Parent, NTSTabControl).SelectedTab IsNot c Then CType(c.Parent, NTSTabControl).SelectedTabPage = CType(c, TabPage)
+      c = c.Parent
+    End While
+    Return MyBase.Focus()
+  End Function
+
+  ''' <summary>A code that does not exist in the field's table (destinations: of CliePerDestdiv) is refused.</summary>
+  Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
+    Dim frm As FRM__CHIL = TryCast(FindForm(), FRM__CHIL)
+    Dim strCod As String = Text.Trim
+    If NTSTabella <> 0 AndAlso NTSControllaCodice AndAlso frm IsNot Nothing AndAlso frm.oMenu IsNot Nothing AndAlso strCod <> "" AndAlso strCod <> "0" _
+       AndAlso CLE__MENU.TabelleNum.ContainsKey(NTSTabella) Then
+      Dim dt As DataTable = Nothing
+      If Not frm.oMenu.ValCodiceDb(strCod, frm.DittaCorrente, CLE__MENU.TabelleNum(NTSTabella)(0), If(TypeOf Me Is NTSTextBoxNum, "N", "S"), "", dt, _
+                                   If(CliePerDestdiv Is Nothing, "", CliePerDestdiv.Text), "", "") Then
+        Errore("Codice inesistente per '" & strNomeCampo & "': " & strCod)
+        e.Cancel = True
+        Return
+      End If
+    End If
+    MyBase.OnValidating(e)
   End Sub
 
   Protected Overrides Sub OnEnter(ByVal e As EventArgs)

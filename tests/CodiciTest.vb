@@ -1,0 +1,137 @@
+' Header editing with codes through FRMPABOLL as the host opens it: descriptions and refusal of
+' codes, the customer zoom, the payment rule for the first-payment date, the bank zoom and the
+' entity's events (destination question, notes). The zoom lists are answered through NTSZOOM.Chooser.
+Public Class CodiciTest
+  Private Function Nuova(ByVal app As TestApp) As FRMPABOLL
+    Dim frm As FRMPABOLL = Apri(app)
+    frm.cbTipoDoc.SelectedValue = "1"
+    frm.tlbNuovo.PerformClick()
+    Pump()
+    Return frm
+  End Function
+
+  ''' <summary>Answers the zoom lists: the row of each zoom name that matches its filter; records the zooms asked.</summary>
+  Private Sub Scegli(ByVal zoom As List(Of String), ByVal ParamArray scelte() As String)
+    NTSZOOM.Chooser = Function(z, dt, p)
+                        zoom.Add(z & If(z = "ZOOMDESTDIV", ":" & p.lContoCF, ""))
+                        Dim i As Integer = Array.IndexOf(scelte, z)
+                        Return If(i < 0, Nothing, dt.Select(scelte(i + 1)))
+                      End Function
+  End Sub
+
+  Private Function Testa(ByVal frm As FRMPABOLL, ByVal strCol As String) As String
+    Return frm.oCleBoll.dttET.Rows(0)(strCol).ToString
+  End Function
+
+  <Fact>
+  Public Sub CodiceClienteDescrittoOppureRifiutato()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(app)
+          Scrivi(frm, frm.edEt_conto, "1002")
+          Assert.Equal("Bianchi Mario", frm.lbXx_conto.Text)
+          Assert.Equal("Rimessa diretta", Testa(frm, "xx_codpaga"))
+          Scrivi(frm, frm.edEt_conto, "9999")
+          Assert.Contains(app.Errori(), Function(m) m.Contains("inesistente") AndAlso m.Contains("9999"))
+          Assert.Equal("1002", Testa(frm, "et_conto"))
+          Assert.Equal("Bianchi Mario", Testa(frm, "xx_conto"))
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub ZoomClienteRestituisceIlCodiceScelto()
+    Dim zoom As New List(Of String)
+    Try
+      Scegli(zoom, "ZOOMANAGRA", "an_conto = 1002")
+      Run(Sub()
+            Dim app As New TestApp
+            Dim frm As FRMPABOLL = Nuova(app)
+            frm.edEt_conto.Focus()
+            frm.tlbZoom.PerformClick()
+            Pump()
+            Assert.Equal({"ZOOMANAGRA"}, zoom)
+            Assert.Equal("1002", frm.edEt_conto.Text)
+            Assert.Equal("1002", Testa(frm, "et_conto"))
+            Assert.Equal("Bianchi Mario", Testa(frm, "xx_conto"))
+            frm.Close()
+          End Sub)
+    Finally
+      NTSZOOM.Chooser = Nothing
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub CodicePagamentoDecideLaDataPrimoPagamento()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(app)
+          Scrivi(frm, frm.edEt_conto, "1002")
+          Scrivi(frm, frm.edEt_codpaga, "2")
+          Assert.True(frm.edEt_datapag.Enabled)
+          Assert.Equal("Bonifico 30 gg", Testa(frm, "xx_codpaga"))
+          Scrivi(frm, frm.edEt_codpaga, "3")
+          Assert.False(frm.edEt_datapag.Enabled)
+          ' While locked the first-payment date follows the document date (CambioDtPg).
+          Scrivi(frm, frm.edEt_datdoc, "10/03/2026")
+          Assert.Equal(frm.edEt_datdoc.Text, frm.edEt_datapag.Text)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub ZoomBancheRiempieIQuattroCampi()
+    Dim zoom As New List(Of String)
+    Try
+      Scegli(zoom, "ZOOMCLIBANC", "ab_banc2 = 'Prato'")
+      Run(Sub()
+            Dim app As New TestApp
+            Dim frm As FRMPABOLL = Nuova(app)
+            CLN__DB.Exec("INSERT INTO anagbanc VALUES ('DEMO', 1002, 3069, 1600, 'Intesa Sanpaolo', 'Prato')")
+            Scrivi(frm, frm.edEt_conto, "1002")
+            frm.tlbZoomBanche.PerformClick()
+            Pump()
+            Assert.Equal({"ZOOMCLIBANC"}, zoom)
+            Assert.Equal({"3069", "1600", "Intesa Sanpaolo", "Prato"}, {frm.edEt_abi.Text, frm.edEt_cab.Text, frm.edEt_banc1.Text, frm.edEt_banc2.Text})
+            Assert.Equal("Prato", Testa(frm, "et_banc2"))
+            frm.Close()
+          End Sub)
+    Finally
+      NTSZOOM.Chooser = Nothing
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub DestinazioneChiestaENoteMostrate()
+    Dim zoom As New List(Of String)
+    Try
+      Scegli(zoom, "ZOOMDESTDIV", "dd_coddest = 1")
+      Run(Sub()
+            Dim app As New TestApp
+            Dim note As New List(Of String)
+            app.OnModal = Function(f)
+                            note.Add(f.Text & ": " & CType(f, FRM__MSG1).edMess.Text)
+                            Return DialogResult.OK
+                          End Function
+            Dim frm As FRMPABOLL = Nuova(app)
+            ' Verdi has a destination but none by default: the window asks and opens the list.
+            Scrivi(frm, frm.edEt_conto, "1003")
+            Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:") AndAlso m.Contains("destinazione"))
+            Assert.Equal({"ZOOMDESTDIV:1003"}, zoom)
+            Assert.Equal("1", Testa(frm, "et_coddest"))
+            Assert.Equal("Verdi - Magazzino", Testa(frm, "xx_coddest"))
+            Assert.Empty(note)
+            ' Rossi has notes, and so has its destination.
+            Scrivi(frm, frm.edEt_conto, "1001")
+            Scrivi(frm, frm.edEt_coddest, "0")
+            Scrivi(frm, frm.edEt_coddest, "1")
+            Assert.Equal({"NOTE RELATIVE AL CONTO 1001: Cliente con pagamenti regolari", _
+                          "NOTE RELATIVE ALLA DESTINAZIONE DIVERSA DEL CONTO 1001: Consegnare al reparto amministrazione"}, note)
+            Assert.Single(zoom)
+            frm.Close()
+          End Sub)
+    Finally
+      NTSZOOM.Chooser = Nothing
+    End Try
+  End Sub
+End Class
