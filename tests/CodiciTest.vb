@@ -134,4 +134,65 @@ Public Class CodiciTest
       NTSZOOM.Chooser = Nothing
     End Try
   End Sub
+  ''' <summary>The zoom key (F5 bar item) on each coded header field: its own list, the filter it passes, the code taken.</summary>
+  Private Sub ApriZoom(ByVal frm As FRMPABOLL, ByVal ed As NTSTextBox)
+    ed.Focus()
+    frm.tlbZoom.PerformClick()
+    frm.ValidaLastControl()
+    Pump()
+  End Sub
+
+  <Fact>
+  Public Sub ZoomDegliAltriCampiCodificati()
+    Dim zoom As New List(Of String)
+    Dim scegliDitta = CLE__MENU.ScegliDitta
+    Try
+      Scegli(zoom, "ZOOMSUBCOMM", "sc_subcomm = 2", "ZOOMTABCAUS", "tb_codcaur = 2", "ZOOMABICAB", "tb_codcab = 2800", "215", "tb_codpaga = 3")
+      CLE__MENU.ScegliDitta = Function(dt, strDitta) "ALTRA"
+      Run(Sub()
+            Dim app As New TestApp
+            Dim frm As FRMPABOLL = Nuova(app)
+            CLN__DB.Exec("INSERT INTO settings VALUES ('ALTRA', 'BSPABOLL', 'OPZIONI', '.', 'X', ' ', 'N')")
+            Scrivi(frm, frm.edEt_conto, "1002")
+            ' The sub-job needs the job first.
+            ApriZoom(frm, frm.edEt_subcommeca)
+            Assert.Contains("INFO:Indicare prima il codice commessa", app.Messaggi)
+            Scrivi(frm, frm.edEt_commeca, "1")
+            ApriZoom(frm, frm.edEt_subcommeca)
+            ApriZoom(frm, frm.edEt_codcaus)
+            Scrivi(frm, frm.edEt_abi, "5034")
+            ApriZoom(frm, frm.edEt_cab)
+            ApriZoom(frm, frm.edEt_codpaga)
+            ApriZoom(frm, frm.edEt_dittcli)
+            Assert.Equal({"ZOOMSUBCOMM", "ZOOMTABCAUS", "ZOOMABICAB", "215"}, zoom)
+            Assert.Equal({"2", "2", "2800", "3", "ALTRA"}, {"et_subcommeca", "et_codcaus", "et_cab", "et_codpaga", "et_dittcli"}.Select(Function(c) Testa(frm, c)))
+            Assert.Equal({"Tenuta contabilita", "Ri.Ba. 60 gg", "ALTRA"}, {frm.lbXx_codcaus.Text, frm.lbXx_codpaga.Text, frm.lbXx_dittcli.Text})
+            Assert.Empty(app.Errori())
+            frm.Close()
+          End Sub)
+    Finally
+      NTSZOOM.Chooser = Nothing
+      CLE__MENU.ScegliDitta = scegliDitta
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub ClientePrivatoApreLAnagraficaPrivata()
+    CLE__MENU.MostraFinestre = False
+    Try
+      Run(Sub()
+            Dim app As New TestApp
+            Dim frm As FRMPABOLL = Apri(app)
+            frm.cbTipoDoc.SelectedValue = "5"
+            frm.tlbNuovo.PerformClick()
+            Scrivi(frm, frm.edEt_conto, "1002")
+            Scrivi(frm, frm.edEt_conto, "999")
+            Dim c = frm.oMenu.ChiamateProgrammi.Single(Function(x) x.strClasse = "FRMMGANPR")
+            Assert.Equal({"RunChild", "BNMGDOCU", "DEMO"}, {c.strTipo, c.strNomProg, c.oParam.Ditta})
+            frm.Close()
+          End Sub)
+    Finally
+      CLE__MENU.MostraFinestre = True
+    End Try
+  End Sub
 End Class
