@@ -23,17 +23,6 @@ Public NotInheritable Class NTSBinding
       c.DataBindings.Add(b)
       Aggancia(c, True)
     Next
-    RemoveHandler bs.ListChanged, AddressOf Rileggi
-    AddHandler bs.ListChanged, AddressOf Rileggi
-  End Sub
-
-  ''' <summary>A field of the current row changed by the program shows at once (Mono's binding does not push it).</summary>
-  Private Shared Sub Rileggi(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
-    Dim bs As BindingSource = CType(sender, BindingSource)
-    If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemChanged OrElse e.NewIndex <> bs.Position Then Return
-    For Each b As Binding In bs.CurrencyManager.Bindings
-      b.ReadValue()
-    Next
   End Sub
 
   Public Shared Sub ClearBindings(ByVal frm As Control)
