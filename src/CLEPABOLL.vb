@@ -3,8 +3,8 @@
 Partial Public Class CLEPABOLL
   Inherits CLE__BASE
 
-  Public dttET As DataTable
-  Public dttEC As DataTable
+  Public dttET As New DataTable
+  Public dttEC As New DataTable
   Public dttEt_conto As New DataTable
   Public dsShared As New DataSet("SHARED")
   Public strDittaCorrente As String = ""

@@ -1,7 +1,7 @@
 ' Host example (stubs/): does what the ERP's menu program does to open this module. It makes the
 ' application object and the menu stand-in, calls FRMPABOLL.Init(menu, call parameters, company)
 ' and shows the window. An argument on the command line is handed on as the call parameter
-' (oCallParams.strParam), e.g. "APRI;1;2026; ;5".
+' (oCallParams.strParam), e.g. "APRI;3;2026; ;1" (the demo notula).
 Public Module HOST__MAIN
   Public Sub Main(ByVal args() As String)
     Application.EnableVisualStyles()

@@ -52,3 +52,4 @@ INSERT INTO movpar (codditt, mm_tipork, mm_anno, mm_serie, mm_numdoc, mm_riga, m
   ('DEMO', '6', 2026, ' ', 1, 1, 'ONOR', 'Acconto su consulenza annuale', 500, 22, 4001),
   ('DEMO', '3', 2026, ' ', 1, 1, 'ONOR', 'Assistenza contenzioso', 300, 22, 4001);
 UPDATE tabnuma SET tb_numprog = 1 WHERE codditt = 'DEMO' AND tb_numtipo IN ('1', '3') AND tb_numserie = ' ' AND tb_numcodl = 2026;
+UPDATE testparc SET et_annoc = et_anno WHERE codditt = 'DEMO';
