@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Opens FRMPABOLL through the host example on the database sytavan (made where missing).
-# An argument is handed to the window as its call parameter, e.g. ./start.sh "APRI;1;2026; ;5".
+# An argument is handed to the window as its call parameter, e.g. ./start.sh "APRI;3;2026; ;1".
 set -e
 cd "$(dirname "$0")"
 ./dbsetup.sh sytavan
