@@ -1,0 +1,205 @@
+' Printing and the other programs the window calls (issue 7): report engine, Word and PDF,
+' account summary, F24 and the tool programs, through FRMPABOLL as the host opens it.
+Public Class StampaTest
+  Implements IDisposable
+  Private Shared ReadOnly strCartella As String = IO.Path.Combine(IO.Path.GetTempPath(), "sytavan_stampa_test")
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    NTSZOOM.Chooser = Nothing
+    CLE__MENU.MostraFinestre = True
+  End Sub
+
+  ''' <summary>The window on a fresh database with a new, unsaved invoice of customer 1003 (withholding tax 20%).</summary>
+  Private Function Fattura(ByVal app As TestApp) As FRMPABOLL
+    CLE__MENU.MostraFinestre = False
+    CLE__MENU.CartellaStampe = strCartella
+    NTSZOOM.Chooser = Function(z, dt, p) Nothing
+    Dim frm As FRMPABOLL = Apri(app)
+    Nuova(frm, 1003)
+    Return frm
+  End Function
+
+  ''' <summary>A new invoice of the customer with one fee of 1000.</summary>
+  Private Sub Nuova(ByVal frm As FRMPABOLL, ByVal lConto As Integer)
+    frm.cbTipoDoc.SelectedValue = "1"
+    Clic(frm.tlbNuovo)
+    Scrivi(frm, frm.edEt_conto, lConto.ToString)
+    Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
+  End Sub
+
+  ''' <summary>Opens a saved document of year 2026, blank series.</summary>
+  Private Sub ApriDoc(ByVal frm As FRMPABOLL, ByVal strTipo As String, ByVal lNum As Integer)
+    frm.cbTipoDoc.SelectedValue = strTipo
+    frm.edNumDoc.Text = lNum.ToString
+    Clic(frm.tlbApri)
+    Pump()
+  End Sub
+
+  ''' <summary>Clicks a toolbar button as the user does: only when it is enabled.</summary>
+  Private Sub Clic(ByVal it As DevExpress.XtraBars.BarItem)
+    Assert.True(it.Enabled, it.Caption & " disabled")
+    it.PerformClick()
+  End Sub
+
+  Private Function Chiamate(ByVal frm As FRMPABOLL, ByVal strClasse As String) As List(Of CLE__MENU.ChiamataProgramma)
+    Return frm.oMenu.ChiamateProgrammi.Where(Function(c) c.strClasse = strClasse).ToList()
+  End Function
+
+  Private Sub Impostazione(ByVal strSottoSez As String, ByVal strChiave As String, ByVal strValore As String)
+    CLN__DB.Exec("INSERT INTO settings VALUES ('DEMO', 'BSPABOLL', 'Reports1', @p0, @p1, ' ', @p2)", strSottoSez, strChiave, strValore)
+  End Sub
+
+  <Fact>
+  Public Sub StampanteScriveIlLavoroConSelezioneEBaseRit()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          Impostazione(".", "Selezione", "{TESTPARC.et_tipork} = '#TIPORK' AND {TESTPARC.et_numdoc} = #NUMDOC")
+          Impostazione(".", "Formula1", "DOC=#ANNO/#SERIE/#NUMDOC #XX")
+          Clic(frm.tlbStampa)
+          Assert.Empty(app.Errori())
+          Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM testparc WHERE codditt = 'DEMO' AND et_tipork = '1' AND et_numdoc = 2")))
+          Dim l As CLE__MENU.LavoroStampa = frm.oMenu.LavoriStampa.Single()
+          Assert.Equal("BSPABOLL.RPT", l.strReport)
+          Dim strTesto As String = IO.File.ReadAllText(l.strFile)
+          Assert.Contains("Destinazione: Stampante", strTesto)
+          Assert.Contains("Selezione: ({TESTPARC.et_tipork} = '1' AND {TESTPARC.et_numdoc} = 2) AND ({MOVPAR.codditt} = 'DEMO' And {MOVPAR.mm_anno} = 2026" & _
+                          " AND {MOVPAR.mm_numdoc} = 2 AND {MOVPAR.mm_serie} = ' ' AND {MOVPAR.mm_tipork} = '1' AND {MOVPAR.mm_stasino} <> 'N')", strTesto)
+          ' Fees 1000 and general expenses 15%: the withholding base is 1150.
+          Assert.Contains("Formula BASERIT = 1150.00", strTesto)
+          Assert.Contains("Formula BASECASCOM = 1150.00", strTesto)
+          Assert.Contains("Formula DOC = 2026/ /2 {Variabile 'XX' sconosciuta}", strTesto)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub StampaNonSenzaSalvareEConLeBasiDelDocumentoAperto()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          ' Two report files for invoices: one job each.
+          Impostazione("1", "Report", "A.RPT;B.RPT")
+          app.Risposte.Enqueue(DialogResult.No)
+          Clic(frm.tlbStampa)
+          Assert.Empty(frm.oMenu.LavoriStampa)
+          Clic(frm.tlbStampa)
+          Assert.Equal({"A.RPT", "B.RPT"}, frm.oMenu.LavoriStampa.Select(Function(l) l.strReport).ToArray())
+          Assert.True(frm.oMenu.LavoriStampa.All(Function(l) l.Formula("BASERIT") = "1150.00" AndAlso l.strFile <> ""))
+          ' The demo notula 3/2026/1 of 300, opened and previewed at once.
+          ApriDoc(frm, "3", 1)
+          Clic(frm.tlbStampaVideo)
+          Assert.Empty(app.Errori())
+          Dim l3 As CLE__MENU.LavoroStampa = frm.oMenu.LavoriStampa.Last()
+          Assert.Equal(ENUM_STAMPA.Video, CType(l3.nDestin, ENUM_STAMPA))
+          Assert.Equal("BSPABOLL.RPT", l3.strReport)
+          Assert.Contains("{MOVPAR.mm_numdoc} = 1 AND {MOVPAR.mm_serie} = ' ' AND {MOVPAR.mm_tipork} = '3'", l3.strSelezione)
+          Assert.Equal("300.00", l3.Formula("BASERIT"))
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub WordEPdfMandanoLaQueryDelDocumento()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          Clic(frm.tlbStampaWord)
+          Assert.Empty(app.Errori())
+          Dim w As CLE__CLDP = Chiamate(frm, "FRM__STW3").Single().oParam
+          Dim dt As DataTable = CLN__DB.Query(w.strPar2)
+          Assert.Equal(1, dt.Rows.Count)
+          Assert.Equal(2, CInt(dt.Rows(0)!et_numdoc))
+          Assert.Equal("ONOR", dt.Rows(0)!mm_codvpar.ToString)
+          Assert.Equal(1150D, w.dPar1)
+
+          ApriDoc(frm, "1", 2)
+          Clic(frm.tlbStampaPdf)
+          Assert.Empty(app.Errori())
+          Dim p As CLE__CLDP = Chiamate(frm, "FRMPDGENP").Single().oParam
+          dt = CLN__DB.Query(p.strPar4)
+          Assert.Equal(1, dt.Rows.Count)
+          Assert.Equal(2, CInt(dt.Rows(0)!et_numdoc))
+          Assert.Equal(1150D, CDec(CType(p.ctlPar2, DataTable).Select("name = 'BASERIT'")(0)!num))
+          Assert.Empty(frm.oMenu.LavoriStampa)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub DatiContabiliMandanoClienteDataETotale()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          Clic(frm.tlbDatiContabiliSintetici)
+          Assert.Empty(app.Errori())
+          Dim d As CLE__DCST = CType(Chiamate(frm, "FRMCGDCST").Single().oParam.ctlPar1, CLE__DCST)
+          Assert.Equal(1003, d.lConto)
+          Assert.Equal(CDate(frm.oCleBoll.dttET.Rows(0)!et_datdoc).ToShortDateString, d.strData)
+          Assert.Equal(CDec(frm.oCleBoll.dttET.Rows(0)!et_totdoc), d.dImpOdierno)
+          Assert.True(d.dImpOdierno > 1000D)
+          Assert.False(d.bOpendoc)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub F24SoloConIlModuloEUnaRitenuta()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          frm.ckEt_versrt.Checked = True
+          Clic(frm.tlbSalva)
+          Assert.Empty(app.Errori())
+          Assert.Equal("S", Valore("SELECT et_versrt FROM testparc WHERE et_tipork = '1' AND et_numdoc = 2").ToString)
+          Assert.Equal(2, frm.oCleBoll.lProgF24)
+          Assert.Empty(Chiamate(frm, "CLSF4GEST"))
+
+          frm.oMenu.SetModuliTest(0, 16384)
+          Nuova(frm, 1003)
+          frm.ckEt_versrt.Checked = True
+          Clic(frm.tlbSalva)
+          Dim c As CLE__MENU.ChiamataProgramma = Chiamate(frm, "CLSF4GEST").Single()
+          Assert.Equal("BSF4GEST", c.strDll)
+          Assert.Equal("RITENUTA;1;2026; ;3;1003;230.00;" & CDate(Valore("SELECT et_datdoc FROM testparc WHERE et_tipork = '1' AND et_numdoc = 3")).ToString("yyyyMMdd"), c.strParam)
+
+          ' A customer without withholding tax: no F24 even with the module.
+          Nuova(frm, 1002)
+          frm.ckEt_versrt.Checked = True
+          Clic(frm.tlbSalva)
+          Assert.Empty(app.Errori())
+          Assert.Equal(0, frm.oCleBoll.lProgF24)
+          Assert.Single(Chiamate(frm, "CLSF4GEST"))
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub StrumentiApronoIProgrammi()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          Clic(frm.tlbPersParc)
+          Clic(frm.tlbNumerazioni)
+          Clic(frm.tlbTabBolli)
+          Assert.Equal({"BSPAPEPA", "BS__NUME", "BSVEBOTR"}, frm.oMenu.ChiamateProgrammi.Select(Function(c) c.strDll).ToArray())
+          Assert.True(frm.oMenu.ChiamateProgrammi.All(Function(c) c.strDitta = "DEMO" AndAlso c.bModale))
+          Dim dlg As PrintDialog = Nothing
+          Dim mostra As Func(Of PrintDialog, IWin32Window, DialogResult) = CLE__MENU.MostraImpostaStampante
+          CLE__MENU.MostraImpostaStampante = Function(d, w)
+                                               dlg = d
+                                               Return DialogResult.OK
+                                             End Function
+          Try
+            Clic(frm.tlbImpostaStampante)
+          Finally
+            CLE__MENU.MostraImpostaStampante = mostra
+          End Try
+          Assert.Same(frm.oMenu.ImpostazioniStampante, dlg.PrinterSettings)
+          Clic(frm.tlbGuida)
+          Pump()
+          Assert.Empty(app.Errori())
+          frm.Close()
+        End Sub)
+  End Sub
+End Class
