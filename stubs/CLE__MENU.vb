@@ -36,8 +36,8 @@ Partial Public Class CLE__MENU
 #Region "Settings (table settings)"
   Public Overridable Function GetSettingBusDitt(ByVal strDitta As String, ByVal strProg As String, ByVal strSez As String, ByVal strSottoSez As String, _
                                                 ByVal strChiave As String, ByVal strDefault As String, ByVal strProfilo As String, ByVal strDefaultProfilo As String) As String
-    ' The company's own value first, else the one saved for every company (codditt ' ').
-    Dim dt As DataTable = CLN__DB.Query("SELECT valore FROM settings WHERE codditt IN (@p0, ' ') AND prog = @p1 AND sezione = @p2 AND sottosez = @p3 AND chiave = @p4 AND profilo = @p5 " & _
+    ' The company's own value first, else the one saved for every company (codditt ' '); sections and keys in any case.
+    Dim dt As DataTable = CLN__DB.Query("SELECT valore FROM settings WHERE codditt IN (@p0, ' ') AND prog = @p1 AND upper(sezione) = upper(@p2) AND sottosez = @p3 AND upper(chiave) = upper(@p4) AND profilo = @p5 " & _
                                         "ORDER BY codditt DESC", strDitta, strProg, strSez, strSottoSez, strChiave, strProfilo)
     If dt.Rows.Count = 0 Then Return strDefault
     Return dt.Rows(0)(0).ToString

@@ -200,10 +200,10 @@ Public Class NTSTextBoxNum
     Return CLN__STD.NTSCDec(s)
   End Function
 
-  ''' <summary>The number is shown in NTSFormat; one out of its range is refused.</summary>
+  ''' <summary>The number is shown in NTSFormat; one out of its range is refused where the user can type it.</summary>
   Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
     Dim d As Decimal = CLN__STD.NTSCDec(Text)
-    If d < dMin OrElse d > dMax Then
+    If CanFocus AndAlso (d < dMin OrElse d > dMax) Then
       Errore("Valore non valido per '" & strNomeCampo & "': deve essere compreso tra " & dMin.ToString & " e " & dMax.ToString)
       e.Cancel = True
       Return

@@ -69,4 +69,52 @@ Public Class DocumentiTest
           frm.Close()
         End Sub)
   End Sub
+
+  <Fact>
+  Public Sub RegoleDiAperturaENuovo()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Apri(app)
+          frm.Close()
+          CLN__DB.Exec("UPDATE settings SET valore = 'S' WHERE chiave = 'ProteggiDocContab'")
+          CLN__DB.Exec("INSERT INTO settings VALUES ('DEMO', 'BSPABOLL', 'Opzioni', '.', 'PwdDocContab', ' ', 'segreta'), " & _
+                       "('DEMO', 'BSPABOLL', 'OPZIONI', '.', 'DataUlap', ' ', '2026-01-31')")
+          CLN__DB.Exec("UPDATE testparc SET et_flcont = 'S', et_numregef = 12 WHERE et_tipork = '3'")
+          frm = New FRMPABOLL
+          Assert.True(frm.Init(New CLE__MENU(app), Nothing, app.Ditta))
+          frm.Show()
+          Pump()
+          ' Posted notula: a wrong password asks again, the right one (any case) unlocks it.
+          app.Input.Enqueue("sbagliata") : app.Input.Enqueue("SEGRETA")
+          frm.cbTipoDoc.SelectedValue = "3"
+          frm.edNumDoc.Text = "1"
+          frm.tlbApri.PerformClick()
+          Assert.Equal(2, app.Messaggi.Where(Function(m) m.StartsWith("INPUT:")).Count)
+          Assert.True(frm.tlbSalva.Enabled)
+          ' No password: it stays locked.
+          frm.tlbRipristina.PerformClick()
+          frm.edNumDoc.Text = "1"
+          frm.tlbApri.PerformClick()
+          Assert.Single(app.Errori())
+          Assert.False(frm.tlbSalva.Enabled)
+          ' Dated on or before dtUlap: locked with its message (the customer's notes are shown too).
+          app.OnModal = Function(f) DialogResult.OK
+          frm.tlbRipristina.PerformClick()
+          frm.cbTipoDoc.SelectedValue = "6"
+          frm.edNumDoc.Text = "1"
+          frm.tlbApri.PerformClick()
+          Assert.Contains(app.Messaggi, Function(m) m.Contains("ultimo aggiornamento"))
+          Assert.False(frm.tlbCancella.Enabled)
+          ' Type 1 allows series A alone: the type sets it, New numbers it from its own numbering.
+          CLN__DB.Exec("INSERT INTO settings VALUES ('DEMO', 'BSPABOLL', 'OpzioniDocUt', '.', 'SoloSerie', '1', 'A')")
+          frm.tlbRipristina.PerformClick()
+          frm.cbTipoDoc.SelectedValue = "1"
+          Assert.False(frm.edSerieDoc.Enabled)
+          frm.tlbNuovo.PerformClick()
+          Assert.Equal("A", frm.edSerieDoc.Text)
+          Assert.Equal("1", frm.edNumDoc.Text)
+          frm.tlbRipristina.PerformClick()
+          frm.Close()
+        End Sub)
+  End Sub
 End Class
