@@ -43,8 +43,7 @@ Partial Public Class CLEPABOLL
     If dttRate.Rows.Count = 0 Then dttRate.Rows.Add(0, 100, 3)
     ' Payment codes with a chosen first payment date (tb_decpaga 4) count from it, the others from the document date.
     dtBase = CLN__STD.NTSCDate(dr("et_datdoc"))
-    If Not IsDBNull(dr("et_datapag")) AndAlso CLN__STD.NTSCInt(CLN__DB.Scalar(Nothing, "SELECT tb_decpaga FROM tabpaga WHERE codditt = @p0 AND tb_codpaga = @p1", _
-                                                                              strDittaCorrente, CLN__STD.NTSCInt(dr("et_codpaga")))) = 4 Then
+    If Not IsDBNull(dr("et_datapag")) AndAlso DecPaga(dr) = 4 Then
       dtBase = CLN__STD.NTSCDate(dr("et_datapag")).AddDays(-CLN__STD.NTSCInt(dttRate.Rows(0)("tr_giorni")))
     End If
     dResto = dTot
@@ -92,8 +91,7 @@ Partial Public Class CLEPABOLL
       strErr = "L'avviso di parcella/notula n° |" & lNumNot.ToString & "| è già stato fatturato"
     ElseIf LegNuma(strTipo, strSerie, nAnno) = 0 Then
       strErr = "Prima di creare un nuovo documento è necessario attivare la numerazione del documento"
-    ElseIf CLN__DB.Scalar(Nothing, "SELECT 1 FROM testparc WHERE codditt = @p0 AND et_tipork = @p1 AND et_anno = @p2 AND et_serie = @p3 AND et_numdoc = @p4", _
-                          strDittaCorrente, strTipo, nAnno, strSerie, lNumdoc) IsNot Nothing Then
+    ElseIf DocEsiste(Nothing, strTipo, nAnno, strSerie, lNumdoc) Then
       strErr = "Il documento n° |" & lNumdoc.ToString & "| esiste già"
     End If
     If strErr <> "" Then
@@ -115,7 +113,6 @@ Partial Public Class CLEPABOLL
       dr("xx_annftnotula") = 0 : dr("xx_alfftnotula") = " " : dr("xx_numftnotula") = 0
       For Each drR As DataRow In dttEC.Rows
         If drR.RowState = DataRowState.Deleted Then Continue For
-        drR("ec_tipork") = strTipo : drR("ec_anno") = nAnno : drR("ec_serie") = strSerie : drR("ec_numdoc") = lNumdoc
         drR("ec_mariga") = 0
       Next
     Finally
@@ -172,9 +169,7 @@ Partial Public Class CLEPABOLL
     For Each drR As DataRow In dttEC.Rows
       If drR.RowState <> DataRowState.Deleted Then lRighe.Add(CLN__STD.NTSCInt(drR("ec_riga")))
     Next
-    CLN__DB.Exec(tr, "UPDATE movatt SET ma_flfatt = 'N', ma_tipork = ' ', ma_anno = 0, ma_serie = ' ', ma_numdoc = 0, ma_riga = 0 " & _
-                 "WHERE codditt = @p0 AND ma_tipork = @p1 AND ma_anno = @p2 AND ma_serie = @p3 AND ma_numdoc = @p4 AND NOT (ma_riga = ANY(@p5))", _
-                 strDitta, dr("et_tipork"), dr("et_anno"), dr("et_serie"), dr("et_numdoc"), lRighe.ToArray)
+    LiberaAttivitaTranne(tr, lRighe.ToArray)
     If Not dsShared.Tables.Contains("MOVATT") Then Return
     For Each drA As DataRow In dsShared.Tables("MOVATT").Rows
       If Not lRighe.Contains(CLN__STD.NTSCInt(drA("ma_riga"))) Then Continue For
@@ -186,11 +181,16 @@ Partial Public Class CLEPABOLL
 
   ''' <summary>Called when the document is deleted (in its transaction): its activities are to invoice again.</summary>
   Public Overridable Sub LiberaAttivita(ByVal tr As Npgsql.NpgsqlTransaction)
+    LiberaAttivitaTranne(tr, New Integer() {})
+    If dsShared.Tables.Contains("MOVATT") Then dsShared.Tables("MOVATT").Clear()
+  End Sub
+
+  ' The document's activities linked to rows other than aRighe are to invoice again.
+  Private Sub LiberaAttivitaTranne(ByVal tr As Npgsql.NpgsqlTransaction, ByVal aRighe() As Integer)
     Dim dr As DataRow = dttET.Rows(0)
     CLN__DB.Exec(tr, "UPDATE movatt SET ma_flfatt = 'N', ma_tipork = ' ', ma_anno = 0, ma_serie = ' ', ma_numdoc = 0, ma_riga = 0 " & _
-                 "WHERE codditt = @p0 AND ma_tipork = @p1 AND ma_anno = @p2 AND ma_serie = @p3 AND ma_numdoc = @p4", _
-                 strDittaCorrente, dr("et_tipork"), dr("et_anno"), dr("et_serie"), dr("et_numdoc"))
-    If dsShared.Tables.Contains("MOVATT") Then dsShared.Tables("MOVATT").Clear()
+                 "WHERE codditt = @p0 AND ma_tipork = @p1 AND ma_anno = @p2 AND ma_serie = @p3 AND ma_numdoc = @p4 AND NOT (ma_riga = ANY(@p5))", _
+                 strDittaCorrente, dr("et_tipork"), dr("et_anno"), dr("et_serie"), dr("et_numdoc"), aRighe)
   End Sub
 #End Region
 

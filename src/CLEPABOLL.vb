@@ -251,8 +251,7 @@ Partial Public Class CLEPABOLL
   ' A new header row of type, year, series and number with the defaults of the company and the type.
   Public Overridable Function NuovoDocumento(ByVal strDitta As String, ByVal strTipork As String, ByVal nAnno As Integer, ByVal strSerie As String, ByVal lNumdoc As Integer) As Boolean
     strDittaCorrente = strDitta
-    If CLN__DB.Scalar(Nothing, "SELECT 1 FROM testparc WHERE codditt = @p0 AND et_tipork = @p1 AND et_anno = @p2 AND et_serie = @p3 AND et_numdoc = @p4", _
-                      strDitta, strTipork, nAnno, Serie(strSerie), lNumdoc) IsNot Nothing Then
+    If DocEsiste(Nothing, strTipork, nAnno, strSerie, lNumdoc) Then
       oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il documento n° |" & lNumdoc.ToString & "| esiste già"))
       Return False
     End If
@@ -347,7 +346,7 @@ Partial Public Class CLEPABOLL
     Try
       Select Case strOperazione
         Case "N"
-          If CLN__DB.Scalar(tr, "SELECT 1 FROM testparc" & strWT, oKey) IsNot Nothing Then
+          If DocEsiste(tr, CStr(oKey(1)), CInt(oKey(2)), CStr(oKey(3)), CInt(oKey(4))) Then
             tr.Rollback()
             oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il documento n° |" & oKey(4).ToString & "| esiste già"))
             Return False
@@ -404,6 +403,12 @@ Partial Public Class CLEPABOLL
     bNew = False : bHasChangesET = False : bRigheCambiate = False
     dsShared = New DataSet("SHARED")
     Return True
+  End Function
+
+  ' True when the company already has a document of that type, year, series and number.
+  Private Function DocEsiste(ByVal tr As Npgsql.NpgsqlTransaction, ByVal strTipork As String, ByVal nAnno As Integer, ByVal strSerie As String, ByVal lNumdoc As Integer) As Boolean
+    Return CLN__DB.Scalar(tr, "SELECT 1 FROM testparc WHERE codditt = @p0 AND et_tipork = @p1 AND et_anno = @p2 AND et_serie = @p3 AND et_numdoc = @p4", _
+                          strDittaCorrente, strTipork, nAnno, Serie(strSerie), lNumdoc) IsNot Nothing
   End Function
 
   ' INSERT (strWhere Nothing) or UPDATE of the row's database columns: et_ as they are, ec_ as mm_.
@@ -468,20 +473,19 @@ Partial Public Class CLEPABOLL
     Return False
   End Function
 
-  Private Function Esiste(ByVal strTab As String, ByVal oCod As Object, ByVal oFiltro As Object) As Boolean
-    Dim a() As String = CLE__MENU.TabellaPerNome(strTab)
-    Dim strSql As String = "SELECT 1 FROM " & a(0) & " WHERE codditt = @p0 AND " & a(1) & " = @p1"
-    If oFiltro Is Nothing Then Return CLN__DB.Scalar(Nothing, strSql, strDittaCorrente, oCod) IsNot Nothing
-    Return CLN__DB.Scalar(Nothing, strSql & " AND " & a(3) & " = @p2", strDittaCorrente, oCod, oFiltro) IsNot Nothing
+  ' Looks the code up through the menu's code check (oFiltro: the code it hangs under); strDescr gets its description.
+  Private Function Esiste(ByVal strTab As String, ByVal oCod As Object, ByVal oFiltro As Object, Optional ByRef strDescr As String = "") As Boolean
+    Dim dt As DataTable = Nothing
+    Return oApp.oMenu.ValCodiceDb(CLN__STD.NTSCStr(oCod), strDittaCorrente, strTab, If(TypeOf oCod Is String, "S", "N"), strDescr, dt, _
+                                  If(oFiltro Is Nothing, "", CLN__STD.NTSCStr(oFiltro)), "", "")
   End Function
 
   ' Description of a code of the named table ("" for an empty or unknown code).
   Private Function Descr(ByVal strTab As String, ByVal oCod As Object, ByVal oFiltro As Object) As String
+    Dim strDescr As String = ""
     If IsDBNull(oCod) OrElse CLN__STD.NTSCStr(oCod).Trim = "" OrElse CLN__STD.NTSCStr(oCod).Trim = "0" Then Return ""
-    Dim a() As String = CLE__MENU.TabellaPerNome(strTab)
-    Dim strSql As String = "SELECT " & a(2) & " FROM " & a(0) & " WHERE codditt = @p0 AND " & a(1) & " = @p1"
-    If oFiltro Is Nothing Then Return CLN__STD.NTSCStr(CLN__DB.Scalar(Nothing, strSql, strDittaCorrente, oCod))
-    Return CLN__STD.NTSCStr(CLN__DB.Scalar(Nothing, strSql & " AND " & a(3) & " = @p2", strDittaCorrente, oCod, oFiltro))
+    Esiste(strTab, oCod, oFiltro, strDescr)
+    Return strDescr
   End Function
 
   Private Sub Descrivi(ByVal dr As DataRow, ByVal strCol As String)
@@ -574,8 +578,12 @@ Partial Public Class CLEPABOLL
 
   ' The first payment date is typed only for payment codes that start from a chosen date (tb_decpaga 4).
   Private Function EventoDataPag(ByVal dr As DataRow) As String
-    Dim nDec As Integer = CLN__STD.NTSCInt(CLN__DB.Scalar(Nothing, "SELECT tb_decpaga FROM tabpaga WHERE codditt = @p0 AND tb_codpaga = @p1", strDittaCorrente, CLN__STD.NTSCInt(dr!et_codpaga)))
-    Return "edDtPrimoP:" & If(nDec = 4, "S", "N")
+    Return "edDtPrimoP:" & If(DecPaga(dr) = 4, "S", "N")
+  End Function
+
+  ' How the payment code of the header dates its instalments (tb_decpaga).
+  Private Function DecPaga(ByVal dr As DataRow) As Integer
+    Return CLN__STD.NTSCInt(CLN__DB.Scalar(Nothing, "SELECT tb_decpaga FROM tabpaga WHERE codditt = @p0 AND tb_codpaga = @p1", strDittaCorrente, CLN__STD.NTSCInt(dr!et_codpaga)))
   End Function
 #End Region
 
@@ -618,8 +626,7 @@ Partial Public Class CLEPABOLL
       If (strCol = "codditt" OrElse strCol = "ec_riga") AndAlso CLN__STD.NTSCStr(e.Row!ec_codvpar).Trim = "" Then
         ' A row the window prepares (paste, intermediate row): it takes the next number and waits empty.
         If CLN__STD.NTSCInt(e.Row!ec_riga) = 0 Then
-          lCrighe += nIncremContatoreRiga
-          e.Row!ec_riga = lCrighe
+          e.Row!ec_riga = ProssimaRiga()
         End If
         If e.Row.RowState <> DataRowState.Detached Then e.Row.AcceptChanges()
       ElseIf strCol = "ec_codvpar" AndAlso Not bInIncollaRiga Then
@@ -707,13 +714,10 @@ Partial Public Class CLEPABOLL
       End If
 
       If CLN__STD.NTSCInt(dr!ec_riga) = 0 Then
-        lCrighe += nIncremContatoreRiga
-        dr!ec_riga = lCrighe
+        dr!ec_riga = ProssimaRiga()
       Else
         lCrighe = Math.Max(lCrighe, CLN__STD.NTSCInt(dr!ec_riga))
       End If
-      Dim drT As DataRow = dttET.Rows(0)
-      dr!codditt = strDittaCorrente : dr!ec_tipork = drT!et_tipork : dr!ec_anno = drT!et_anno : dr!ec_serie = drT!et_serie : dr!ec_numdoc = drT!et_numdoc
       If CLN__STD.NTSCStr(dr!ec_stasino).Trim = "" Then dr!ec_stasino = "S"
       DescrRiga(dr)
       If drv.IsNew OrElse drv.IsEdit Then drv.EndEdit()
@@ -727,15 +731,18 @@ Partial Public Class CLEPABOLL
     Return True
   End Function
 
+  ' The next row number, moved on by the counter's step.
+  Private Function ProssimaRiga() As Integer
+    lCrighe += nIncremContatoreRiga
+    Return lCrighe
+  End Function
+
   ' A committed row from fee item and values (imports): the value follows quantity and price when not given.
   Public Overridable Function NuovaRigaDa(ByVal strCodvpar As String, ByVal strDescr As String, ByVal dQuant As Decimal, ByVal dPrezzo As Decimal, ByVal dValore As Decimal) As DataRow
     Dim dr As DataRow = dttEC.NewRow
     bCarica = True
     Try
-      lCrighe += nIncremContatoreRiga
-      Dim drT As DataRow = dttET.Rows(0)
-      dr!ec_riga = lCrighe
-      dr!codditt = strDittaCorrente : dr!ec_tipork = drT!et_tipork : dr!ec_anno = drT!et_anno : dr!ec_serie = drT!et_serie : dr!ec_numdoc = drT!et_numdoc
+      dr!ec_riga = ProssimaRiga()
       dr!ec_codvpar = strCodvpar : dr!ec_descr = strDescr : dr!ec_quant = dQuant : dr!ec_prezzo = dPrezzo
       DaVoce(dr)
       dr!ec_valore = If(dValore = 0, CLN__STD.ArrDbl(dQuant * CLN__STD.NTSCDec(dr!ec_prezzo), 2), dValore)

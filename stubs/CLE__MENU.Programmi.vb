@@ -59,15 +59,14 @@ Partial Public Class CLE__MENU
                                     ByVal strTitolo As String, ByVal strDitta As String, ByRef oParam As CLE__CLDP)
     Dim c As ChiamataProgramma = RegistraChiamata("RunZoomNet", strDll, strClass, strTitolo, strDitta, strNomProg, oParam, "", True, strClass.ToUpper <> "FRM__HLDI")
     If strClass.ToUpper <> "FRM__HLDI" OrElse oParam Is Nothing Then Return
-    Dim dt As DataTable = CLN__DB.Query("SELECT codditt, MAX(descrizione) AS descrizione FROM (" & SqlDitte() & ") d GROUP BY codditt ORDER BY codditt")
-    Dim strScelta As String = ScegliDitta(dt, strDitta)
+    Dim strScelta As String = ScegliDitta(ElencoDitte(), strDitta)
     If strScelta <> "" Then oParam.Ditta = strScelta
     c.strTesto &= "Ditta scelta: " & strScelta & vbCrLf
   End Sub
 
-  ''' <summary>Rows (codditt, descrizione) of the companies: the company table, else the companies the settings name.</summary>
-  Protected Overridable Function SqlDitte() As String
-    Return "SELECT codditt, CAST(codditt AS varchar) AS descrizione FROM settings WHERE codditt <> ' '"
+  ''' <summary>The companies (codditt, descrizione): those the settings name.</summary>
+  Public Shared Function ElencoDitte() As DataTable
+    Return CLN__DB.Query("SELECT DISTINCT codditt, codditt AS descrizione FROM settings WHERE codditt <> ' ' ORDER BY codditt")
   End Function
 
   Private Function RegistraChiamata(ByVal strTipo As String, ByVal strDll As String, ByVal strClass As String, ByVal strTitolo As String, ByVal strDitta As String, _

@@ -42,7 +42,7 @@ Public Class NTSZOOM
         dt = CLN__DB.Query("SELECT ab_abi, ab_cab, ab_banc1, ab_banc2 FROM anagbanc WHERE codditt = @p0 AND ab_conto = @p1 ORDER BY ab_abi, ab_cab", _
                            strDitta, CLN__STD.NTSCInt(strIn))
       Case "ZOOMDITTE"
-        dt = CLN__DB.Query("SELECT codditt, MAX(descrizione) AS descrizione FROM (SELECT codditt, CAST(codditt AS varchar) AS descrizione FROM settings WHERE codditt <> ' ') d GROUP BY codditt ORDER BY codditt")
+        dt = CLE__MENU.ElencoDitte()
         strCod = "codditt"
       Case "ZOOMMOVATT"
         dt = ListaAttivita(strDitta, oPar)
