@@ -750,19 +750,18 @@ Public Class NTSGrid
     If Not clr.IsEmpty Then e.CellStyle.BackColor = clr
   End Sub
 
-  ''' <summary>Enter (when EnterMoveNextColumn) and Tab move to the next editable cell, committing the row at its end.</summary>
-  Private Function Invio(ByVal bTab As Boolean) As Boolean
-    If oView Is Nothing OrElse CurrentCell Is Nothing OrElse Not (bTab OrElse oView.OptionsNavigation.EnterMoveNextColumn) Then Return False
+  Private Function Invio() As Boolean
+    If oView Is Nothing OrElse CurrentCell Is Nothing OrElse Not oView.OptionsNavigation.EnterMoveNextColumn Then Return False
     oView.Invio(CurrentCell.RowIndex, CurrentCell.ColumnIndex)
     Return True
   End Function
 
   Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
-    Return (keyData = Keys.Enter AndAlso Invio(False)) OrElse (keyData = Keys.Tab AndAlso Invio(True)) OrElse MyBase.ProcessDialogKey(keyData)
+    Return (keyData = Keys.Enter AndAlso Invio()) OrElse MyBase.ProcessDialogKey(keyData)
   End Function
 
   Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
-    Return (e.KeyData = Keys.Enter AndAlso Invio(False)) OrElse (e.KeyData = Keys.Tab AndAlso Invio(True)) OrElse MyBase.ProcessDataGridViewKey(e)
+    Return (e.KeyData = Keys.Enter AndAlso Invio()) OrElse MyBase.ProcessDataGridViewKey(e)
   End Function
 
   Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
