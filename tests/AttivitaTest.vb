@@ -12,9 +12,7 @@ Public Class AttivitaTest
                       End Function
     app.OnModal = Function(f) DialogResult.OK
     Dim frm As FRMPABOLL = Apri(app)
-    frm.cbTipoDoc.SelectedValue = "1"
-    frm.tlbNuovo.PerformClick()
-    Scrivi(frm, frm.edEt_conto, strConto)
+    NuovaFattura(frm, strConto)
     Return frm
   End Function
 
@@ -78,9 +76,7 @@ Public Class AttivitaTest
             Assert.Equal("S12/1", Attivita(3))
             Assert.Equal("S12/2", Attivita(1))
             ' Reopened: the activities linked to the focused row; its row deleted frees one, the document the other.
-            frm.edNumDoc.Text = "2"
-            frm.tlbApri.PerformClick()
-            Pump()
+            ApriDoc(frm, "1", 2)
             frm.tsBoll.SelectedTabPageIndex = 1
             frm.grRighe.Focus()
             frm.grvRighe.FocusedRowHandle = 0
@@ -91,8 +87,7 @@ Public Class AttivitaTest
             frm.tlbSalva.PerformClick()
             Assert.Equal("N0/0", Attivita(1))
             Assert.Equal("S12/1", Attivita(3))
-            frm.edNumDoc.Text = "2"
-            frm.tlbApri.PerformClick()
+            ApriDoc(frm, "1", 2)
             frm.tlbCancella.PerformClick()
             Assert.Empty(app.Errori())
             Assert.Equal("N0/0", Attivita(3))

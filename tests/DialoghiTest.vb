@@ -28,13 +28,6 @@ Public Class DialoghiTest
     f.cmdOk.PerformClick()
   End Sub
 
-  Private Shared Sub ApriDoc(ByVal frm As FRMPABOLL, ByVal strTipo As String, ByVal lNum As Integer)
-    frm.cbTipoDoc.SelectedValue = strTipo
-    frm.edNumDoc.Text = lNum.ToString
-    frm.tlbApri.PerformClick()
-    Pump()
-  End Sub
-
   <Fact>
   Public Sub ZoomSulNumeroApreIlDocumentoScelto()
     Run(Sub()

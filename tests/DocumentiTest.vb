@@ -1,10 +1,8 @@
 ' Document life cycle through FRMPABOLL as the host opens it: new, save, open, delete.
 Public Class DocumentiTest
-  Private Function NuovaFattura(ByVal app As TestApp) As FRMPABOLL
+  Private Function Fattura(ByVal app As TestApp) As FRMPABOLL
     Dim frm As FRMPABOLL = Apri(app)
-    frm.cbTipoDoc.SelectedValue = "1"
-    frm.tlbNuovo.PerformClick()
-    Scrivi(frm, frm.edEt_conto, "1002")
+    NuovaFattura(frm, "1002")
     Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
     Return frm
   End Function
@@ -13,7 +11,7 @@ Public Class DocumentiTest
   Public Sub NuovoESalvaPrendeIlNumeroSuccessivo()
     Run(Sub()
           Dim app As New TestApp
-          Dim frm As FRMPABOLL = NuovaFattura(app)
+          Dim frm As FRMPABOLL = Fattura(app)
           Assert.Equal("2", frm.edNumDoc.Text)
           frm.tlbSalva.PerformClick()
           Assert.Empty(app.Errori())
@@ -27,13 +25,11 @@ Public Class DocumentiTest
   Public Sub ApriRitrovaIlDocumentoConLeRighe()
     Run(Sub()
           Dim app As New TestApp
-          Dim frm As FRMPABOLL = NuovaFattura(app)
+          Dim frm As FRMPABOLL = Fattura(app)
           frm.tlbSalva.PerformClick()
           frm.tlbNuovo.PerformClick()
           frm.tlbRipristina.PerformClick()
-          frm.edNumDoc.Text = "2"
-          frm.tlbApri.PerformClick()
-          Pump()
+          ApriDoc(frm, "1", 2)
           Assert.Equal("1002", frm.edEt_conto.Text)
           Assert.Equal(1, frm.oCleBoll.dttEC.Rows.Count)
           Assert.Equal("ONOR", frm.oCleBoll.dttEC.Rows(0)!ec_codvpar.ToString)
@@ -45,7 +41,7 @@ Public Class DocumentiTest
   Public Sub CancellaTogieIlDocumento()
     Run(Sub()
           Dim app As New TestApp
-          Dim frm As FRMPABOLL = NuovaFattura(app)
+          Dim frm As FRMPABOLL = Fattura(app)
           frm.tlbSalva.PerformClick()
           frm.tlbCancella.PerformClick()
           Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:Cancellare"))
@@ -60,9 +56,7 @@ Public Class DocumentiTest
     Run(Sub()
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Apri(app)
-          frm.cbTipoDoc.SelectedValue = "1"
-          frm.edNumDoc.Text = "77"
-          frm.tlbApri.PerformClick()
+          ApriDoc(frm, "1", 77)
           Assert.Single(app.Messaggi)
           Assert.Equal(0, frm.oCleBoll.dttET.Rows.Count)
           Assert.False(frm.tlbSalva.Enabled)
@@ -80,29 +74,21 @@ Public Class DocumentiTest
           CLN__DB.Exec("INSERT INTO settings VALUES ('DEMO', 'BSPABOLL', 'Opzioni', '.', 'PwdDocContab', ' ', 'segreta'), " & _
                        "('DEMO', 'BSPABOLL', 'OPZIONI', '.', 'DataUlap', ' ', '2026-01-31')")
           CLN__DB.Exec("UPDATE testparc SET et_flcont = 'S', et_numregef = 12 WHERE et_tipork = '3'")
-          frm = New FRMPABOLL
-          Assert.True(frm.Init(New CLE__MENU(app), Nothing, app.Ditta))
-          frm.Show()
-          Pump()
+          frm = Riapri(app)
           ' Posted notula: a wrong password asks again, the right one (any case) unlocks it.
           app.Input.Enqueue("sbagliata") : app.Input.Enqueue("SEGRETA")
-          frm.cbTipoDoc.SelectedValue = "3"
-          frm.edNumDoc.Text = "1"
-          frm.tlbApri.PerformClick()
+          ApriDoc(frm, "3", 1)
           Assert.Equal(2, app.Messaggi.Where(Function(m) m.StartsWith("INPUT:")).Count)
           Assert.True(frm.tlbSalva.Enabled)
           ' No password: it stays locked.
           frm.tlbRipristina.PerformClick()
-          frm.edNumDoc.Text = "1"
-          frm.tlbApri.PerformClick()
+          ApriDoc(frm, "3", 1)
           Assert.Single(app.Errori())
           Assert.False(frm.tlbSalva.Enabled)
           ' Dated on or before dtUlap: locked with its message (the customer's notes are shown too).
           app.OnModal = Function(f) DialogResult.OK
           frm.tlbRipristina.PerformClick()
-          frm.cbTipoDoc.SelectedValue = "6"
-          frm.edNumDoc.Text = "1"
-          frm.tlbApri.PerformClick()
+          ApriDoc(frm, "6", 1)
           Assert.Contains(app.Messaggi, Function(m) m.Contains("ultimo aggiornamento"))
           Assert.False(frm.tlbCancella.Enabled)
           ' Type 1 allows series A alone: the type sets it, New numbers it from its own numbering.

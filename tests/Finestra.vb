@@ -95,6 +95,11 @@ Public Module Ui
   ''' <summary>Opens FRMPABOLL as the host example does, on a fresh database.</summary>
   Public Function Apri(ByVal app As TestApp, Optional ByVal strParam As String = Nothing) As FRMPABOLL
     ResetDb()
+    Return Riapri(app, strParam)
+  End Function
+
+  ''' <summary>Opens FRMPABOLL as the host example does, on the database as it is.</summary>
+  Public Function Riapri(ByVal app As TestApp, Optional ByVal strParam As String = Nothing) As FRMPABOLL
     Dim oMenu As New CLE__MENU(app)
     Dim oParam As CLE__CLDP = Nothing
     If strParam IsNot Nothing Then oParam = New CLE__CLDP With {.strParam = strParam}
@@ -112,6 +117,21 @@ Public Module Azioni
     ctl.Focus()
     ctl.Text = strTesto
     frm.ValidaLastControl()
+    Pump()
+  End Sub
+
+  ''' <summary>A new invoice (type 1) of the customer, typed in the customer field.</summary>
+  Public Sub NuovaFattura(ByVal frm As FRMPABOLL, ByVal strConto As String)
+    frm.cbTipoDoc.SelectedValue = "1"
+    frm.tlbNuovo.PerformClick()
+    Scrivi(frm, frm.edEt_conto, strConto)
+  End Sub
+
+  ''' <summary>Opens a saved document of the year and series shown, by type and number.</summary>
+  Public Sub ApriDoc(ByVal frm As FRMPABOLL, ByVal strTipo As String, ByVal lNum As Integer)
+    frm.cbTipoDoc.SelectedValue = strTipo
+    frm.edNumDoc.Text = lNum.ToString
+    frm.tlbApri.PerformClick()
     Pump()
   End Sub
 

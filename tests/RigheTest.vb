@@ -2,12 +2,10 @@
 ' row delete and restore, CalcolaTotali reaching the total fields of the form.
 Public Class RigheTest
   ''' <summary>A new invoice of Verdi (withholding 20%; the destination question answered No).</summary>
-  Private Function NuovaFattura(ByVal app As TestApp) As FRMPABOLL
+  Private Function Fattura(ByVal app As TestApp) As FRMPABOLL
     Dim frm As FRMPABOLL = Apri(app)
-    frm.cbTipoDoc.SelectedValue = "1"
-    frm.tlbNuovo.PerformClick()
     app.Risposte.Enqueue(DialogResult.No)
-    Scrivi(frm, frm.edEt_conto, "1003")
+    NuovaFattura(frm, "1003")
     Return frm
   End Function
 
@@ -19,7 +17,7 @@ Public Class RigheTest
   Public Sub RigaAValoreEAQuantitaPrezzoConSconti()
     Run(Sub()
           Dim app As New TestApp
-          Dim frm As FRMPABOLL = NuovaFattura(app)
+          Dim frm As FRMPABOLL = Fattura(app)
           Assert.True(Riga(frm, "ec_codvpar", "onor", "ec_valore", 1000D))
           Assert.True(Riga(frm, "ec_codvpar", "CONS", "ec_quant", 3D, "ec_scont1", 10D, "ec_scont2", 5D))
           Assert.Empty(app.Errori())
@@ -55,7 +53,7 @@ Public Class RigheTest
   Public Sub TotaliArrivanoAiCampiESeguonoIlFlagSpeseGenerali()
     Run(Sub()
           Dim app As New TestApp
-          Dim frm As FRMPABOLL = NuovaFattura(app)
+          Dim frm As FRMPABOLL = Fattura(app)
           Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
           Assert.True(Riga(frm, "ec_codvpar", "ANTIC", "ec_valore", 100D))
           frm.tsBoll.SelectedTabPageIndex = 2
@@ -103,7 +101,7 @@ Public Class RigheTest
   Public Sub RigaSenzaColonnaObbligatoriaRifiutata()
     Run(Sub()
           Dim app As New TestApp
-          Dim frm As FRMPABOLL = NuovaFattura(app)
+          Dim frm As FRMPABOLL = Fattura(app)
           ' P row without quantity: refused, the row stays in the grid for the user to complete.
           Assert.False(Riga(frm, "ec_codvpar", "CONS"))
           Assert.Contains(app.Errori(), Function(m) m.Contains("Quantità"))
@@ -158,7 +156,7 @@ Public Class RigheTest
   Public Sub CancellaERipristinaRiga()
     Run(Sub()
           Dim app As New TestApp
-          Dim frm As FRMPABOLL = NuovaFattura(app)
+          Dim frm As FRMPABOLL = Fattura(app)
           Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
           Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 500D))
           ' Restore of an edited row: the committed value comes back.
@@ -186,8 +184,7 @@ Public Class RigheTest
           Assert.Equal("2,3", CStr(Valore("SELECT string_agg(mm_riga::text, ',' ORDER BY mm_riga) FROM movpar WHERE mm_tipork = '1' AND mm_numdoc = 2")))
           ' A posted document keeps its rows.
           CLN__DB.Exec("UPDATE testparc SET et_flcont = 'S' WHERE et_tipork = '1' AND et_numdoc = 2")
-          frm.edNumDoc.Text = "2"
-          frm.tlbApri.PerformClick()
+          ApriDoc(frm, "1", 2)
           frm.tsBoll.SelectedTabPageIndex = 1
           Pump()
           frm.grRighe.Focus()

@@ -3,21 +3,10 @@
 Public Class StrumentiTest
   ''' <summary>A new invoice of customer 1002 with one fee row per description.</summary>
   Private Function Nuova(ByVal frm As FRMPABOLL, ByVal ParamArray descr() As String) As FRMPABOLL
-    frm.cbTipoDoc.SelectedValue = "1"
-    frm.tlbNuovo.PerformClick()
-    Scrivi(frm, frm.edEt_conto, "1002")
+    NuovaFattura(frm, "1002")
     For i As Integer = 0 To descr.Length - 1
       Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_descr", descr(i), "ec_valore", 100D * (i + 1)))
     Next
-    Return frm
-  End Function
-
-  ''' <summary>Opens the window again as the host does, on the database as it is.</summary>
-  Private Function Riapri(ByVal app As TestApp) As FRMPABOLL
-    Dim frm As New FRMPABOLL
-    Assert.True(frm.Init(New CLE__MENU(app), Nothing, app.Ditta))
-    frm.Show()
-    Pump()
     Return frm
   End Function
 
