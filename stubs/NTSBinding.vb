@@ -45,7 +45,7 @@ Public NotInheritable Class NTSBinding
     While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
       c = CType(c, ContainerControl).ActiveControl
     End While
-    If c Is Nothing OrElse Not c.CausesValidation OrElse Not c.CanFocus Then Return True
+    If c Is Nothing OrElse Not c.CausesValidation Then Return True
     Dim e As New System.ComponentModel.CancelEventArgs
     Dim bf As System.Reflection.BindingFlags = System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic
     c.GetType.GetMethod("OnValidating", bf).Invoke(c, New Object() {e})
