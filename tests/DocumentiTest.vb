@@ -103,4 +103,41 @@ Public Class DocumentiTest
           frm.Close()
         End Sub)
   End Sub
+
+  <Fact>
+  Public Sub RipristinaLasciaIlDocumentoSalvato()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Apri(app)
+          ApriDoc(frm, "3", 1)
+          Scrivi(frm, frm.edEt_codpaga, "2")
+          Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 50D))
+          frm.tlbRipristina.PerformClick()
+          Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:Ripristinare"))
+          Assert.False(frm.tsBoll.Visible)
+          Assert.Equal(0, frm.oCleBoll.dttEC.Rows.Count)
+          ApriDoc(frm, "3", 1)
+          Assert.Equal("1", frm.edEt_codpaga.Text)
+          Assert.Equal(1, frm.oCleBoll.dttEC.Rows.Count)
+          Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM movpar WHERE mm_tipork = '3' AND mm_numdoc = 1")))
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub ApreUnDocumentoSenzaCompensi()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Apri(app)
+          CLN__DB.Exec("INSERT INTO testparc (codditt, et_tipork, et_anno, et_serie, et_numdoc, et_datdoc, et_conto, et_codpaga, et_annoc) " & _
+                       "VALUES ('DEMO', '1', 2026, ' ', 9, '2026-03-01', 1002, 1, 2026)")
+          CLN__DB.Exec("INSERT INTO movpar (codditt, mm_tipork, mm_anno, mm_serie, mm_numdoc, mm_riga, mm_codvpar, mm_descr, mm_valore, mm_codiva, mm_controp) " & _
+                       "VALUES ('DEMO', '1', 2026, ' ', 9, 1, 'ANTIC', 'Bolli', 16, 15, 4002)")
+          ApriDoc(frm, "1", 9)
+          Assert.Empty(app.Errori())
+          Assert.Equal("1002", frm.edEt_conto.Text)
+          Assert.Equal(0D, CDec(frm.edPercEnasarco.Text))
+          frm.Close()
+        End Sub)
+  End Sub
 End Class
