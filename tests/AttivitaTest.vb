@@ -1,9 +1,14 @@
 ' Activities (ZOOMMOVATT) and previous advances (ZOOMTESTMAG) brought into a document through
 ' FRMPABOLL as the host opens it; the zoom lists are answered through NTSZOOM.Chooser.
 Public Class AttivitaTest
+  Implements IDisposable
   ''' <summary>The lists each zoom showed, in order; Scegli answers them (Nothing = cancel).</summary>
   Private ReadOnly Liste As New List(Of KeyValuePair(Of String, DataTable))
   Private Scegli As Func(Of String, DataTable, DataRow()) = Function(z, dt) Nothing
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    NTSZOOM.Chooser = Nothing
+  End Sub
 
   Private Function Fattura(ByVal app As TestApp, ByVal strConto As String) As FRMPABOLL
     NTSZOOM.Chooser = Function(z, dt, p)
@@ -32,29 +37,25 @@ Public Class AttivitaTest
   Public Sub DueAttivitaImportateInRigheEFatturateAlSalvataggio()
     Run(Sub()
           Dim app As New TestApp
-          Try
-            Scegli = Function(z, dt) If(z = "ZOOMMOVATT", dt.Select("ma_progr IN (1, 2)"), Nothing)
-            Dim frm As FRMPABOLL = Fattura(app, "1001")
-            frm.tlbAttivitaDaFatt.PerformClick()
-            Assert.Equal("1,2,3", Chiavi(Lista("ZOOMMOVATT"), "ma_progr"))
-            Dim righe = frm.oCleBoll.dttEC.Rows.Cast(Of DataRow).ToList
-            Assert.Equal("CONS,PRAT", String.Join(",", righe.Select(Function(r) r!ec_codvpar.ToString.Trim)))
-            Assert.Equal({240D, 100D}, righe.Select(Function(r) CDec(r!ec_valore)))
-            Assert.All(righe, Sub(r) Assert.Equal(1, CInt(r!ec_mariga)))
-            ' Pending until the save, and not offered twice meanwhile.
-            Assert.Equal("N0/0", Attivita(1))
-            frm.tlbAttivitaDaFatt.PerformClick()
-            Assert.Equal("3", Chiavi(Lista("ZOOMMOVATT"), "ma_progr"))
-            frm.tlbSalva.PerformClick()
-            Assert.Empty(app.Errori())
-            Assert.Equal("S12/1", Attivita(1))
-            Assert.Equal("S12/2", Attivita(2))
-            Assert.Equal("N0/0", Attivita(3))
-            Assert.Single(Liste, Function(kv) kv.Key = "ZOOMTESTMAG")
-            frm.Close()
-          Finally
-            NTSZOOM.Chooser = Nothing
-          End Try
+          Scegli = Function(z, dt) If(z = "ZOOMMOVATT", dt.Select("ma_progr IN (1, 2)"), Nothing)
+          Dim frm As FRMPABOLL = Fattura(app, "1001")
+          frm.tlbAttivitaDaFatt.PerformClick()
+          Assert.Equal("1,2,3", Chiavi(Lista("ZOOMMOVATT"), "ma_progr"))
+          Dim righe = frm.oCleBoll.dttEC.Rows.Cast(Of DataRow).ToList
+          Assert.Equal("CONS,PRAT", String.Join(",", righe.Select(Function(r) r!ec_codvpar.ToString.Trim)))
+          Assert.Equal({240D, 100D}, righe.Select(Function(r) CDec(r!ec_valore)))
+          Assert.All(righe, Sub(r) Assert.Equal(1, CInt(r!ec_mariga)))
+          ' Pending until the save, and not offered twice meanwhile.
+          Assert.Equal("N0/0", Attivita(1))
+          frm.tlbAttivitaDaFatt.PerformClick()
+          Assert.Equal("3", Chiavi(Lista("ZOOMMOVATT"), "ma_progr"))
+          frm.tlbSalva.PerformClick()
+          Assert.Empty(app.Errori())
+          Assert.Equal("S12/1", Attivita(1))
+          Assert.Equal("S12/2", Attivita(2))
+          Assert.Equal("N0/0", Attivita(3))
+          Assert.Single(Liste, Function(kv) kv.Key = "ZOOMTESTMAG")
+          frm.Close()
         End Sub)
   End Sub
 
@@ -62,39 +63,35 @@ Public Class AttivitaTest
   Public Sub AttivitaCollegateAllaRigaCorrenteELiberate()
     Run(Sub()
           Dim app As New TestApp
-          Try
-            Dim nScelta As Integer = 3
-            Scegli = Function(z, dt) If(z = "ZOOMMOVATT", dt.Select("ma_progr = " & nScelta), Nothing)
-            Dim frm As FRMPABOLL = Fattura(app, "1001")
-            ' On the focused row the activity is linked to it; on the new-item row it gets a row of its own.
-            Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
-            frm.tlbAttivitaDaFatt.PerformClick()
-            nScelta = 1
-            frm.tlbAttivitaDaFatt.PerformClick()
-            Assert.Equal("ONOR1,CONS1", String.Join(",", frm.oCleBoll.dttEC.Rows.Cast(Of DataRow).Select(Function(r) r!ec_codvpar.ToString.Trim & r!ec_mariga.ToString)))
-            frm.tlbSalva.PerformClick()
-            Assert.Equal("S12/1", Attivita(3))
-            Assert.Equal("S12/2", Attivita(1))
-            ' Reopened: the activities linked to the focused row; its row deleted frees one, the document the other.
-            ApriDoc(frm, "1", 2)
-            frm.tsBoll.SelectedTabPageIndex = 1
-            frm.grRighe.Focus()
-            frm.grvRighe.FocusedRowHandle = 0
-            frm.tlbAttivitaCollegate.PerformClick()
-            Assert.Equal("3", Chiavi(Lista("ZOOMMOVATT"), "ma_progr"))
-            frm.grvRighe.FocusedRowHandle = 1
-            frm.tlbRecordCancella.PerformClick()
-            frm.tlbSalva.PerformClick()
-            Assert.Equal("N0/0", Attivita(1))
-            Assert.Equal("S12/1", Attivita(3))
-            ApriDoc(frm, "1", 2)
-            frm.tlbCancella.PerformClick()
-            Assert.Empty(app.Errori())
-            Assert.Equal("N0/0", Attivita(3))
-            frm.Close()
-          Finally
-            NTSZOOM.Chooser = Nothing
-          End Try
+          Dim nScelta As Integer = 3
+          Scegli = Function(z, dt) If(z = "ZOOMMOVATT", dt.Select("ma_progr = " & nScelta), Nothing)
+          Dim frm As FRMPABOLL = Fattura(app, "1001")
+          ' On the focused row the activity is linked to it; on the new-item row it gets a row of its own.
+          Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
+          frm.tlbAttivitaDaFatt.PerformClick()
+          nScelta = 1
+          frm.tlbAttivitaDaFatt.PerformClick()
+          Assert.Equal("ONOR1,CONS1", String.Join(",", frm.oCleBoll.dttEC.Rows.Cast(Of DataRow).Select(Function(r) r!ec_codvpar.ToString.Trim & r!ec_mariga.ToString)))
+          frm.tlbSalva.PerformClick()
+          Assert.Equal("S12/1", Attivita(3))
+          Assert.Equal("S12/2", Attivita(1))
+          ' Reopened: the activities linked to the focused row; its row deleted frees one, the document the other.
+          ApriDoc(frm, "1", 2)
+          frm.tsBoll.SelectedTabPageIndex = 1
+          frm.grRighe.Focus()
+          frm.grvRighe.FocusedRowHandle = 0
+          frm.tlbAttivitaCollegate.PerformClick()
+          Assert.Equal("3", Chiavi(Lista("ZOOMMOVATT"), "ma_progr"))
+          frm.grvRighe.FocusedRowHandle = 1
+          frm.tlbRecordCancella.PerformClick()
+          frm.tlbSalva.PerformClick()
+          Assert.Equal("N0/0", Attivita(1))
+          Assert.Equal("S12/1", Attivita(3))
+          ApriDoc(frm, "1", 2)
+          frm.tlbCancella.PerformClick()
+          Assert.Empty(app.Errori())
+          Assert.Equal("N0/0", Attivita(3))
+          frm.Close()
         End Sub)
   End Sub
 
@@ -102,16 +99,12 @@ Public Class AttivitaTest
   Public Sub ClienteGenericoPrivatoRifiutato()
     Run(Sub()
           Dim app As New TestApp
-          Try
-            Dim frm As FRMPABOLL = Fattura(app, "999")
-            frm.tlbAttivitaDaFatt.PerformClick()
-            Assert.Equal({"ERR:Impossibile acquisire attività per un cliente generico privato."}, app.Errori())
-            Assert.DoesNotContain(Liste, Function(kv) kv.Key = "ZOOMMOVATT")
-            Assert.Equal(0, frm.oCleBoll.dttEC.Rows.Count)
-            frm.Close()
-          Finally
-            NTSZOOM.Chooser = Nothing
-          End Try
+          Dim frm As FRMPABOLL = Fattura(app, "999")
+          frm.tlbAttivitaDaFatt.PerformClick()
+          Assert.Equal({"ERR:Impossibile acquisire attività per un cliente generico privato."}, app.Errori())
+          Assert.DoesNotContain(Liste, Function(kv) kv.Key = "ZOOMMOVATT")
+          Assert.Equal(0, frm.oCleBoll.dttEC.Rows.Count)
+          frm.Close()
         End Sub)
   End Sub
 
@@ -119,40 +112,36 @@ Public Class AttivitaTest
   Public Sub AccontoStornatoAbbassaIlDaPagareENonERiproposto()
     Run(Sub()
           Dim app As New TestApp
-          Try
-            Scegli = Function(z, dt) If(z = "ZOOMTESTMAG", dt.Select(), Nothing)
-            Dim frm As FRMPABOLL = Fattura(app, "1001")
-            ' Going to the rows raises AddAcconti: the customer's advance invoice 6/1 is offered once.
-            Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
-            Dim drL As DataRow = Liste.Single(Function(kv) kv.Key = "ZOOMTESTMAG").Value.Rows.Cast(Of DataRow).Single
-            Assert.Equal("6/1", drL!et_tipork.ToString & "/" & drL!et_numdoc.ToString)
-            Dim drAcc As DataRow = frm.oCleBoll.dttEC.Select("ec_acnum <> 0").Single
-            Assert.Equal("ACC", drAcc!ec_codvpar.ToString.Trim)
-            Assert.Equal(-500D, CDec(drAcc!ec_valore))
-            Assert.Equal("6", drAcc!ec_actipo.ToString)
-            frm.tsBoll.SelectedTabPageIndex = 0
-            Pump()
-            Assert.Equal(500D, CDec(frm.edEt_totaccscal.NTSTextDB))
-            ' 1000 + 15% general expenses + 4% fund, - 500 advance, + 22% VAT, - 20% withholding on 1150.
-            Assert.Equal(619.12D, CDec(frm.edEt_totDaPagare.NTSTextDB))
-            frm.tlbPrecAcconti.PerformClick()
-            Assert.Equal(0, Lista("ZOOMTESTMAG").Rows.Count)
-            frm.tlbSalva.PerformClick()
-            Assert.Empty(app.Errori())
-            ' A new invoice of the same customer: taken back already, not offered again.
-            frm.tlbNuovo.PerformClick()
-            Scrivi(frm, frm.edEt_conto, "1001")
-            Dim n As Integer = Liste.Count
-            frm.tsBoll.SelectedTabPageIndex = 1
-            Pump()
-            Assert.Equal(n, Liste.Count)
-            frm.tlbPrecAcconti.PerformClick()
-            Assert.Equal(0, Lista("ZOOMTESTMAG").Rows.Count)
-            frm.tlbRipristina.PerformClick()
-            frm.Close()
-          Finally
-            NTSZOOM.Chooser = Nothing
-          End Try
+          Scegli = Function(z, dt) If(z = "ZOOMTESTMAG", dt.Select(), Nothing)
+          Dim frm As FRMPABOLL = Fattura(app, "1001")
+          ' Going to the rows raises AddAcconti: the customer's advance invoice 6/1 is offered once.
+          Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
+          Dim drL As DataRow = Liste.Single(Function(kv) kv.Key = "ZOOMTESTMAG").Value.Rows.Cast(Of DataRow).Single
+          Assert.Equal("6/1", drL!et_tipork.ToString & "/" & drL!et_numdoc.ToString)
+          Dim drAcc As DataRow = frm.oCleBoll.dttEC.Select("ec_acnum <> 0").Single
+          Assert.Equal("ACC", drAcc!ec_codvpar.ToString.Trim)
+          Assert.Equal(-500D, CDec(drAcc!ec_valore))
+          Assert.Equal("6", drAcc!ec_actipo.ToString)
+          frm.tsBoll.SelectedTabPageIndex = 0
+          Pump()
+          Assert.Equal(500D, CDec(frm.edEt_totaccscal.NTSTextDB))
+          ' 1000 + 15% general expenses + 4% fund, - 500 advance, + 22% VAT, - 20% withholding on 1150.
+          Assert.Equal(619.12D, CDec(frm.edEt_totDaPagare.NTSTextDB))
+          frm.tlbPrecAcconti.PerformClick()
+          Assert.Equal(0, Lista("ZOOMTESTMAG").Rows.Count)
+          frm.tlbSalva.PerformClick()
+          Assert.Empty(app.Errori())
+          ' A new invoice of the same customer: taken back already, not offered again.
+          frm.tlbNuovo.PerformClick()
+          Scrivi(frm, frm.edEt_conto, "1001")
+          Dim n As Integer = Liste.Count
+          frm.tsBoll.SelectedTabPageIndex = 1
+          Pump()
+          Assert.Equal(n, Liste.Count)
+          frm.tlbPrecAcconti.PerformClick()
+          Assert.Equal(0, Lista("ZOOMTESTMAG").Rows.Count)
+          frm.tlbRipristina.PerformClick()
+          frm.Close()
         End Sub)
   End Sub
 
@@ -160,24 +149,20 @@ Public Class AttivitaTest
   Public Sub VoceStornoAccontiMancanteOInesistenteRifiutata()
     Run(Sub()
           Dim app As New TestApp
-          Try
-            Dim frm As FRMPABOLL = Fattura(app, "1002")
-            CLN__DB.Exec("UPDATE tabpepa SET tb_codvparsa = ' '")
-            frm.tlbRicaricaGreg.PerformClick()
-            frm.tlbPrecAcconti.PerformClick()
-            CLN__DB.Exec("UPDATE tabpepa SET tb_codvparsa = 'NOVOCE'")
-            frm.tlbRicaricaGreg.PerformClick()
-            frm.tlbPrecAcconti.PerformClick()
-            Dim err As List(Of String) = app.Errori()
-            Assert.Equal(2, err.Count)
-            Assert.StartsWith("ERR:Non è stato indicato il codice voce parcellazione 'storno acconti'", err(0))
-            Assert.EndsWith("Apertura acconti non possibile.", err(0))
-            Assert.Contains("corrente non è valido.", err(1))
-            Assert.Empty(Liste)
-            frm.Close()
-          Finally
-            NTSZOOM.Chooser = Nothing
-          End Try
+          Dim frm As FRMPABOLL = Fattura(app, "1002")
+          CLN__DB.Exec("UPDATE tabpepa SET tb_codvparsa = ' '")
+          frm.tlbRicaricaGreg.PerformClick()
+          frm.tlbPrecAcconti.PerformClick()
+          CLN__DB.Exec("UPDATE tabpepa SET tb_codvparsa = 'NOVOCE'")
+          frm.tlbRicaricaGreg.PerformClick()
+          frm.tlbPrecAcconti.PerformClick()
+          Dim err As List(Of String) = app.Errori()
+          Assert.Equal(2, err.Count)
+          Assert.StartsWith("ERR:Non è stato indicato il codice voce parcellazione 'storno acconti'", err(0))
+          Assert.EndsWith("Apertura acconti non possibile.", err(0))
+          Assert.Contains("corrente non è valido.", err(1))
+          Assert.Empty(Liste)
+          frm.Close()
         End Sub)
   End Sub
 End Class
