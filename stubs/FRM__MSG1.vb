@@ -9,7 +9,6 @@ Public Class FRM__MSG1
   Public WithEvents cmdZoom As NTSButton
   Public WithEvents cmdAnnulla As NTSButton
   Public oCallParams As CLE__CLDP
-  Public oCleEntity As Object
   Public lConto As Integer
   Public bOk As Boolean
 
@@ -21,10 +20,6 @@ Public Class FRM__MSG1
     InitializeComponent()
     Return True
   End Function
-
-  Public Sub InitEntity(ByVal oEntity As Object)
-    oCleEntity = oEntity
-  End Sub
 
   Private Sub InitializeComponent()
     edMess = New NTSMemoBox
