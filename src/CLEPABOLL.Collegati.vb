@@ -20,9 +20,10 @@ Partial Public Class CLEPABOLL
 
 #Region "Instalments (FRMPADTSC)"
   ''' <summary>
-  ''' Prepares et_tippaga_n, et_datsca_n, et_impsca_n for FRMPADTSC: when the document has none they
-  ''' are computed from the payment code's instalments (tabrpag; none: one cash instalment) on the
-  ''' amount to pay, from the document date (from the chosen first payment date for tb_decpaga 4).
+  ''' Prepares et_tippaga_n, et_datsca_n, et_impsca_n for FRMPADTSC: when the document has none, or
+  ''' they do not add up to the amount to pay, they are computed from the payment code's instalments
+  ''' (tabrpag; none: one cash instalment) on the amount to pay, from the document date (from the
+  ''' chosen first payment date for tb_decpaga 4).
   ''' </summary>
   Public Overridable Function ApriScadenze() As Boolean
     Dim dr As DataRow
@@ -33,10 +34,12 @@ Partial Public Class CLEPABOLL
     Dim n As Integer
     If dttET Is Nothing OrElse dttET.Rows.Count = 0 Then Return False
     dr = dttET.Rows(0)
-    For n = 1 To 5
-      If CLN__STD.NTSCInt(dr("et_tippaga_" & n.ToString)) <> 0 Then Return True
-    Next
     CalcolaTotali()
+    If Enumerable.Range(1, 5).Sum(Function(i) CLN__STD.NTSCDec(dr("et_impsca_" & i.ToString))) = dTotDaPagare Then
+      For n = 1 To 5
+        If CLN__STD.NTSCInt(dr("et_tippaga_" & n.ToString)) <> 0 Then Return True
+      Next
+    End If
     dTot = dTotDaPagare
     dttRate = CLN__DB.Query("SELECT tr_giorni, tr_perc, tr_tippaga FROM tabrpag WHERE codditt = @p0 AND tr_codpaga = @p1 AND tr_tippaga > 0 ORDER BY tr_rata LIMIT 5", _
                             strDittaCorrente, CLN__STD.NTSCInt(dr("et_codpaga")))

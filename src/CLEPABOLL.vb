@@ -164,6 +164,7 @@ Partial Public Class CLEPABOLL
       Next
       dttEC.Columns("codditt").DefaultValue = strDitta
       dttEC.Columns("ec_stasino").DefaultValue = "S"
+      dttEC.Columns("ec_riga").DefaultValue = DBNull.Value
       lCrighe = 0
       For Each dr As DataRow In dttEC.Rows
         DescrRiga(dr)
@@ -327,13 +328,8 @@ Partial Public Class CLEPABOLL
       If Not ControllaTestata() Then Return False
       CalcolaTotali()
       If CLN__STD.NTSCStr(dr!et_flfatt) = "S" AndAlso CLN__STD.NTSCStr(dr!et_tiporkfat).Trim = "" Then dr!et_tiporkfat = strTiporkfat
-      ' The instalments follow the amount to pay, unless they were set by hand.
-      If Not bModifCastScad AndAlso Enumerable.Range(1, 5).Sum(Function(i) CLN__STD.NTSCDec(dr("et_impsca_" & i.ToString))) <> dTotDaPagare Then
-        For i As Integer = 1 To 5
-          dr("et_tippaga_" & i.ToString) = 0
-        Next
-        ApriScadenze()
-      End If
+      ' The instalments follow the amount to pay; those set by hand stay while they add up to it.
+      If Enumerable.Range(1, 5).Sum(Function(i) CLN__STD.NTSCDec(dr("et_impsca_" & i.ToString))) <> dTotDaPagare Then ApriScadenze()
     End If
     Dim oKey() As Object = {strDittaCorrente, CLN__STD.NTSCStr(dr!et_tipork), CLN__STD.NTSCInt(dr!et_anno), Serie(CLN__STD.NTSCStr(dr!et_serie)), CLN__STD.NTSCInt(dr!et_numdoc)}
     Const strWT As String = " WHERE codditt = @p0 AND et_tipork = @p1 AND et_anno = @p2 AND et_serie = @p3 AND et_numdoc = @p4"
@@ -541,7 +537,8 @@ Partial Public Class CLEPABOLL
             Next
             Dim strNote As String = CLN__STD.NTSCStr(an!an_note2).Trim
             If strVisNoteContoApertura = "S" AndAlso strNote <> "" Then lEventi.Add("VNoteConto:" & strNote.Replace("|", "/"))
-            If CLN__STD.NTSCInt(an!an_coddest) = 0 AndAlso CLN__DB.Scalar(Nothing, "SELECT 1 FROM destdiv WHERE codditt = @p0 AND dd_conto = @p1 LIMIT 1", strDittaCorrente, lContoCF) IsNot Nothing Then
+            ' A document linked to an invoice (et_flfatt "S") has the invoice's account, written by tlbNuovo before the window is in edit, and the account locked: no question then.
+            If CLN__STD.NTSCStr(dr!et_flfatt) <> "S" AndAlso CLN__STD.NTSCInt(an!an_coddest) = 0 AndAlso CLN__DB.Scalar(Nothing, "SELECT 1 FROM destdiv WHERE codditt = @p0 AND dd_conto = @p1 LIMIT 1", strDittaCorrente, lContoCF) IsNot Nothing Then
               lEventi.Add("ChiediDest:")
             End If
             lEventi.Add(EventoDataPag(dr))
@@ -624,8 +621,8 @@ Partial Public Class CLEPABOLL
     bCarica = True
     Try
       If (strCol = "codditt" OrElse strCol = "ec_riga") AndAlso CLN__STD.NTSCStr(e.Row!ec_codvpar).Trim = "" Then
-        ' A row the window prepares (paste, intermediate row): it takes the next number and waits empty.
-        If CLN__STD.NTSCInt(e.Row!ec_riga) = 0 Then
+        ' A row the window prepares (paste, intermediate row) waits empty: its preparation (codditt) numbers it, a number the window sets (0 too) stays.
+        If IsDBNull(e.Row!ec_riga) Then
           e.Row!ec_riga = ProssimaRiga()
         End If
         If e.Row.RowState <> DataRowState.Detached Then e.Row.AcceptChanges()
@@ -713,7 +710,7 @@ Partial Public Class CLEPABOLL
         Return False
       End If
 
-      If CLN__STD.NTSCInt(dr!ec_riga) = 0 Then
+      If IsDBNull(dr!ec_riga) Then
         dr!ec_riga = ProssimaRiga()
       Else
         lCrighe = Math.Max(lCrighe, CLN__STD.NTSCInt(dr!ec_riga))

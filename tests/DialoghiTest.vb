@@ -61,7 +61,7 @@ Public Class DialoghiTest
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Apri(app)
           CLN__DB.Exec("INSERT INTO testparc (codditt, et_tipork, et_anno, et_serie, et_numdoc, et_datdoc, et_conto, et_codpaga) VALUES " & _
-                       "('DEMO', '1', 2026, ' ', 1, '2026-01-20', 1001, 2), ('DEMO', '1', 2026, ' ', 4, '2026-03-02', 1002, 1)")
+                       "('DEMO', '1', 2026, ' ', 1, '2026-01-20', 1001, 2), ('DEMO', '1', 2026, ' ', 4, '2026-03-02', 1003, 1)")
           frm.cbTipoDoc.SelectedValue = "2"
           Dim lista As New List(Of Integer)
           app.OnModal = Dialogo(Of FRMPASEDO)(Sub(f)
@@ -74,12 +74,14 @@ Public Class DialoghiTest
           Assert.Equal("S", dr!et_flfatt.ToString)
           Assert.Equal(4, CInt(dr!et_numfat))
           Assert.Equal(New Date(2026, 3, 2), CDate(dr!et_datfat))
-          Assert.Equal("1002", frm.edEt_conto.Text)
+          ' Verdi (1003) has a destination but none by default: the account taken from the invoice asks nothing.
+          Assert.DoesNotContain(app.Messaggi, Function(m) m.StartsWith("ASK:"))
+          Assert.Equal("1003", frm.edEt_conto.Text)
           Assert.False(frm.edEt_conto.Enabled)
           Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 200D))
           frm.tlbSalva.PerformClick()
           Assert.Empty(app.Errori())
-          Assert.Equal(1002, CInt(Valore("SELECT et_conto FROM testparc WHERE et_tipork = '2' AND et_numdoc = 1 AND et_numfat = 4 AND et_tiporkfat = '1'")))
+          Assert.Equal(1003, CInt(Valore("SELECT et_conto FROM testparc WHERE et_tipork = '2' AND et_numdoc = 1 AND et_numfat = 4 AND et_tiporkfat = '1'")))
           frm.Close()
         End Sub)
   End Sub
@@ -201,6 +203,32 @@ Public Class DialoghiTest
           Assert.Equal(New Date(2026, 6, 30), CDate(dr!et_datsca_2))
           Assert.True(IsDBNull(dr!et_datsca_3))
           Assert.True(frm.oCleBoll.bModifCastScad)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub ScadenzeMostrateESalvateSecondoIlDaPagare()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Apri(app)
+          ApriDoc(frm, "3", 1)
+          Dim dVisto As Decimal = 0
+          app.OnModal = Dialogo(Of FRMPADTSC)(Sub(f)
+                                                dVisto = Enumerable.Range(1, 5).Sum(Function(i) CLN__STD.NTSCDec(f.pnSpese.Controls("edEt_impsca_" & i).Text))
+                                                f.cmdOk.PerformClick()
+                                              End Sub)
+          ' Confirmed once, then a row changes the amount to pay: the dialog and the save follow it.
+          For n As Integer = 1 To 2
+            frm.tsBoll.SelectedTabPageIndex = 2
+            Pump()
+            frm.cmdModifScad.PerformClick()
+            Assert.Equal(frm.oCleBoll.dTotDaPagare, dVisto)
+            Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 100D))
+          Next
+          frm.tlbSalva.PerformClick()
+          Assert.Equal(frm.oCleBoll.dTotDaPagare, CDec(Valore("SELECT et_impsca_1 + et_impsca_2 + et_impsca_3 + et_impsca_4 + et_impsca_5 FROM testparc WHERE et_tipork = '3' AND et_numdoc = 1")))
+          Assert.Empty(app.Errori())
           frm.Close()
         End Sub)
   End Sub

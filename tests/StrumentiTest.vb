@@ -63,6 +63,25 @@ Public Class StrumentiTest
   End Sub
 
   <Fact>
+  Public Sub RigaIntermediaPrimaDellaRigaUno()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(Apri(app), "Uno")
+          frm.grvRighe.FocusedRowHandle = 0
+          frm.tlbInsRiga.PerformClick()
+          frm.grvRighe.FocusedColumn = frm.grvRighe.Columns("ec_codvpar")
+          frm.grvRighe.SetFocusedValue("ONOR")
+          frm.grvRighe.FocusedColumn = frm.grvRighe.Columns("ec_valore")
+          frm.grvRighe.SetFocusedValue(50D)
+          Assert.True(frm.grvRighe.UpdateCurrentRow())
+          frm.tlbSalva.PerformClick()
+          Assert.Empty(app.Errori())
+          Assert.Equal("0:50.00,1:100.00", Valore("SELECT string_agg(mm_riga || ':' || mm_valore, ',' ORDER BY mm_riga) FROM movpar WHERE mm_tipork = '1' AND mm_numdoc = 2"))
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
   Public Sub RiordinaLeRighePerDescrizione()
     Run(Sub()
           Dim app As New TestApp
