@@ -31,7 +31,7 @@ Partial Public Class CLEPABOLL
     Dim dResto As Decimal = 0
     Dim dtBase As Date
     Dim n As Integer
-    If dttET Is Nothing OrElse dttET.Rows.Count = 0 Then Return False
+    If dttET.Rows.Count = 0 Then Return False
     dr = dttET.Rows(0)
     For n = 1 To 5
       If CLN__STD.NTSCInt(dr("et_tippaga_" & n.ToString)) <> 0 Then Return True
@@ -83,19 +83,19 @@ Partial Public Class CLEPABOLL
 
     strSerie = Serie(strSerie)
     If strTipoNot <> "3" Then
-      strErr = "La fattura può essere generata solo da un avviso di parcella/notula"
+      strErr = oApp.Tr(Me, 639329088795509483, "La fattura può essere generata solo da un avviso di parcella/notula")
     ElseIf strTipo <> "1" AndAlso strTipo <> "6" Then
-      strErr = "Da un avviso di parcella/notula si può generare solo una fattura"
+      strErr = oApp.Tr(Me, 639329088795665726, "Da un avviso di parcella/notula si può generare solo una fattura")
     ElseIf CLN__STD.NTSCInt(CLN__DB.Scalar(Nothing, "SELECT COUNT(*) FROM testparc WHERE codditt = @p0 AND et_tipork IN ('1', '6') AND et_flfatt = 'S' AND et_tiporkfat = @p1 " & _
                                            "AND et_annfat = @p2 AND et_alffat = @p3 AND et_numfat = @p4", strDittaCorrente, strTipoNot, nAnnoNot, strSerieNot, lNumNot)) > 0 Then
-      strErr = "L'avviso di parcella/notula n° |" & lNumNot.ToString & "| è già stato fatturato"
+      strErr = oApp.Tr(Me, 639329088795821764, "L'avviso di parcella/notula n° |" & lNumNot.ToString & "| è già stato fatturato")
     ElseIf LegNuma(strTipo, strSerie, nAnno) = 0 Then
-      strErr = "Prima di creare un nuovo documento è necessario attivare la numerazione del documento"
+      strErr = oApp.Tr(Me, 639329088795977485, "Prima di creare un nuovo documento è necessario attivare la numerazione del documento")
     ElseIf DocEsiste(Nothing, strTipo, nAnno, strSerie, lNumdoc) Then
-      strErr = "Il documento n° |" & lNumdoc.ToString & "| esiste già"
+      strErr = oApp.Tr(Me, 639329088796133974, "Il documento n° |" & lNumdoc.ToString & "| esiste già")
     End If
     If strErr <> "" Then
-      oApp.MsgBoxErr(oApp.Tr(Me, 0, strErr))
+      oApp.MsgBoxErr(strErr)
       Return False
     End If
 
@@ -198,19 +198,25 @@ Partial Public Class CLEPABOLL
   ''' <summary>
   ''' Condition on testparc for ZOOMTESTMAG (which passes the company as @p0): the customer's
   ''' down-payment invoices (type 6) not taken back by another document nor by a row of this one.
-  ''' Built only from the document's own values.
+  ''' Built only from the document's own values, written in the text; given lPar (the company first),
+  ''' the values are added to it and the text names them as parameters.
   ''' </summary>
-  Public Overridable Function GetWhereHltmAcconti() As String
+  Public Overridable Function GetWhereHltmAcconti(Optional ByVal lPar As List(Of Object) = Nothing) As String
     Dim dr As DataRow = dttET.Rows(0)
-    Dim strWhere As String = "codditt = @p0 AND et_tipork = '6' AND et_conto = " & CLN__STD.NTSCInt(dr("et_conto")).ToString & _
+    Dim V As Func(Of Object, String) = Function(o)
+                                          If lPar Is Nothing Then Return If(TypeOf o Is String, SqlStr(CStr(o)), CStr(o))
+                                          lPar.Add(o)
+                                          Return "@p" & (lPar.Count - 1).ToString
+                                        End Function
+    Dim strWhere As String = "codditt = @p0 AND et_tipork = '6' AND et_conto = " & V(CLN__STD.NTSCInt(dr("et_conto"))) & _
       " AND NOT EXISTS (SELECT 1 FROM movpar m WHERE m.codditt = testparc.codditt AND m.mm_actipo = testparc.et_tipork AND m.mm_acanno = testparc.et_anno" & _
-      " AND m.mm_acserie = testparc.et_serie AND m.mm_acnum = testparc.et_numdoc AND NOT (m.mm_tipork = " & SqlStr(CLN__STD.NTSCStr(dr("et_tipork"))) & _
-      " AND m.mm_anno = " & CLN__STD.NTSCInt(dr("et_anno")).ToString & " AND m.mm_serie = " & SqlStr(CLN__STD.NTSCStr(dr("et_serie"))) & _
-      " AND m.mm_numdoc = " & CLN__STD.NTSCInt(dr("et_numdoc")).ToString & "))"
+      " AND m.mm_acserie = testparc.et_serie AND m.mm_acnum = testparc.et_numdoc AND NOT (m.mm_tipork = " & V(CLN__STD.NTSCStr(dr("et_tipork"))) & _
+      " AND m.mm_anno = " & V(CLN__STD.NTSCInt(dr("et_anno"))) & " AND m.mm_serie = " & V(CLN__STD.NTSCStr(dr("et_serie"))) & _
+      " AND m.mm_numdoc = " & V(CLN__STD.NTSCInt(dr("et_numdoc"))) & "))"
     For Each drR As DataRow In dttEC.Rows
       If drR.RowState = DataRowState.Deleted OrElse CLN__STD.NTSCInt(drR("ec_acnum")) = 0 Then Continue For
-      strWhere &= " AND NOT (et_tipork = " & SqlStr(CLN__STD.NTSCStr(drR("ec_actipo"))) & " AND et_anno = " & CLN__STD.NTSCInt(drR("ec_acanno")).ToString & _
-                  " AND et_serie = " & SqlStr(CLN__STD.NTSCStr(drR("ec_acserie"))) & " AND et_numdoc = " & CLN__STD.NTSCInt(drR("ec_acnum")).ToString & ")"
+      strWhere &= " AND NOT (et_tipork = " & V(CLN__STD.NTSCStr(drR("ec_actipo"))) & " AND et_anno = " & V(CLN__STD.NTSCInt(drR("ec_acanno"))) & _
+                  " AND et_serie = " & V(CLN__STD.NTSCStr(drR("ec_acserie"))) & " AND et_numdoc = " & V(CLN__STD.NTSCInt(drR("ec_acnum"))) & ")"
     Next
     Return strWhere
   End Function
@@ -220,7 +226,7 @@ Partial Public Class CLEPABOLL
     For Each drA As DataRow In dttAcc.Rows
       Dim dImpon As Decimal = CLN__STD.NTSCDec(CLN__DB.Scalar(Nothing, "SELECT et_totimpon FROM testparc WHERE codditt = @p0 AND et_tipork = @p1 AND et_anno = @p2 AND et_serie = @p3 AND et_numdoc = @p4", _
                                                              strDittaCorrente, drA("et_tipork"), drA("et_anno"), drA("et_serie"), drA("et_numdoc")))
-      Dim drN As DataRow = NuovaRigaDa(strCodvparsa, oApp.Tr(Me, 0, "Storno acconto fattura n. |" & CLN__STD.NTSCStr(drA("et_numdoc")) & _
+      Dim drN As DataRow = NuovaRigaDa(strCodvparsa, oApp.Tr(Me, 639329088796289815, "Storno acconto fattura n. |" & CLN__STD.NTSCStr(drA("et_numdoc")) & _
                                                      If(CLN__STD.NTSCStr(drA("et_serie")).Trim = "", "", "/" & CLN__STD.NTSCStr(drA("et_serie")).Trim) & _
                                                      "| del |" & CLN__STD.NTSCDate(drA("et_datdoc")).ToShortDateString & "|"), 0, 0, -dImpon)
       drN("ec_actipo") = CLN__STD.NTSCStr(drA("et_tipork"))

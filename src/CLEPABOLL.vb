@@ -252,7 +252,7 @@ Partial Public Class CLEPABOLL
   Public Overridable Function NuovoDocumento(ByVal strDitta As String, ByVal strTipork As String, ByVal nAnno As Integer, ByVal strSerie As String, ByVal lNumdoc As Integer) As Boolean
     strDittaCorrente = strDitta
     If DocEsiste(Nothing, strTipork, nAnno, strSerie, lNumdoc) Then
-      oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il documento n° |" & lNumdoc.ToString & "| esiste già"))
+      oApp.MsgBoxErr(oApp.Tr(Me, 639329088792071908, "Il documento n° |" & lNumdoc.ToString & "| esiste già"))
       Return False
     End If
     If drPepa Is Nothing Then LeggeTabpepa()
@@ -295,13 +295,12 @@ Partial Public Class CLEPABOLL
   End Function
 
   Public Overridable Function RecordIsChanged() As Boolean
-    If dttET Is Nothing OrElse dttET.Rows.Count = 0 Then Return False
+    If dttET.Rows.Count = 0 Then Return False
     Return bNew OrElse bHasChangesET OrElse bRigheCambiate OrElse dttET.GetChanges IsNot Nothing OrElse dttEC.GetChanges IsNot Nothing
   End Function
 
   ' Drops what was changed since reading: the document is closed without saving.
   Public Overridable Function RipristinaDocumento() As Boolean
-    If dttET Is Nothing Then Return True
     bCarica = True
     Try
       dttEC.RejectChanges() : dttET.RejectChanges()
@@ -317,10 +316,10 @@ Partial Public Class CLEPABOLL
 
   ' "N" new, "U" update, "D" delete: header, rows, numbering and linked activities in one transaction.
   Public Overridable Function SalvaDocumento(ByVal strOperazione As String) As Boolean
-    If dttET Is Nothing OrElse dttET.Rows.Count = 0 Then Return False
+    If dttET.Rows.Count = 0 Then Return False
     Dim dr As DataRow = dttET.Rows(0)
     If bDocNonModificabile Then
-      oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il documento non è modificabile"))
+      oApp.MsgBoxErr(oApp.Tr(Me, 639329088792227393, "Il documento non è modificabile"))
       Return False
     End If
     If strOperazione <> "D" Then
@@ -348,7 +347,7 @@ Partial Public Class CLEPABOLL
         Case "N"
           If DocEsiste(tr, CStr(oKey(1)), CInt(oKey(2)), CStr(oKey(3)), CInt(oKey(4))) Then
             tr.Rollback()
-            oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il documento n° |" & oKey(4).ToString & "| esiste già"))
+            oApp.MsgBoxErr(oApp.Tr(Me, 639329088792384155, "Il documento n° |" & oKey(4).ToString & "| esiste già"))
             Return False
           End If
           Scrivi(tr, "INSERT INTO testparc", dr, Nothing, Nothing)
@@ -440,7 +439,8 @@ Partial Public Class CLEPABOLL
     If Not ControllaTestata() Then Return False
     ' A new invoice of a customer with advance invoices still to deduct: the window proposes them.
     If bNew AndAlso Not bAccontiVerificati AndAlso CLN__STD.NTSCStr(dttET.Rows(0)!et_tipork) = "1" Then
-      If CLN__STD.NTSCInt(CLN__DB.Scalar(Nothing, "SELECT COUNT(*) FROM testparc WHERE " & GetWhereHltmAcconti(), strDittaCorrente)) > 0 Then
+      Dim lPar As New List(Of Object) From {strDittaCorrente}
+      If CLN__STD.NTSCInt(CLN__DB.Scalar(Nothing, "SELECT COUNT(*) FROM testparc WHERE " & GetWhereHltmAcconti(lPar), lPar.ToArray)) > 0 Then
         bAccontiVerificati = True
         ThrowRemoteEvent("AddAcconti:")
       End If
@@ -449,27 +449,23 @@ Partial Public Class CLEPABOLL
   End Function
 
   Private Function ControllaTestata() As Boolean
-    If dttET Is Nothing OrElse dttET.Rows.Count = 0 Then Return False
+    If dttET.Rows.Count = 0 Then Return False
     Dim dr As DataRow = dttET.Rows(0)
     Dim strErr As String = ""
     Dim dtData As Date = CLN__STD.NTSCDate(dr!et_datdoc)
     If CLN__STD.NTSCInt(dr!et_conto) = 0 OrElse Not Esiste("ANAGRA", dr!et_conto, Nothing) Then
-      strErr = "Indicare un codice cliente esistente"
+      strErr = oApp.Tr(Me, 639329088792540231, "Indicare un codice cliente esistente")
     ElseIf dtData.Year <= 1900 Then
-      strErr = "Indicare la data del documento"
+      strErr = oApp.Tr(Me, 639329088792696375, "Indicare la data del documento")
     ElseIf dtData.Year <> CLN__STD.NTSCInt(dr!et_anno) Then
-      strErr = "La data del documento non appartiene all'anno |" & CLN__STD.NTSCInt(dr!et_anno).ToString & "|"
+      strErr = oApp.Tr(Me, 639329088792852308, "La data del documento non appartiene all'anno |" & CLN__STD.NTSCInt(dr!et_anno).ToString & "|")
     ElseIf CLN__STD.NTSCInt(dr!et_coddest) <> 0 AndAlso Not Esiste("DESTDIV", dr!et_coddest, dr!et_conto) Then
-      strErr = "Destinazione diversa inesistente"
+      strErr = oApp.Tr(Me, 639329088793008870, "Destinazione diversa inesistente")
     ElseIf CLN__STD.NTSCInt(dr!et_codpaga) <> 0 AndAlso Not Esiste("TABPAGA", dr!et_codpaga, Nothing) Then
-      strErr = "Codice pagamento inesistente"
-    ElseIf CLN__STD.NTSCStr(dr!et_flspinc) = "S" AndAlso CLN__STD.NTSCInt(dr!et_codpaga) = 0 Then
-      strErr = "Per addebitare le spese d'incasso indicare il codice pagamento"
-    ElseIf CLN__STD.NTSCInt(dr!et_codese) <> 0 AndAlso Not Esiste("TABCIVA", dr!et_codese, Nothing) Then
-      strErr = "Codice esenzione Iva inesistente"
+      strErr = oApp.Tr(Me, 639329088793165131, "Codice pagamento inesistente")
     End If
     If strErr = "" Then Return True
-    oApp.MsgBoxErr(oApp.Tr(Me, 0, strErr))
+    oApp.MsgBoxErr(strErr)
     Return False
   End Function
 
@@ -589,7 +585,6 @@ Partial Public Class CLEPABOLL
 
 #Region "Rows"
   Private Function RigaVista(ByVal nPos As Integer, ByVal strFiltro As String) As DataRowView
-    If dttEC Is Nothing Then Return Nothing
     Dim dv As DataView = dttEC.DefaultView
     If strFiltro IsNot Nothing AndAlso strFiltro <> "" AndAlso dv.RowFilter <> strFiltro Then dv = New DataView(dttEC, strFiltro, dv.Sort, DataViewRowState.CurrentRows)
     If nPos < 0 OrElse nPos >= dv.Count Then Return Nothing
@@ -642,7 +637,7 @@ Partial Public Class CLEPABOLL
 
   ' Commits the row at nPos of CORPO: number, fee item data, value, required columns (per input type), descriptions. With bDelete takes the deleted row drIns out of the document. Totals follow.
   Public Overridable Function RecordSalva(ByVal nPos As Integer, ByVal bDelete As Boolean, ByRef drIns As DataRow) As Boolean
-    If dttEC Is Nothing OrElse dttET Is Nothing OrElse dttET.Rows.Count = 0 Then Return True
+    If dttET.Rows.Count = 0 Then Return True
     If bDelete Then
       If drIns IsNot Nothing Then
         If drIns.RowState = DataRowState.Deleted Then
@@ -664,7 +659,7 @@ Partial Public Class CLEPABOLL
     Dim dr As DataRow = drv.Row
     If Not drv.IsNew AndAlso Not drv.IsEdit AndAlso dr.RowState = DataRowState.Unchanged Then Return True
     If bDocNonModificabile Then
-      oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il documento non è modificabile"))
+      oApp.MsgBoxErr(oApp.Tr(Me, 639329088793321939, "Il documento non è modificabile"))
       Return False
     End If
     ' A row left empty goes away.
@@ -682,16 +677,16 @@ Partial Public Class CLEPABOLL
     bCarica = True
     Try
       If CLN__STD.NTSCStr(dr!ec_codvpar).Trim = "" Then
-        lMancanti.Add(oApp.Tr(Me, 0, "Voce parc."))
+        lMancanti.Add(oApp.Tr(Me, 639329088793477881, "Voce parc."))
       ElseIf Not DaVoce(dr) Then
-        oApp.MsgBoxErr(oApp.Tr(Me, 0, "Voce parcella |" & CLN__STD.NTSCStr(dr!ec_codvpar).Trim & "| inesistente"))
+        oApp.MsgBoxErr(oApp.Tr(Me, 639329088793633849, "Voce parcella |" & CLN__STD.NTSCStr(dr!ec_codvpar).Trim & "| inesistente"))
         Return False
       End If
       Dim strTipo As String = CLN__STD.NTSCStr(dr!ec_tipoinp)
       Dim dQuant As Decimal = CLN__STD.NTSCDec(dr!ec_quant)
       Dim dPrezzo As Decimal = CLN__STD.NTSCDec(dr!ec_prezzo)
-      If "QPX".Contains(strTipo) AndAlso strTipo <> "" AndAlso dQuant = 0 Then lMancanti.Add(oApp.Tr(Me, 0, "Quantità"))
-      If strTipo = "P" AndAlso dPrezzo = 0 Then lMancanti.Add(oApp.Tr(Me, 0, "Prezzo"))
+      If "QPX".Contains(strTipo) AndAlso strTipo <> "" AndAlso dQuant = 0 Then lMancanti.Add(oApp.Tr(Me, 639329088793790676, "Quantità"))
+      If strTipo = "P" AndAlso dPrezzo = 0 Then lMancanti.Add(oApp.Tr(Me, 639329088793946196, "Prezzo"))
       If strTipo = "Q" OrElse strTipo = "P" Then
         Dim dVal As Decimal = dQuant * dPrezzo
         For Each strSc As String In New String() {"ec_scont1", "ec_scont2", "ec_scont3"}
@@ -699,17 +694,17 @@ Partial Public Class CLEPABOLL
         Next
         dr!ec_valore = CLN__STD.ArrDbl(dVal, 2)
       ElseIf CLN__STD.NTSCDec(dr!ec_valore) = 0 Then
-        lMancanti.Add(oApp.Tr(Me, 0, "Valore"))
+        lMancanti.Add(oApp.Tr(Me, 639329088794102716, "Valore"))
       End If
       If CLN__STD.NTSCInt(dr!ec_codiva) = 0 Then
-        lMancanti.Add(oApp.Tr(Me, 0, "Cod. Iva"))
+        lMancanti.Add(oApp.Tr(Me, 639329088794258879, "Cod. Iva"))
       ElseIf Not Esiste("TABCIVA", CLN__STD.NTSCInt(dr!ec_codiva), Nothing) Then
-        oApp.MsgBoxErr(oApp.Tr(Me, 0, "Codice Iva |" & CLN__STD.NTSCInt(dr!ec_codiva).ToString & "| inesistente"))
+        oApp.MsgBoxErr(oApp.Tr(Me, 639329088794415677, "Codice Iva |" & CLN__STD.NTSCInt(dr!ec_codiva).ToString & "| inesistente"))
         Return False
       End If
-      If CLN__STD.NTSCInt(dr!ec_controp) = 0 Then lMancanti.Add(oApp.Tr(Me, 0, "Contropartita"))
+      If CLN__STD.NTSCInt(dr!ec_controp) = 0 Then lMancanti.Add(oApp.Tr(Me, 639329088794571078, "Contropartita"))
       If lMancanti.Count > 0 Then
-        oApp.MsgBoxErr(oApp.Tr(Me, 0, "Riga incompleta: indicare |" & String.Join(", ", lMancanti) & "|"))
+        oApp.MsgBoxErr(oApp.Tr(Me, 639329088794727505, "Riga incompleta: indicare |" & String.Join(", ", lMancanti) & "|"))
         Return False
       End If
 
@@ -784,14 +779,14 @@ Partial Public Class CLEPABOLL
     If drv Is Nothing Then Return True
     Dim strErr As String = ""
     If bDocNonModificabile Then
-      strErr = "Il documento non è modificabile: impossibile cancellare la riga"
+      strErr = oApp.Tr(Me, 639329088794884248, "Il documento non è modificabile: impossibile cancellare la riga")
     ElseIf strTipoNota = "3" AndAlso CLN__STD.NTSCStr(dttET.Rows(0)!et_tipork) = "1" Then
-      strErr = "Le righe di una fattura generata da avviso di parcella/notula non possono essere cancellate"
+      strErr = oApp.Tr(Me, 639329088795039891, "Le righe di una fattura generata da avviso di parcella/notula non possono essere cancellate")
     ElseIf CLN__STD.NTSCStr(dttET.Rows(0)!et_flcont) = "S" Then
-      strErr = "Il documento è contabilizzato: impossibile cancellare la riga"
+      strErr = oApp.Tr(Me, 639329088795196458, "Il documento è contabilizzato: impossibile cancellare la riga")
     End If
     If strErr = "" Then Return True
-    oApp.MsgBoxErr(oApp.Tr(Me, 0, strErr))
+    oApp.MsgBoxErr(strErr)
     Return False
   End Function
 #End Region
@@ -803,7 +798,7 @@ Partial Public Class CLEPABOLL
 
   ' Totals from rows and header: fees (C), general expenses (S and et_perspegen %), fund (K and et_cascom %), advanced expenses (N, T), stamp duty, collection expenses, taxable and VAT per code, total, withholding, Enasarco, advances, to pay, remainder. Writes the et_ totals and raises AggTotali.
   Public Overridable Function CalcolaTotali() As Boolean
-    If dttET Is Nothing OrElse dttET.Rows.Count = 0 OrElse dttEC Is Nothing Then Return False
+    If dttET.Rows.Count = 0 Then Return False
     ThrowRemoteEvent("Enasarco..:")
     Dim drT As DataRow = dttET.Rows(0)
     Dim nEsenz As Integer = CLN__STD.NTSCInt(drT!et_codese)
@@ -846,7 +841,7 @@ Partial Public Class CLEPABOLL
     For Each kv As KeyValuePair(Of Integer, Decimal) In dImpIva
       Dim o As Object = CLN__DB.Scalar(Nothing, "SELECT tb_aliq FROM tabciva WHERE codditt = @p0 AND tb_codciva = @p1", strDittaCorrente, kv.Key)
       If o Is Nothing Then
-        oApp.MsgBoxErr(oApp.Tr(Me, 0, "Codice Iva |" & kv.Key.ToString & "| inesistente: impossibile calcolare i totali"))
+        oApp.MsgBoxErr(oApp.Tr(Me, 639329088795353189, "Codice Iva |" & kv.Key.ToString & "| inesistente: impossibile calcolare i totali"))
         Return False
       End If
       Dim dAliq As Decimal = CLN__STD.NTSCDec(o)

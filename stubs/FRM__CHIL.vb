@@ -163,7 +163,7 @@ Public Class FRM__CHIL
         For Each col As NTSGridColumn In grv.Columns
           If Not col.NTSRichiesto OrElse Not dt.Columns.Contains(col.FieldName) Then Continue For
           If IsDBNull(dr(col.FieldName)) OrElse dr(col.FieldName).ToString.Trim = "" Then
-            oApp.MsgBoxErr(oApp.Tr(Me, 0, "Indicare il campo obbligatorio '|" & col.Caption & "|'"))
+            oApp.MsgBoxErr(oApp.Tr(Me, 639329088799259416, "Indicare il campo obbligatorio '|" & col.Caption & "|'"))
             Return False
           End If
         Next

@@ -61,7 +61,7 @@ Public Class FRM__MSG1
     Try
       Dim strNote As String = CLN__STD.NTSCStr(CLN__DB.Scalar(Nothing, "SELECT an_note2 FROM anagra WHERE codditt = @p0 AND an_conto = @p1", DittaCorrente, lConto)).Trim
       If strNote = "" Then
-        oApp.MsgBoxInfo(oApp.Tr(Me, 0, "Nessuna nota sul conto |" & lConto.ToString & "|"))
+        oApp.MsgBoxInfo(oApp.Tr(Me, 639329088799102901, "Nessuna nota sul conto |" & lConto.ToString & "|"))
       Else
         edMess.Text = If(edMess.Text = "", strNote, edMess.Text & vbCrLf & strNote)
       End If

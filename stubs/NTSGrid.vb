@@ -525,7 +525,7 @@ Public Class NTSGridView
   Private Function Messaggio(ByVal strMsg As String, ByVal bDomanda As Boolean) As Boolean
     Dim oApp As CLE__APP = If(oMenu Is Nothing, Nothing, oMenu.App)
     If oApp Is Nothing Then Return MessageBox.Show(strMsg, strTitolo, If(bDomanda, MessageBoxButtons.YesNo, MessageBoxButtons.OK)) = DialogResult.Yes
-    If bDomanda Then Return oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 0, strMsg)) = DialogResult.Yes
+    If bDomanda Then Return oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 639329088799415641, strMsg)) = DialogResult.Yes
     oApp.MsgBoxErr(strMsg)
     Return False
   End Function
