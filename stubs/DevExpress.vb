@@ -271,7 +271,7 @@ Namespace Global.DevExpress.XtraBars
 
   ''' <summary>
   ''' A command: its ToolStrip items (one per link) follow its caption, image, state and check
-  ''' (Down); a click, its shortcut (see NTSBarManager) or PerformClick raise ItemClick.
+  ''' (Down); a click, its shortcut (see NTSBarManager) or PerformClick raise ItemClick while it can be reached.
   ''' </summary>
   Public Class BarItem
     Inherits System.ComponentModel.Component
@@ -347,11 +347,16 @@ Namespace Global.DevExpress.XtraBars
       End Set
     End Property
 
-    ''' <summary>Does what a user click does: toggles a check item, then raises ItemClick.</summary>
+    ''' <summary>Does what a user click does: nothing when the item or a menu it is in is disabled; else toggles a check item, then raises ItemClick.</summary>
     Public Sub PerformClick()
+      If Not bEnabled OrElse Not lUi.All(Function(t) Attivo(t.OwnerItem)) Then Return
       If bCheck Then Down = Not Down
       RaiseEvent ItemClick(Me, New ItemClickEventArgs(Me))
     End Sub
+
+    Private Shared Function Attivo(ByVal t As ToolStripItem) As Boolean
+      Return t Is Nothing OrElse (t.Enabled AndAlso Attivo(t.OwnerItem))
+    End Function
 
     ''' <summary>A new ToolStrip item for a link of this item: a button on a bar, a menu item in a menu.</summary>
     Public Overridable Function NTSCreateItem(ByVal bMenu As Boolean) As ToolStripItem

@@ -29,12 +29,32 @@ Public Class AttivitaTest
   End Function
 
   <Fact>
+  Public Sub ComandoDiUnMenuDisabilitatoNonParte()
+    Run(Sub()
+          Dim app As New TestApp
+          Try
+            Dim frm As FRMPABOLL = Fattura(app, "1001")
+            frm.tlbSalva.PerformClick()
+            ' No document shown: the Record menu is disabled, so its activities command (Ctrl+A) does nothing.
+            Assert.False(frm.tlbMnuRecord.Enabled)
+            frm.tlbAttivitaDaFatt.PerformClick()
+            Assert.DoesNotContain(Liste, Function(kv) kv.Key = "ZOOMMOVATT")
+            frm.Close()
+          Finally
+            NTSZOOM.Chooser = Nothing
+          End Try
+        End Sub)
+  End Sub
+
+  <Fact>
   Public Sub DueAttivitaImportateInRigheEFatturateAlSalvataggio()
     Run(Sub()
           Dim app As New TestApp
           Try
             Scegli = Function(z, dt) If(z = "ZOOMMOVATT", dt.Select("ma_progr IN (1, 2)"), Nothing)
             Dim frm As FRMPABOLL = Fattura(app, "1001")
+            frm.tsBoll.SelectedTabPageIndex = 1
+            Pump()
             frm.tlbAttivitaDaFatt.PerformClick()
             Assert.Equal("1,2,3", Chiavi(Lista("ZOOMMOVATT"), "ma_progr"))
             Dim righe = frm.oCleBoll.dttEC.Rows.Cast(Of DataRow).ToList
@@ -104,6 +124,8 @@ Public Class AttivitaTest
           Dim app As New TestApp
           Try
             Dim frm As FRMPABOLL = Fattura(app, "999")
+            frm.tsBoll.SelectedTabPageIndex = 1
+            Pump()
             frm.tlbAttivitaDaFatt.PerformClick()
             Assert.Equal({"ERR:Impossibile acquisire attività per un cliente generico privato."}, app.Errori())
             Assert.DoesNotContain(Liste, Function(kv) kv.Key = "ZOOMMOVATT")
@@ -135,6 +157,8 @@ Public Class AttivitaTest
             Assert.Equal(500D, CDec(frm.edEt_totaccscal.NTSTextDB))
             ' 1000 + 15% general expenses + 4% fund, - 500 advance, + 22% VAT, - 20% withholding on 1150.
             Assert.Equal(619.12D, CDec(frm.edEt_totDaPagare.NTSTextDB))
+            frm.tsBoll.SelectedTabPageIndex = 1
+            Pump()
             frm.tlbPrecAcconti.PerformClick()
             Assert.Equal(0, Lista("ZOOMTESTMAG").Rows.Count)
             frm.tlbSalva.PerformClick()
@@ -162,6 +186,8 @@ Public Class AttivitaTest
           Dim app As New TestApp
           Try
             Dim frm As FRMPABOLL = Fattura(app, "1002")
+            frm.tsBoll.SelectedTabPageIndex = 1
+            Pump()
             CLN__DB.Exec("UPDATE tabpepa SET tb_codvparsa = ' '")
             frm.tlbRicaricaGreg.PerformClick()
             frm.tlbPrecAcconti.PerformClick()

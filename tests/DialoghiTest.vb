@@ -117,15 +117,7 @@ Public Class DialoghiTest
           ApriDoc(frm, "3", 1)
           Assert.Equal("6", frm.edXx_numftnotula.Text)
           Assert.Equal("2026", frm.edXx_annftnotula.Text)
-          app.Messaggi.Clear()
-          app.OnModal = Dialogo(Of FRMPASEBO)(Sub(f)
-                                                f.cbTipo.SelectedValue = "1"
-                                                f.cmdOk.PerformClick()
-                                              End Sub)
-          frm.tlbFileNuovoDaNota.PerformClick()
-          Assert.Contains(app.Errori(), Function(m) m.Contains("già stato fatturato"))
-          Assert.False(frm.tsBoll.Visible)
-          Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM testparc WHERE et_tipork = '1'")))
+          Assert.False(frm.tlbFileNuovoDaNota.Enabled)
           frm.Close()
         End Sub)
   End Sub
@@ -234,6 +226,8 @@ Public Class DialoghiTest
           frm.cbTipoDoc.SelectedValue = "1"
           frm.tlbNuovo.PerformClick()
           Scrivi(frm, frm.edEt_conto, "1002")
+          frm.tsBoll.SelectedTabPageIndex = 1
+          Pump()
           frm.tlbModificaTestoFatt.PerformClick()
           Assert.Contains(app.Errori(), Function(m) m.Contains("Posizionarsi su una riga"))
           app.Messaggi.Clear()

@@ -43,6 +43,7 @@ Public Class DocumentiTest
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Fattura(app)
           frm.tlbSalva.PerformClick()
+          ApriDoc(frm, "1", 2)
           frm.tlbCancella.PerformClick()
           Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:Cancellare"))
           Assert.Equal(0L, CLng(Valore("SELECT COUNT(*) FROM testparc WHERE et_tipork = '1' AND et_numdoc = 2")))
