@@ -1,7 +1,8 @@
 ' Stand-in for the menu's launching of other ERP programs (RunChild, RunZoomNet) and for the report engine
 ' (ReportPEInit, PESetFormula, PESetSelectionFormula, ReportPEVai, ReportImposta): programs are not rebuilt.
-' Each call is recorded (ChiamateProgrammi, LavoriStampa) and shown in a plain window; print jobs are
-' written as text files to CartellaStampe.
+' Each call is recorded (ChiamateProgrammi, LavoriStampa) and shown in a plain window (a modal program
+' called with a parameter object in one where the user fills in its fields); print jobs are written as text
+' files to CartellaStampe. The help of a program (Guida) is a plain window too.
 
 Partial Public Class CLE__MENU
   ''' <summary>False (tests) keeps the stand-in from opening its windows.</summary>
@@ -10,8 +11,12 @@ Partial Public Class CLE__MENU
   Public Shared CartellaStampe As String = If(Environment.GetEnvironmentVariable("SYTAVAN_OUTPUT"), Path.Combine(Path.GetTempPath(), "sytavan_output"))
   ''' <summary>Choice of a company in the companies zoom (table with codditt, descrizione; current code); returns the code or "".</summary>
   Public Shared ScegliDitta As Func(Of DataTable, String, String) = AddressOf ScegliDittaFinestra
-  ''' <summary>Shows the printer setup dialog; a test may replace it.</summary>
-  Public Shared MostraImpostaStampante As Func(Of PrintDialog, IWin32Window, DialogResult) = Function(d, w) d.ShowDialog(w)
+  ''' <summary>Printer setup dialog: the name of the printer chosen, "" when cancelled; a test may replace it.</summary>
+  Public Shared ScegliStampante As Func(Of IWin32Window, String) = Function(w)
+                                                                     Using dlg As New PrintDialog With {.UseEXDialog = True}
+                                                                       Return If(dlg.ShowDialog(w) = DialogResult.OK, dlg.PrinterSettings.PrinterName, "")
+                                                                     End Using
+                                                                   End Function
 
   Public Class ChiamataProgramma
     Public strTipo As String = "RunChild"
@@ -45,13 +50,48 @@ Partial Public Class CLE__MENU
   Public ChiamateProgrammi As New List(Of ChiamataProgramma)
   ''' <summary>Every job of ReportPEInit, in order; strFile is set once ReportPEVai wrote it.</summary>
   Public LavoriStampa As New List(Of LavoroStampa)
-  Public ImpostazioniStampante As PrinterSettings
+  ''' <summary>Printer chosen in the printer setup ("" none), named in the next jobs.</summary>
+  Public strStampante As String = ""
   Private Shared nUltimoJob As Integer = 0
 
 #Region "Other programs"
   Public Overridable Sub RunChild(ByVal strDll As String, ByVal strClass As String, ByVal strTitolo As String, ByVal strDitta As String, ByVal strX As String, _
                                   ByVal strNomProg As String, ByRef oParam As CLE__CLDP, ByVal strParam As String, ByVal bModale As Boolean, ByVal bX As Boolean)
-    RegistraChiamata("RunChild", strDll, strClass, strTitolo, strDitta, strNomProg, oParam, strParam, bModale)
+    RegistraChiamata("RunChild", strDll, strClass, strTitolo, strDitta, strNomProg, oParam, strParam, bModale, Not bModale OrElse oParam Is Nothing)
+    If bModale AndAlso oParam IsNot Nothing AndAlso MostraFinestre Then ChiediParametri(strClass & " (programma non disponibile)", oParam)
+  End Sub
+
+  ''' <summary>
+  ''' The window of a modal program called with a parameter object: its fields (flags as check boxes, named as the
+  ''' fields) for the user to fill in; OK puts them back into oParam, Cancel leaves it as it was.
+  ''' </summary>
+  Private Sub ChiediParametri(ByVal strTitolo As String, ByVal oParam As CLE__CLDP)
+    Using frm As New FRM__CHIL With {.oApp = App, .oMenu = Me, .Text = strTitolo, .ClientSize = New Size(420, 560)}
+      Dim campi As FieldInfo() = GetType(CLE__CLDP).GetFields().Where(Function(fi) fi.FieldType IsNot GetType(Object)).ToArray
+      For i As Integer = 0 To campi.Length - 1
+        Dim v As Object = campi(i).GetValue(oParam)
+        Dim ctl As Control = If(TypeOf v Is Boolean, New CheckBox With {.Checked = CBool(v)}, CType(New TextBox With {.Text = Testo(v)}, Control))
+        ctl.Name = campi(i).Name : ctl.SetBounds(110, 10 + i * 26, 300, 22)
+        frm.Controls.Add(New Label With {.Text = campi(i).Name, .Bounds = New Rectangle(10, 13 + i * 26, 95, 20)})
+        frm.Controls.Add(ctl)
+      Next
+      Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Bounds = New Rectangle(250, 20 + campi.Length * 26, 75, 25)}
+      Dim ko As New Button With {.Text = "Annulla", .DialogResult = DialogResult.Cancel, .Bounds = New Rectangle(335, 20 + campi.Length * 26, 75, 25)}
+      frm.Controls.AddRange(New Control() {ok, ko})
+      frm.AcceptButton = ok : frm.CancelButton = ko
+      If frm.ShowDialog() <> DialogResult.OK Then Return
+      For Each fi As FieldInfo In campi
+        Dim ctl As Control = frm.Controls(fi.Name)
+        fi.SetValue(oParam, If(TypeOf ctl Is CheckBox, CType(ctl, CheckBox).Checked, Convert.ChangeType(ctl.Text, fi.FieldType, CultureInfo.InvariantCulture)))
+      Next
+    End Using
+  End Sub
+
+  ''' <summary>Help of a program (F1 in its window): a plain window naming the program and the field it was asked from.</summary>
+  Public Overridable Sub Guida(ByVal strProg As String, ByVal strCampo As String)
+    Dim strTesto As String = "Guida del programma " & strProg & vbCrLf & "Campo: " & strCampo & vbCrLf
+    ChiamateProgrammi.Add(New ChiamataProgramma With {.strTipo = "Guida", .strClasse = strProg, .strParam = strCampo, .strTesto = strTesto, _
+                                                      .Finestra = MostraTesto("Guida - " & strProg, strTesto)})
   End Sub
 
   ''' <summary>Zooms of other programs; FRM__HLDI (companies) lets the user choose a company and puts it in oParam.Ditta.</summary>
@@ -174,7 +214,7 @@ Partial Public Class CLE__MENU
       nUltimoJob += 1
       LavoriStampa.Add(New LavoroStampa With {.nJob = nUltimoJob, .strDitta = strDitta, .strProg = strProg, .strTipo = strTipo, .strReport = reports(i - 1), _
                                              .strTitolo = strTitolo, .nDestin = nDestin, .nCopie = nCopie, _
-                                             .strStampante = If(ImpostazioniStampante Is Nothing, "", ImpostazioniStampante.PrinterName)})
+                                             .strStampante = strStampante})
       a(0, i) = nUltimoJob : a(1, i) = reports(i - 1) : a(2, i) = strSel
       For k As Integer = 0 To 9
         a(3 + k, i) = If(k < formule.Count, formule(k)(0), "")
@@ -228,13 +268,11 @@ Partial Public Class CLE__MENU
     Return 1
   End Function
 
-  ''' <summary>Printer setup: the chosen printer is kept in ImpostazioniStampante and named in the next jobs.</summary>
+  ''' <summary>Printer setup: the chosen printer is kept in strStampante and named in the next jobs; cancel keeps the previous one.</summary>
   Public Overridable Sub ReportImposta(ByVal oForm As Object)
     Try
-      If ImpostazioniStampante Is Nothing Then ImpostazioniStampante = New PrinterSettings
-      Using dlg As New PrintDialog With {.PrinterSettings = ImpostazioniStampante, .UseEXDialog = True}
-        MostraImpostaStampante(dlg, TryCast(oForm, IWin32Window))
-      End Using
+      Dim strScelta As String = ScegliStampante(TryCast(oForm, IWin32Window))
+      If strScelta <> "" Then strStampante = strScelta
     Catch ex As Exception
       CLN__STD.GestError(ex, oForm, "ReportImposta", "", App.ErrorLogFile, True)
     End Try

@@ -58,6 +58,13 @@ Public Class FRM__CHIL
     End If
   End Sub
 
+  ''' <summary>F1 opens the program's help at the focused field.</summary>
+  Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+    If keyData <> Keys.F1 Then Return MyBase.ProcessCmdKey(msg, keyData)
+    oMenu.Guida(Name, If(NTSFindControlForZoom(), ActiveControl)?.Name)
+    Return True
+  End Function
+
   Public Sub NTSKeyDownEnterNotEmulateTabNow()
     bEnterNotEmulateTab = True
   End Sub

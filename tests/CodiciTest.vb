@@ -178,21 +178,24 @@ Public Class CodiciTest
 
   <Fact>
   Public Sub ClientePrivatoApreLAnagraficaPrivata()
-    CLE__MENU.MostraFinestre = False
-    Try
-      Run(Sub()
-            Dim app As New TestApp
-            Dim frm As FRMPABOLL = Apri(app)
-            frm.cbTipoDoc.SelectedValue = "5"
-            frm.tlbNuovo.PerformClick()
-            Scrivi(frm, frm.edEt_conto, "1002")
-            Scrivi(frm, frm.edEt_conto, "999")
-            Dim c = frm.oMenu.ChiamateProgrammi.Single(Function(x) x.strClasse = "FRMMGANPR")
-            Assert.Equal({"RunChild", "BNMGDOCU", "DEMO"}, {c.strTipo, c.strNomProg, c.oParam.Ditta})
-            frm.Close()
-          End Sub)
-    Finally
-      CLE__MENU.MostraFinestre = True
-    End Try
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Apri(app)
+          frm.cbTipoDoc.SelectedValue = "5"
+          frm.tlbNuovo.PerformClick()
+          Scrivi(frm, frm.edEt_conto, "1002")
+          ' The private customer's form: the user types the name and confirms (bPar1).
+          app.OnModal = Function(f)
+                          f.Controls("strPar1").Text = "Rossi Anna"
+                          CType(f.Controls("bPar1"), CheckBox).Checked = True
+                          Return DialogResult.OK
+                        End Function
+          Scrivi(frm, frm.edEt_conto, "999")
+          Dim c = frm.oMenu.ChiamateProgrammi.Single(Function(x) x.strClasse = "FRMMGANPR")
+          Assert.Equal({"RunChild", "BNMGDOCU", "DEMO"}, {c.strTipo, c.strNomProg, c.oParam.Ditta})
+          Assert.Equal("Rossi Anna", frm.oCleBoll.dttET.Rows(0)!et_andescr1.ToString)
+          Assert.StartsWith("Rossi Anna", frm.oCleBoll.dttET.Rows(0)!xx_conto.ToString)
+          frm.Close()
+        End Sub)
   End Sub
 End Class

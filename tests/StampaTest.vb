@@ -184,22 +184,34 @@ Public Class StampaTest
           Clic(frm.tlbTabBolli)
           Assert.Equal({"BSPAPEPA", "BS__NUME", "BSVEBOTR"}, frm.oMenu.ChiamateProgrammi.Select(Function(c) c.strDll).ToArray())
           Assert.True(frm.oMenu.ChiamateProgrammi.All(Function(c) c.strDitta = "DEMO" AndAlso c.bModale))
-          Dim dlg As PrintDialog = Nothing
-          Dim mostra As Func(Of PrintDialog, IWin32Window, DialogResult) = CLE__MENU.MostraImpostaStampante
-          CLE__MENU.MostraImpostaStampante = Function(d, w)
-                                               dlg = d
-                                               Return DialogResult.OK
-                                             End Function
-          Try
-            Clic(frm.tlbImpostaStampante)
-          Finally
-            CLE__MENU.MostraImpostaStampante = mostra
-          End Try
-          Assert.Same(frm.oMenu.ImpostazioniStampante, dlg.PrinterSettings)
-          Clic(frm.tlbGuida)
-          Pump()
+          ' F1 in the customer field: the help names the program and the field.
+          frm.edEt_conto.Focus()
+          frm.edEt_conto.PreProcessMessage(Message.Create(frm.edEt_conto.Handle, &H100, New IntPtr(Keys.F1), IntPtr.Zero))
+          Dim g As CLE__MENU.ChiamataProgramma = frm.oMenu.ChiamateProgrammi.Last()
+          Assert.Equal({"Guida", "FRMPABOLL", "edEt_conto"}, {g.strTipo, g.strClasse, g.strParam})
           Assert.Empty(app.Errori())
           frm.Close()
         End Sub)
+  End Sub
+
+  <Fact>
+  Public Sub ImpostaStampanteTieneLaSceltaEAnnullaNo()
+    Dim scegli As Func(Of IWin32Window, String) = CLE__MENU.ScegliStampante
+    Try
+      Run(Sub()
+            Dim app As New TestApp
+            Dim frm As FRMPABOLL = Fattura(app)
+            CLE__MENU.ScegliStampante = Function(w) "Ufficio"
+            Clic(frm.tlbImpostaStampante)
+            CLE__MENU.ScegliStampante = Function(w) ""
+            Clic(frm.tlbImpostaStampante)
+            Clic(frm.tlbStampa)
+            Assert.Empty(app.Errori())
+            Assert.Equal("Ufficio", frm.oMenu.LavoriStampa.Single().strStampante)
+            frm.Close()
+          End Sub)
+    Finally
+      CLE__MENU.ScegliStampante = scegli
+    End Try
   End Sub
 End Class
