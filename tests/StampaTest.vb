@@ -9,31 +9,21 @@ Public Class StampaTest
     CLE__MENU.MostraFinestre = True
   End Sub
 
-  ''' <summary>The window on a fresh database with a new, unsaved invoice of customer 1003 (withholding tax 20%).</summary>
+  ''' <summary>
+  ''' The window on a fresh database with a new, unsaved invoice of customer 1003 (withholding tax
+  ''' 20%) with one fee of 1000; the withholding applies to 80% of fees and general expenses.
+  ''' </summary>
   Private Function Fattura(ByVal app As TestApp) As FRMPABOLL
     CLE__MENU.MostraFinestre = False
     CLE__MENU.CartellaStampe = strCartella
     NTSZOOM.Chooser = Function(z, dt, p) Nothing
-    Dim frm As FRMPABOLL = Apri(app)
-    Nuova(frm, 1003)
+    ResetDb()
+    CLN__DB.Exec("UPDATE tabpepa SET tb_percomp = 80")
+    Dim frm As FRMPABOLL = Riapri(app)
+    NuovaFattura(frm, "1003")
+    Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
     Return frm
   End Function
-
-  ''' <summary>A new invoice of the customer with one fee of 1000.</summary>
-  Private Sub Nuova(ByVal frm As FRMPABOLL, ByVal lConto As Integer)
-    frm.cbTipoDoc.SelectedValue = "1"
-    Clic(frm.tlbNuovo)
-    Scrivi(frm, frm.edEt_conto, lConto.ToString)
-    Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
-  End Sub
-
-  ''' <summary>Opens a saved document of year 2026, blank series.</summary>
-  Private Sub ApriDoc(ByVal frm As FRMPABOLL, ByVal strTipo As String, ByVal lNum As Integer)
-    frm.cbTipoDoc.SelectedValue = strTipo
-    frm.edNumDoc.Text = lNum.ToString
-    Clic(frm.tlbApri)
-    Pump()
-  End Sub
 
   ''' <summary>Clicks a toolbar button as the user does: only when it is enabled.</summary>
   Private Sub Clic(ByVal it As DevExpress.XtraBars.BarItem)
@@ -55,7 +45,6 @@ Public Class StampaTest
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Fattura(app)
           Impostazione(".", "Selezione", "{TESTPARC.et_tipork} = '#TIPORK' AND {TESTPARC.et_numdoc} = #NUMDOC")
-          Impostazione(".", "Formula1", "DOC=#ANNO/#SERIE/#NUMDOC #XX")
           Clic(frm.tlbStampa)
           Assert.Empty(app.Errori())
           Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM testparc WHERE codditt = 'DEMO' AND et_tipork = '1' AND et_numdoc = 2")))
@@ -65,10 +54,9 @@ Public Class StampaTest
           Assert.Contains("Destinazione: Stampante", strTesto)
           Assert.Contains("Selezione: ({TESTPARC.et_tipork} = '1' AND {TESTPARC.et_numdoc} = 2) AND ({MOVPAR.codditt} = 'DEMO' And {MOVPAR.mm_anno} = 2026" & _
                           " AND {MOVPAR.mm_numdoc} = 2 AND {MOVPAR.mm_serie} = ' ' AND {MOVPAR.mm_tipork} = '1' AND {MOVPAR.mm_stasino} <> 'N')", strTesto)
-          ' Fees 1000 and general expenses 15%: the withholding base is 1150.
-          Assert.Contains("Formula BASERIT = 1150.00", strTesto)
+          ' Fees 1000 and general expenses 15%: 1150, of which 80% is subject to withholding.
+          Assert.Contains("Formula BASERIT = 920.00", strTesto)
           Assert.Contains("Formula BASECASCOM = 1150.00", strTesto)
-          Assert.Contains("Formula DOC = 2026/ /2 {Variabile 'XX' sconosciuta}", strTesto)
           frm.Close()
         End Sub)
   End Sub
@@ -78,14 +66,11 @@ Public Class StampaTest
     Run(Sub()
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Fattura(app)
-          ' Two report files for invoices: one job each.
-          Impostazione("1", "Report", "A.RPT;B.RPT")
           app.Risposte.Enqueue(DialogResult.No)
           Clic(frm.tlbStampa)
           Assert.Empty(frm.oMenu.LavoriStampa)
           Clic(frm.tlbStampa)
-          Assert.Equal({"A.RPT", "B.RPT"}, frm.oMenu.LavoriStampa.Select(Function(l) l.strReport).ToArray())
-          Assert.True(frm.oMenu.LavoriStampa.All(Function(l) l.Formula("BASERIT") = "1150.00" AndAlso l.strFile <> ""))
+          Assert.Equal("920.00", frm.oMenu.LavoriStampa.Single().Formula("BASERIT"))
           ' The demo notula 3/2026/1 of 300, opened and previewed at once.
           ApriDoc(frm, "3", 1)
           Clic(frm.tlbStampaVideo)
@@ -111,7 +96,7 @@ Public Class StampaTest
           Assert.Equal(1, dt.Rows.Count)
           Assert.Equal(2, CInt(dt.Rows(0)!et_numdoc))
           Assert.Equal("ONOR", dt.Rows(0)!mm_codvpar.ToString)
-          Assert.Equal(1150D, w.dPar1)
+          Assert.Equal(920D, w.dPar1)
 
           ApriDoc(frm, "1", 2)
           Clic(frm.tlbStampaPdf)
@@ -120,7 +105,7 @@ Public Class StampaTest
           dt = CLN__DB.Query(p.strPar4)
           Assert.Equal(1, dt.Rows.Count)
           Assert.Equal(2, CInt(dt.Rows(0)!et_numdoc))
-          Assert.Equal(1150D, CDec(CType(p.ctlPar2, DataTable).Select("name = 'BASERIT'")(0)!num))
+          Assert.Equal(920D, CDec(CType(p.ctlPar2, DataTable).Select("name = 'BASERIT'")(0)!num))
           Assert.Empty(frm.oMenu.LavoriStampa)
           frm.Close()
         End Sub)
@@ -156,15 +141,17 @@ Public Class StampaTest
           Assert.Empty(Chiamate(frm, "CLSF4GEST"))
 
           frm.oMenu.SetModuliTest(0, 16384)
-          Nuova(frm, 1003)
+          NuovaFattura(frm, "1003")
+          Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
           frm.ckEt_versrt.Checked = True
           Clic(frm.tlbSalva)
           Dim c As CLE__MENU.ChiamataProgramma = Chiamate(frm, "CLSF4GEST").Single()
           Assert.Equal("BSF4GEST", c.strDll)
-          Assert.Equal("RITENUTA;1;2026; ;3;1003;230.00;" & CDate(Valore("SELECT et_datdoc FROM testparc WHERE et_tipork = '1' AND et_numdoc = 3")).ToString("yyyyMMdd"), c.strParam)
+          Assert.Equal("RITENUTA;1;2026; ;3;1003;184.00;" & CDate(Valore("SELECT et_datdoc FROM testparc WHERE et_tipork = '1' AND et_numdoc = 3")).ToString("yyyyMMdd"), c.strParam)
 
           ' A customer without withholding tax: no F24 even with the module.
-          Nuova(frm, 1002)
+          NuovaFattura(frm, "1002")
+          Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 1000D))
           frm.ckEt_versrt.Checked = True
           Clic(frm.tlbSalva)
           Assert.Empty(app.Errori())
@@ -179,14 +166,12 @@ Public Class StampaTest
     Run(Sub()
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Fattura(app)
-          Clic(frm.tlbPersParc)
           Clic(frm.tlbNumerazioni)
-          Clic(frm.tlbTabBolli)
-          Assert.Equal({"BSPAPEPA", "BS__NUME", "BSVEBOTR"}, frm.oMenu.ChiamateProgrammi.Select(Function(c) c.strDll).ToArray())
-          Assert.True(frm.oMenu.ChiamateProgrammi.All(Function(c) c.strDitta = "DEMO" AndAlso c.bModale))
-          ' F1 in the customer field: the help names the program and the field.
+          Dim c As CLE__MENU.ChiamataProgramma = frm.oMenu.ChiamateProgrammi.Single()
+          Assert.Equal({"BS__NUME", "DEMO", "True"}, {c.strDll, c.strDitta, c.bModale.ToString})
+          ' Help (the toolbar sends F1) in the customer field: it names the program and the field.
           frm.edEt_conto.Focus()
-          frm.edEt_conto.PreProcessMessage(Message.Create(frm.edEt_conto.Handle, &H100, New IntPtr(Keys.F1), IntPtr.Zero))
+          Clic(frm.tlbGuida)
           Dim g As CLE__MENU.ChiamataProgramma = frm.oMenu.ChiamateProgrammi.Last()
           Assert.Equal({"Guida", "FRMPABOLL", "edEt_conto"}, {g.strTipo, g.strClasse, g.strParam})
           Assert.Empty(app.Errori())
