@@ -26,7 +26,6 @@ Partial Public Class CLE__MENU
     Public bModale As Boolean
     ''' <summary>Text of the call and its parameters, as they were when the program was called.</summary>
     Public strTesto As String = ""
-    Public Finestra As Form
   End Class
 
   Public Class LavoroStampa
@@ -38,7 +37,6 @@ Partial Public Class CLE__MENU
     Public strStampante As String = ""
     ''' <summary>File written by ReportPEVai (empty until then).</summary>
     Public strFile As String = ""
-    Public Finestra As Form
     Public Function Formula(ByVal strNome As String) As String
       For Each kv As KeyValuePair(Of String, String) In Formule
         If kv.Key.Equals(strNome, StringComparison.OrdinalIgnoreCase) Then Return kv.Value
@@ -90,8 +88,8 @@ Partial Public Class CLE__MENU
   ''' <summary>Help of a program (F1 in its window): a plain window naming the program and the field it was asked from.</summary>
   Public Overridable Sub Guida(ByVal strProg As String, ByVal strCampo As String)
     Dim strTesto As String = "Guida del programma " & strProg & vbCrLf & "Campo: " & strCampo & vbCrLf
-    ChiamateProgrammi.Add(New ChiamataProgramma With {.strTipo = "Guida", .strClasse = strProg, .strParam = strCampo, .strTesto = strTesto, _
-                                                      .Finestra = MostraTesto("Guida - " & strProg, strTesto)})
+    ChiamateProgrammi.Add(New ChiamataProgramma With {.strTipo = "Guida", .strClasse = strProg, .strParam = strCampo, .strTesto = strTesto})
+    MostraTesto("Guida - " & strProg, strTesto)
   End Sub
 
   ''' <summary>Zooms of other programs; FRM__HLDI (companies) lets the user choose a company and puts it in oParam.Ditta.</summary>
@@ -118,7 +116,7 @@ Partial Public Class CLE__MENU
                  "Ditta: " & strDitta & vbCrLf & "Programma: " & strNomProg & vbCrLf & "Parametro: " & strParam & vbCrLf & _
                  "oParam: " & If(oParam Is Nothing, "(nessuno)", vbCrLf & Descrivi(oParam, "  ")) & vbCrLf
     ChiamateProgrammi.Add(c)
-    If bMostra Then c.Finestra = MostraTesto(strClass & " (programma non disponibile)", c.strTesto)
+    If bMostra Then MostraTesto(strClass & " (programma non disponibile)", c.strTesto)
     Return c
   End Function
 
@@ -154,15 +152,14 @@ Partial Public Class CLE__MENU
   End Function
 
   ''' <summary>Shows the text in a plain, non-modal window (none when MostraFinestre is False).</summary>
-  Public Shared Function MostraTesto(ByVal strTitolo As String, ByVal strTesto As String) As Form
-    If Not MostraFinestre Then Return Nothing
+  Public Shared Sub MostraTesto(ByVal strTitolo As String, ByVal strTesto As String)
+    If Not MostraFinestre Then Return
     Dim frm As New Form With {.Text = strTitolo, .Size = New Size(640, 480), .StartPosition = FormStartPosition.CenterScreen}
     Dim tb As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Fill, _
                                 .Font = New Font(FontFamily.GenericMonospace, 9), .Text = strTesto.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)}
     frm.Controls.Add(tb)
     frm.Show()
-    Return frm
-  End Function
+  End Sub
 
   ''' <summary>The companies in a list: double click or OK chooses, Cancel gives "".</summary>
   Private Shared Function ScegliDittaFinestra(ByVal dt As DataTable, ByVal strCorrente As String) As String
@@ -264,7 +261,7 @@ Partial Public Class CLE__MENU
     Directory.CreateDirectory(CartellaStampe)
     l.strFile = Path.Combine(CartellaStampe, l.strProg & "_" & Now.ToString("yyyyMMdd_HHmmss_fff") & "_" & l.nJob & ".txt")
     File.WriteAllText(l.strFile, sb.ToString)
-    If l.nDestin = ENUM_STAMPA.Video Then l.Finestra = MostraTesto("Anteprima - " & l.strReport, sb.ToString)
+    If l.nDestin = ENUM_STAMPA.Video Then MostraTesto("Anteprima - " & l.strReport, sb.ToString)
     Return 1
   End Function
 

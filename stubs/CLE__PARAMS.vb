@@ -8,7 +8,7 @@ Public Class CLE__CLDP
   Public strParam As String = ""
   Public strOpen As String = ""
   Public strPar1 As String = "", strPar2 As String = "", strPar3 As String = "", strPar4 As String = "", strPar5 As String = ""
-  Public bPar1 As Boolean, bPar2 As Boolean, bPar3 As Boolean, bPar4 As Boolean, bPar5 As Boolean
+  Public bPar1 As Boolean, bPar4 As Boolean, bPar5 As Boolean
   Public dPar1 As Decimal, dPar2 As Decimal, dPar3 As Decimal, dPar4 As Decimal, dPar5 As Decimal
   Public ctlPar1 As Object, ctlPar2 As Object
 End Class
