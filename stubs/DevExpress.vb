@@ -3,18 +3,12 @@
 ' ToolStrip, a bar item a ToolStrip button or menu item. The grid (XtraGrid) is in NTSGrid.vb.
 Namespace Global.DevExpress.Utils
   Public Enum HorzAlignment
-    [Default]
-    Near
-    Center
     Far
   End Enum
   Public Enum WordWrap
-    [Default]
     Wrap
-    NoWrap
   End Enum
   Public Enum DefaultBoolean
-    [True]
     [False]
     [Default]
   End Enum
@@ -39,11 +33,7 @@ End Namespace
 
 Namespace Global.DevExpress.LookAndFeel
   Public Enum LookAndFeelStyle
-    Flat
     UltraFlat
-    Style3D
-    Office2003
-    Skin
   End Enum
   Public Class UserLookAndFeel
     Public Style As LookAndFeelStyle
@@ -53,19 +43,12 @@ End Namespace
 
 Namespace Global.DevExpress.XtraEditors.Controls
   Public Enum BorderStyles
-    [Default]
     NoBorder
     Simple
     Flat
-    HotFlat
-    UltraFlat
-    Style3D
-    Office2003
   End Enum
   Public Enum ButtonPredefines
-    Ellipsis
     Combo
-    Glyph
   End Enum
   Public Enum TextEditStyles
     Standard
@@ -177,28 +160,17 @@ End Namespace
 
 Namespace Global.DevExpress.XtraBars
   Public Enum BarItemPaintStyle
-    Standard
-    Caption
     CaptionInMenu
-    CaptionGlyph
   End Enum
   Public Enum BarDockStyle
-    None
-    Left
     Top
-    Right
-    Bottom
-    Standalone
   End Enum
   Public Enum BarItemLinkAlignment
-    [Default]
-    Left
     Right
   End Enum
   Public Enum BarButtonStyle
     [Default]
     Check
-    DropDown
     CheckDropDown
   End Enum
 
