@@ -2,7 +2,7 @@
 ' a control whose NTSDbField is "table.column" (check boxes: NTSText.NTSDbField) is bound to that
 ' column when the BindingSource lists that table. Text boxes, memos and labels show Text, combos
 ' and check boxes NTSValue. A value goes back to the row on validation, and at once when
-' the program changes an unfocused control (or sets NTSTextDB), only when it differs from the
+' the program changes an unfocused control (or sets an NTS text box's Text), only when it differs from the
 ' field's; a field the program changes in the current row is shown again. DBNull shows as empty (numbers as 0).
 Public NotInheritable Class NTSBinding
   Private Sub New()

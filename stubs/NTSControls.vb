@@ -14,7 +14,7 @@ End Class
 ''' A coded field (NTSSetParamTabe) or NTSForzaVisZoom shows a zoom button; the button or F5 raise
 ''' NTSZoomGest, and when no handler takes it the window's zoom (the F5 bar item, else
 ''' FRM__CHIL.NTSCallStandardZoom) runs. ValidatedAndChanged follows Validated when the text
-''' differs from the one it had on Enter.
+''' differs from the one it had on Enter or the program last set.
 ''' </summary>
 Public Class NTSTextBox
   Inherits TextBox
@@ -79,9 +79,25 @@ Public Class NTSTextBox
     End Get
     Set(ByVal value As Object)
       Text = NTSFormatValue(value)
+    End Set
+  End Property
+
+  ''' <summary>Text the program sets is no user's change (it becomes NTSOldValue) and reaches the bound field at once.</summary>
+  Public Overrides Property Text As String
+    Get
+      Return MyBase.Text
+    End Get
+    Set(ByVal value As String)
+      MyBase.Text = value
+      NTSOldValue = MyBase.Text
       NTSBinding.Scrivi(Me)
     End Set
   End Property
+
+  ''' <summary>The editor's own formatting of what the user typed: still the user's change.</summary>
+  Protected Sub Formatta(ByVal s As String)
+    MyBase.Text = s
+  End Sub
 
   Public Property EditValue As Object
     Get
@@ -208,7 +224,7 @@ Public Class NTSTextBoxNum
       e.Cancel = True
       Return
     End If
-    Text = NTSFormatValue(d)
+    Formatta(NTSFormatValue(d))
     MyBase.OnValidating(e)
   End Sub
 End Class
@@ -248,7 +264,7 @@ Public Class NTSTextBoxData
         e.Cancel = True
         Return
       End If
-      Text = d.ToShortDateString
+      Formatta(d.ToShortDateString)
     End If
     MyBase.OnValidating(e)
   End Sub

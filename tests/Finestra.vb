@@ -112,10 +112,10 @@ Public Module Ui
 End Module
 
 Public Module Azioni
-  ''' <summary>Types a value in a field of the window and leaves it, as a user does.</summary>
-  Public Sub Scrivi(ByVal frm As FRM__CHIL, ByVal ctl As Control, ByVal strTesto As String)
+  ''' <summary>Types a value in a field of the window and leaves it, as a user does (typing is not setting Text).</summary>
+  Public Sub Scrivi(ByVal frm As FRM__CHIL, ByVal ctl As TextBox, ByVal strTesto As String)
     ctl.Focus()
-    ctl.Text = strTesto
+    ctl.SelectAll() : ctl.SelectedText = strTesto
     frm.ValidaLastControl()
     Pump()
   End Sub

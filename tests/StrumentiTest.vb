@@ -143,4 +143,22 @@ Public Class StrumentiTest
           frm.Close()
         End Sub)
   End Sub
+
+  <Fact>
+  Public Sub TestoDelProgrammaNonEUnaModificaDellUtente()
+    Run(Sub()
+          Dim app As New TestApp
+          ' Closing an unchanged saved notula asks nothing.
+          Dim frm As FRMPABOLL = Apri(app, "APRI;3;2026; ;1")
+          frm.Close()
+          Assert.DoesNotContain(app.Messaggi, Function(m) m.StartsWith("ASK:"))
+          ' The payment passed is set after the customer (whose own payment is 3) and is the one saved.
+          app.Risposte.Enqueue(DialogResult.No)
+          frm = Riapri(app, "NUOV;3; ;1003;2;2;;1;Rif. pratica 88")
+          Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 100D))
+          frm.tlbSalva.PerformClick()
+          Assert.Equal(1, CInt(Valore("SELECT et_codpaga FROM testparc WHERE et_tipork = '3' AND et_riferim = 'Rif. pratica 88'")))
+          frm.Close()
+        End Sub)
+  End Sub
 End Class
