@@ -123,7 +123,7 @@ Public Class NTSTextBox
     Return MyBase.Focus()
   End Function
 
-  ''' <summary>A code that does not exist in the field's table (destinations: of CliePerDestdiv) is refused.</summary>
+  ''' <summary>A code that does not exist in the field's table (destinations: of CliePerDestdiv) is refused: the field shows again the bound value.</summary>
   Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
     Dim frm As FRM__CHIL = TryCast(FindForm(), FRM__CHIL)
     Dim strCod As String = Text.Trim
@@ -133,6 +133,7 @@ Public Class NTSTextBox
       If Not frm.oMenu.ValCodiceDb(strCod, frm.DittaCorrente, CLE__MENU.TabelleNum(NTSTabella)(0), If(TypeOf Me Is NTSTextBoxNum, "N", "S"), "", dt, _
                                    If(CliePerDestdiv Is Nothing, "", CliePerDestdiv.Text), "", "") Then
         Errore("Codice inesistente per '" & strNomeCampo & "': " & strCod)
+        For Each b As Binding In DataBindings : b.ReadValue() : Next
         e.Cancel = True
         Return
       End If

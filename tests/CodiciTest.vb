@@ -40,6 +40,19 @@ Public Class CodiciTest
   End Sub
 
   <Fact>
+  Public Sub CodiceRifiutatoLasciaNelCampoIlValoreDelDocumento()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Apri(app)
+          NuovaFattura(frm, "1002")
+          Scrivi(frm, frm.edEt_conto, "7777")
+          Assert.Contains(app.Errori(), Function(m) m.Contains("7777"))
+          Assert.Equal("1002", frm.edEt_conto.Text)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
   Public Sub ZoomClienteRestituisceIlCodiceScelto()
     Dim zoom As New List(Of String)
     Try
