@@ -317,12 +317,17 @@ Public Class NTSGridView
     Return Convert.ChangeType(d, dc.DataType)
   End Function
 
+  ''' <summary>Writes a cell's value to its row; a numeric coded column refuses a code not in its table, as a coded field does.</summary>
   Friend Sub Scrivi(ByVal h As Integer, ByVal col As NTSGridColumn, ByVal v As Object)
     Dim dt As DataTable = NTSGetDataTable()
     If col Is Nothing OrElse dt Is Nothing OrElse Not dt.Columns.Contains(col.FieldName) Then Return
     Dim dc As DataColumn = dt.Columns(col.FieldName)
     Try
       v = ConvVal(v, dc, col)
+      If col.NTSTabella <> 0 AndAlso Not TypeOf v Is String AndAlso CLN__STD.NTSCDec(v) <> 0 AndAlso Not oMenu.ValCodiceDb(CLN__STD.NTSCStr(v), _
+         CType(GridControl.FindForm, FRM__CHIL).DittaCorrente, CLE__MENU.TabelleNum(col.NTSTabella)(0), "N", "", Nothing, "", "", "") Then
+        Throw New ArgumentException("Codice inesistente per '" & col.Caption & "': " & CLN__STD.NTSCStr(v))
+      End If
       If h < 0 OrElse h >= RowCount Then
         If Not bInsert Then Return
         bInt = True

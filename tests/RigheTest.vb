@@ -50,6 +50,18 @@ Public Class RigheTest
   End Sub
 
   <Fact>
+  Public Sub ContropartitaInesistenteRifiutataNellaRiga()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 100D, "ec_controp", 4999D)
+          Assert.Contains(app.Errori(), Function(m) m.Contains("4999"))
+          Assert.Equal(4001, CInt(frm.oCleBoll.dttEC.Rows(0)!ec_controp))
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
   Public Sub TotaliArrivanoAiCampiESeguonoIlFlagSpeseGenerali()
     Run(Sub()
           Dim app As New TestApp
