@@ -50,9 +50,10 @@ Public Class NTSTextBox
   End Property
 
   Private Sub AggiornaZoom()
-    lbZoom.Visible = NTSTabella <> 0 OrElse bForzaVisZoom OrElse NTSZoomName <> ""
-    ' The zoom button covers the right edge: text beside it starts on the left.
-    If lbZoom.Visible Then TextAlign = HorizontalAlignment.Left
+    Dim bZoom As Boolean = NTSTabella <> 0 OrElse bForzaVisZoom OrElse NTSZoomName <> ""
+    lbZoom.Visible = bZoom
+    ' The zoom button covers the right edge: text beside it starts on the left (also on a tab page not shown yet).
+    If bZoom Then TextAlign = HorizontalAlignment.Left
   End Sub
 
   Public Sub NTSSetParamTabe(ByVal oMenu As Object, ByVal strCaption As String, ByVal nTabella As Integer, Optional ByVal bControlla As Boolean = True)

@@ -132,6 +132,9 @@ Public Class CodiciTest
             Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:") AndAlso m.Contains("destinazione"))
             Assert.Equal({"ZOOMDESTDIV:1003"}, zoom)
             Assert.Equal("1", Testa(frm, "et_coddest"))
+            ' The code shows on the field's left, clear of its zoom button (the field is on a later tab).
+            Assert.Equal("1", frm.edEt_coddest.Text)
+            Assert.InRange(frm.edEt_coddest.GetPositionFromCharIndex(0).X, 0, frm.edEt_coddest.Width \ 2)
             Assert.Equal("Verdi - Magazzino", Testa(frm, "xx_coddest"))
             Assert.Empty(note)
             ' Rossi has notes, and so has its destination.
