@@ -116,11 +116,11 @@ Public Class NTSZOOM
     Return dt
   End Function
 
-  ''' <summary>The list window: a filter (prefilled by the fast zoom), the grid, OK and Cancel.</summary>
+  ''' <summary>The list window: a filter (prefilled by the fast zoom; a zero code filters nothing), the grid, OK and Cancel.</summary>
   Private Shared Function MostraLista(ByVal strZoom As String, ByVal dt As DataTable, ByVal oPar As CLE__PATB, ByVal strFast As String, ByVal bMulti As Boolean) As DataRow()
     Using frm As New Form, edFiltro As New TextBox, gr As New DataGridView, ok As New Button, ko As New Button, ckLiv2 As New CheckBox
       frm.Text = "Zoom " & strZoom : frm.ClientSize = New Size(640, 420) : frm.StartPosition = FormStartPosition.CenterScreen
-      edFiltro.SetBounds(8, 8, 400, 22) : edFiltro.Text = strFast.Trim
+      edFiltro.SetBounds(8, 8, 400, 22) : edFiltro.Text = If(strFast.Trim = "0", "", strFast.Trim)
       gr.SetBounds(8, 36, 624, 340) : gr.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
       gr.ReadOnly = True : gr.AllowUserToAddRows = False : gr.AllowUserToDeleteRows = False
       gr.SelectionMode = DataGridViewSelectionMode.FullRowSelect : gr.MultiSelect = bMulti

@@ -75,6 +75,29 @@ Public Class CodiciTest
   End Sub
 
   <Fact>
+  Public Sub ZoomDiUnCodiceZeroNonFiltraLaLista()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(app)
+          Dim nRighe As Integer = -1
+          ' The list window itself: its rows are counted when it is idle, then it is cancelled.
+          Dim leggi As EventHandler = Sub()
+                                        Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Text = "Zoom ZOOMANAGRA")
+                                        If f Is Nothing Then Return
+                                        nRighe = f.Controls.OfType(Of DataGridView).Single.RowCount
+                                        f.Close()
+                                      End Sub
+          AddHandler Application.Idle, leggi
+          frm.edEt_conto.Focus()
+          frm.tlbZoom.PerformClick()
+          RemoveHandler Application.Idle, leggi
+          Assert.Equal("0", frm.edEt_conto.Text)
+          Assert.Equal(4, nRighe)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
   Public Sub CodicePagamentoDecideLaDataPrimoPagamento()
     Run(Sub()
           Dim app As New TestApp
