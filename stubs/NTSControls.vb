@@ -142,6 +142,12 @@ Public Class NTSTextBox
     MyBase.OnValidating(e)
   End Sub
 
+  ''' <summary>A field is drawn above the labels beside it: Mono's wider font makes a label reach into the field.</summary>
+  Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
+    MyBase.OnParentChanged(e)
+    If Parent IsNot Nothing Then BringToFront()
+  End Sub
+
   Protected Overrides Sub OnEnter(ByVal e As EventArgs)
     NTSOldValue = Text
     MyBase.OnEnter(e)

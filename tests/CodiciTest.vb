@@ -155,9 +155,11 @@ Public Class CodiciTest
             Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:") AndAlso m.Contains("destinazione"))
             Assert.Equal({"ZOOMDESTDIV:1003"}, zoom)
             Assert.Equal("1", Testa(frm, "et_coddest"))
-            ' The code shows on the field's left, clear of its zoom button (the field is on a later tab).
+            ' The code shows: nothing covers it, neither the field's zoom button nor the label beside it (the field is on a later tab).
+            Dim pt As New Drawing.Point(frm.edEt_coddest.GetPositionFromCharIndex(0).X + 2, frm.edEt_coddest.Height \ 2)
             Assert.Equal("1", frm.edEt_coddest.Text)
-            Assert.InRange(frm.edEt_coddest.GetPositionFromCharIndex(0).X, 0, frm.edEt_coddest.Width \ 2)
+            Assert.Null(frm.edEt_coddest.GetChildAtPoint(pt))
+            Assert.Same(frm.edEt_coddest, frm.edEt_coddest.Parent.GetChildAtPoint(pt + New Drawing.Size(frm.edEt_coddest.Location)))
             Assert.Equal("Verdi - Magazzino", Testa(frm, "xx_coddest"))
             Assert.Empty(note)
             ' Rossi has notes, and so has its destination.
