@@ -18,38 +18,38 @@ Public Class NTSZOOM
     strFastZoom = ""
     Dim strCod As String = ""
     Dim bMulti As Boolean = False
-    Dim dt As DataTable
+    Dim carica As Func(Of String, DataTable)
     Dim nTab As Integer
     Select Case strZoom.ToUpper
       Case "ZOOMANAGRA"
-        dt = CLN__DB.Query("SELECT an_conto, an_descr1, an_tipo, an_citta FROM anagra WHERE codditt = @p0 AND (@p1 = '' OR an_tipo = @p1) ORDER BY an_conto", _
+        carica = Function(f) Lista(f, "SELECT an_conto, an_descr1, an_tipo, an_citta FROM anagra WHERE codditt = @p0 AND (@p1 = '' OR an_tipo = @p1) ORDER BY an_conto", _
                            strDitta, oPar.strTipo.Trim)
         strCod = "an_conto"
       Case "ZOOMDESTDIV"
-        dt = CLN__DB.Query("SELECT dd_coddest, dd_nomdest, dd_locdest FROM destdiv WHERE codditt = @p0 AND dd_conto = @p1 ORDER BY dd_coddest", strDitta, oPar.lContoCF)
+        carica = Function(f) Lista(f, "SELECT dd_coddest, dd_nomdest, dd_locdest FROM destdiv WHERE codditt = @p0 AND dd_conto = @p1 ORDER BY dd_coddest", strDitta, oPar.lContoCF)
         strCod = "dd_coddest"
       Case "ZOOMABICAB"
-        dt = CLN__DB.Query("SELECT tb_codcab, tb_descab, tb_codabi FROM tabcab WHERE codditt = @p0 AND (@p1 = 0 OR tb_codabi = @p1) ORDER BY tb_codabi, tb_codcab", _
+        carica = Function(f) Lista(f, "SELECT tb_codcab, tb_descab, tb_codabi FROM tabcab WHERE codditt = @p0 AND (@p1 = 0 OR tb_codabi = @p1) ORDER BY tb_codabi, tb_codcab", _
                            strDitta, CLN__STD.NTSCInt(oPar.strDescr))
         strCod = "tb_codcab"
       Case "ZOOMSUBCOMM"
-        dt = CLN__DB.Query("SELECT sc_subcomm, sc_descr FROM subcomm WHERE codditt = @p0 AND sc_comme = @p1 ORDER BY sc_subcomm", strDitta, oPar.lCommessa)
+        carica = Function(f) Lista(f, "SELECT sc_subcomm, sc_descr FROM subcomm WHERE codditt = @p0 AND sc_comme = @p1 ORDER BY sc_subcomm", strDitta, oPar.lCommessa)
         strCod = "sc_subcomm"
       Case "ZOOMTABCAUS"
-        dt = CLN__DB.Query("SELECT tb_codcaur, tb_descaur FROM tabcaur WHERE codditt = @p0 ORDER BY tb_codcaur", strDitta)
+        carica = Function(f) Lista(f, "SELECT tb_codcaur, tb_descaur FROM tabcaur WHERE codditt = @p0 ORDER BY tb_codcaur", strDitta)
         strCod = "tb_codcaur"
       Case "ZOOMCLIBANC"
-        dt = CLN__DB.Query("SELECT ab_abi, ab_cab, ab_banc1, ab_banc2 FROM anagbanc WHERE codditt = @p0 AND ab_conto = @p1 ORDER BY ab_abi, ab_cab", _
+        carica = Function(f) Lista(f, "SELECT ab_abi, ab_cab, ab_banc1, ab_banc2 FROM anagbanc WHERE codditt = @p0 AND ab_conto = @p1 ORDER BY ab_abi, ab_cab", _
                            strDitta, CLN__STD.NTSCInt(strIn))
       Case "ZOOMDITTE"
-        dt = CLE__MENU.ElencoDitte()
+        carica = Function(f) CLE__MENU.ElencoDitte()
         strCod = "codditt"
       Case "ZOOMMOVATT"
-        dt = ListaAttivita(strDitta, oPar)
+        carica = Function(f) ListaAttivita(f, strDitta, oPar)
         bMulti = oPar.bFlag1
       Case "ZOOMTESTMAG"
         ' The condition comes from the entity (GetWhereHltmAcconti), built only from its own values.
-        dt = CLN__DB.Query("SELECT et_tipork, et_anno, et_serie, et_numdoc, et_datdoc, et_conto, et_totdoc FROM testparc WHERE " & _
+        carica = Function(f) Lista(f, "SELECT et_tipork, et_anno, et_serie, et_numdoc, et_datdoc, et_conto, et_totdoc FROM testparc WHERE " & _
                            If(oPar.strDescr.Trim = "", "codditt = @p0", oPar.strDescr) & " ORDER BY et_anno, et_serie, et_numdoc", strDitta)
         bMulti = True
       Case Else
@@ -59,15 +59,16 @@ Public Class NTSZOOM
         Dim strSql As String = "SELECT " & a(1) & ", " & a(2) & " FROM " & a(0) & " WHERE codditt = @p0"
         If a(3) <> "" AndAlso lFiltro <> 0 Then strSql &= " AND " & a(3) & " = @p1"
         If nTab = 3 Then strSql &= " AND an_tipo = 'C'"
-        dt = CLN__DB.Query(strSql & " ORDER BY " & a(1), strDitta, lFiltro)
+        carica = Function(f) Lista(f, strSql & " ORDER BY " & a(1), strDitta, lFiltro)
         strCod = a(1)
     End Select
 
+    Dim dt As DataTable = carica("")
     Dim drScelte As DataRow()
     If Chooser IsNot Nothing Then
       drScelte = Chooser(strZoom.ToUpper, dt, oPar)
     Else
-      drScelte = MostraLista(strZoom, dt, oPar, strFast, bMulti)
+      drScelte = MostraLista(strZoom, carica, oPar, strFast, bMulti)
     End If
 
     Select Case strZoom.ToUpper
@@ -97,13 +98,13 @@ Public Class NTSZOOM
   ''' Activities of ZOOMMOVATT: with bFlag1 the customer's activities still to invoice (none linked
   ''' or pending in the document), without it those linked to the document row nFase.
   ''' </summary>
-  Private Shared Function ListaAttivita(ByVal strDitta As String, ByVal oPar As CLE__PATB) As DataTable
+  Private Shared Function ListaAttivita(ByVal strFiltro As String, ByVal strDitta As String, ByVal oPar As CLE__PATB) As DataTable
     Const strCampi As String = "SELECT ma_progr, ma_data, ma_conto, ma_comme, ma_descr, ma_codvpar, ma_quant, ma_prezzo, ma_valore, ma_flfatt FROM movatt WHERE codditt = @p0 "
     If Not oPar.bFlag1 Then
-      Return CLN__DB.Query(strCampi & "AND ma_tipork = @p1 AND ma_anno = @p2 AND ma_serie = @p3 AND ma_numdoc = @p4 AND ma_riga = @p5 ORDER BY ma_data, ma_progr", _
+      Return Lista(strFiltro, strCampi & "AND ma_tipork = @p1 AND ma_anno = @p2 AND ma_serie = @p3 AND ma_numdoc = @p4 AND ma_riga = @p5 ORDER BY ma_data, ma_progr", _
                            strDitta, oPar.strTipo, oPar.nAnno, oPar.strCin, oPar.lNumreg, oPar.nFase)
     End If
-    Dim dt As DataTable = CLN__DB.Query(strCampi & "AND ma_conto = @p1 AND ma_flfatt <> 'S' AND ma_numdoc = 0 AND ma_data <= @p2 ORDER BY ma_data, ma_progr", _
+    Dim dt As DataTable = Lista(strFiltro, strCampi & "AND ma_conto = @p1 AND ma_flfatt <> 'S' AND ma_numdoc = 0 AND ma_data <= @p2 ORDER BY ma_data, ma_progr", _
                                         strDitta, oPar.lContoCF, If(IsDate(oPar.strDatreg), CLN__STD.NTSCDate(oPar.strDatreg), New Date(2999, 12, 31)))
     Dim ds As DataSet = TryCast(oPar.oParam, DataSet)
     If ds IsNot Nothing AndAlso ds.Tables.Contains("MOVATT") Then
@@ -117,23 +118,27 @@ Public Class NTSZOOM
   End Function
 
   ''' <summary>The list window: a filter (prefilled by the fast zoom; a zero code filters nothing), the grid, OK and Cancel.</summary>
-  Private Shared Function MostraLista(ByVal strZoom As String, ByVal dt As DataTable, ByVal oPar As CLE__PATB, ByVal strFast As String, ByVal bMulti As Boolean) As DataRow()
+  Private Shared Function MostraLista(ByVal strZoom As String, ByVal carica As Func(Of String, DataTable), ByVal oPar As CLE__PATB, ByVal strFast As String, ByVal bMulti As Boolean) As DataRow()
+    Dim dt As DataTable = Nothing
     Using frm As New Form, edFiltro As New TextBox, gr As New DataGridView, ok As New Button, ko As New Button, ckLiv2 As New CheckBox
       frm.Text = "Zoom " & strZoom : frm.ClientSize = New Size(640, 420) : frm.StartPosition = FormStartPosition.CenterScreen
       edFiltro.SetBounds(8, 8, 400, 22) : edFiltro.Text = If(strFast.Trim = "0", "", strFast.Trim)
       gr.SetBounds(8, 36, 624, 340) : gr.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
       gr.ReadOnly = True : gr.AllowUserToAddRows = False : gr.AllowUserToDeleteRows = False
       gr.SelectionMode = DataGridViewSelectionMode.FullRowSelect : gr.MultiSelect = bMulti
-      gr.DataSource = dt.DefaultView
       ok.Text = "OK" : ok.DialogResult = DialogResult.OK : ok.SetBounds(476, 386, 75, 25) : ok.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
       ko.Text = "Annulla" : ko.DialogResult = DialogResult.Cancel : ko.SetBounds(557, 386, 75, 25) : ko.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
       ckLiv2.Text = "Una riga per attività" : ckLiv2.SetBounds(8, 388, 300, 22) : ckLiv2.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
       ckLiv2.Checked = oPar.bLiv2 : ckLiv2.Visible = bMulti AndAlso strZoom.ToUpper = "ZOOMMOVATT" : ckLiv2.Enabled = oPar.nFase <> 0
       frm.Controls.AddRange(New Control() {edFiltro, gr, ok, ko, ckLiv2})
       frm.AcceptButton = ok : frm.CancelButton = ko
-      AddHandler edFiltro.TextChanged, Sub() dt.DefaultView.RowFilter = Filtro(dt, edFiltro.Text)
+      Dim filtra As Action = Sub()
+                               dt = carica(edFiltro.Text)
+                               gr.DataSource = dt
+                             End Sub
+      AddHandler edFiltro.TextChanged, Sub() filtra()
       AddHandler gr.CellDoubleClick, Sub(s, e) If e.RowIndex >= 0 Then frm.DialogResult = DialogResult.OK
-      dt.DefaultView.RowFilter = Filtro(dt, edFiltro.Text)
+      filtra()
       If frm.ShowDialog() <> DialogResult.OK Then Return Nothing
       oPar.bLiv2 = ckLiv2.Checked
       Dim l As New List(Of DataRow)
@@ -147,17 +152,10 @@ Public Class NTSZOOM
     End Using
   End Function
 
-  ''' <summary>Row filter: every word of the text must appear in one of the columns.</summary>
-  Private Shared Function Filtro(ByVal dt As DataTable, ByVal strTesto As String) As String
-    Dim l As New List(Of String)
-    For Each strParola As String In strTesto.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
-      Dim strEsc As String = String.Concat(strParola.Select(Function(c) If("[]*%".IndexOf(c) >= 0, "[" & c & "]", If(c = "'"c, "''", c.ToString))))
-      Dim lCol As New List(Of String)
-      For Each dc As DataColumn In dt.Columns
-        lCol.Add("CONVERT([" & dc.ColumnName & "], 'System.String') LIKE '%" & strEsc & "%'")
-      Next
-      l.Add("(" & String.Join(" OR ", lCol) & ")")
-    Next
-    Return String.Join(" AND ", l)
+  ''' <summary>Rows of the zoom's query where every word of the filter appears (the words go as a parameter).</summary>
+  Private Shared Function Lista(ByVal strFiltro As String, ByVal strSql As String, ByVal ParamArray args() As Object) As DataTable
+    Dim aParole As String() = strFiltro.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries). _
+      Select(Function(w) "%" & w.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_") & "%").ToArray
+    Return CLN__DB.Query("SELECT * FROM (" & strSql & ") z WHERE CAST(z AS text) ILIKE ALL (@p" & args.Length.ToString & ")", args.Concat({aParole}).ToArray)
   End Function
 End Class

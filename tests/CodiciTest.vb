@@ -79,12 +79,14 @@ Public Class CodiciTest
     Run(Sub()
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Nuova(app)
-          Dim nRighe As Integer = -1
-          ' The list window itself: its rows are counted when it is idle, then it is cancelled.
+          Dim nRighe As New List(Of Integer)
+          ' The list window itself: its rows are counted when it is idle, then filtered by a word, then it is cancelled.
           Dim leggi As EventHandler = Sub()
                                         Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Text = "Zoom ZOOMANAGRA")
                                         If f Is Nothing Then Return
-                                        nRighe = f.Controls.OfType(Of DataGridView).Single.RowCount
+                                        nRighe.Add(f.Controls.OfType(Of DataGridView).Single.RowCount)
+                                        f.Controls.OfType(Of TextBox).Single.Text = "bianchi"
+                                        nRighe.Add(f.Controls.OfType(Of DataGridView).Single.RowCount)
                                         f.Close()
                                       End Sub
           AddHandler Application.Idle, leggi
@@ -92,7 +94,7 @@ Public Class CodiciTest
           frm.tlbZoom.PerformClick()
           RemoveHandler Application.Idle, leggi
           Assert.Equal("0", frm.edEt_conto.Text)
-          Assert.Equal(4, nRighe)
+          Assert.Equal({4, 1}, nRighe)
           frm.Close()
         End Sub)
   End Sub
