@@ -14,7 +14,7 @@ End Class
 ''' A coded field (NTSSetParamTabe) or NTSForzaVisZoom shows a zoom button; the button or F5 raise
 ''' NTSZoomGest, and when no handler takes it the window's zoom (the F5 bar item, else
 ''' FRM__CHIL.NTSCallStandardZoom) runs. ValidatedAndChanged follows Validated when the text
-''' differs from the one it had on Enter.
+''' differs from the one it had on Enter or the program last set.
 ''' </summary>
 Public Class NTSTextBox
   Inherits TextBox
@@ -50,9 +50,10 @@ Public Class NTSTextBox
   End Property
 
   Private Sub AggiornaZoom()
-    lbZoom.Visible = NTSTabella <> 0 OrElse bForzaVisZoom OrElse NTSZoomName <> ""
-    ' The zoom button covers the right edge: text beside it starts on the left.
-    If lbZoom.Visible Then TextAlign = HorizontalAlignment.Left
+    Dim bZoom As Boolean = NTSTabella <> 0 OrElse bForzaVisZoom OrElse NTSZoomName <> ""
+    lbZoom.Visible = bZoom
+    ' The zoom button covers the right edge: text beside it starts on the left (also on a tab page not shown yet).
+    If bZoom Then TextAlign = HorizontalAlignment.Left
   End Sub
 
   Public Sub NTSSetParamTabe(ByVal oMenu As Object, ByVal strCaption As String, ByVal nTabella As Integer, Optional ByVal bControlla As Boolean = True)
@@ -79,9 +80,25 @@ Public Class NTSTextBox
     End Get
     Set(ByVal value As Object)
       Text = NTSFormatValue(value)
+    End Set
+  End Property
+
+  ''' <summary>Text the program sets is no user's change (it becomes NTSOldValue) and reaches the bound field at once.</summary>
+  Public Overrides Property Text As String
+    Get
+      Return MyBase.Text
+    End Get
+    Set(ByVal value As String)
+      MyBase.Text = value
+      NTSOldValue = MyBase.Text
       NTSBinding.Scrivi(Me)
     End Set
   End Property
+
+  ''' <summary>The editor's own formatting of what the user typed: still the user's change.</summary>
+  Protected Sub Formatta(ByVal s As String)
+    MyBase.Text = s
+  End Sub
 
   Public Property EditValue As Object
     Get
@@ -107,7 +124,7 @@ Public Class NTSTextBox
     Return MyBase.Focus()
   End Function
 
-  ''' <summary>A code that does not exist in the field's table (destinations: of CliePerDestdiv) is refused.</summary>
+  ''' <summary>A code that does not exist in the field's table (destinations: of CliePerDestdiv) is refused: the field shows again the bound value.</summary>
   Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
     Dim frm As FRM__CHIL = TryCast(FindForm(), FRM__CHIL)
     Dim strCod As String = Text.Trim
@@ -117,11 +134,18 @@ Public Class NTSTextBox
       If Not frm.oMenu.ValCodiceDb(strCod, frm.DittaCorrente, CLE__MENU.TabelleNum(NTSTabella)(0), If(TypeOf Me Is NTSTextBoxNum, "N", "S"), "", dt, _
                                    If(CliePerDestdiv Is Nothing, "", CliePerDestdiv.Text), "", "") Then
         Errore("Codice inesistente per '" & strNomeCampo & "': " & strCod)
+        For Each b As Binding In DataBindings : b.ReadValue() : Next
         e.Cancel = True
         Return
       End If
     End If
     MyBase.OnValidating(e)
+  End Sub
+
+  ''' <summary>A field is drawn above the labels beside it: Mono's wider font makes a label reach into the field.</summary>
+  Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
+    MyBase.OnParentChanged(e)
+    If Parent IsNot Nothing Then BringToFront()
   End Sub
 
   Protected Overrides Sub OnEnter(ByVal e As EventArgs)
@@ -208,7 +232,7 @@ Public Class NTSTextBoxNum
       e.Cancel = True
       Return
     End If
-    Text = NTSFormatValue(d)
+    Formatta(NTSFormatValue(d))
     MyBase.OnValidating(e)
   End Sub
 End Class
@@ -248,7 +272,7 @@ Public Class NTSTextBoxData
         e.Cancel = True
         Return
       End If
-      Text = d.ToShortDateString
+      Formatta(d.ToShortDateString)
     End If
     MyBase.OnValidating(e)
   End Sub

@@ -40,6 +40,19 @@ Public Class CodiciTest
   End Sub
 
   <Fact>
+  Public Sub CodiceRifiutatoLasciaNelCampoIlValoreDelDocumento()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Apri(app)
+          NuovaFattura(frm, "1002")
+          Scrivi(frm, frm.edEt_conto, "7777")
+          Assert.Contains(app.Errori(), Function(m) m.Contains("7777"))
+          Assert.Equal("1002", frm.edEt_conto.Text)
+          frm.Close()
+        End Sub)
+  End Sub
+
+  <Fact>
   Public Sub ZoomClienteRestituisceIlCodiceScelto()
     Dim zoom As New List(Of String)
     Try
@@ -59,6 +72,31 @@ Public Class CodiciTest
     Finally
       NTSZOOM.Chooser = Nothing
     End Try
+  End Sub
+
+  <Fact>
+  Public Sub ZoomDiUnCodiceZeroNonFiltraLaLista()
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(app)
+          Dim nRighe As New List(Of Integer)
+          ' The list window itself: its rows are counted when it is idle, then filtered by a word, then it is cancelled.
+          Dim leggi As EventHandler = Sub()
+                                        Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Text = "Zoom ZOOMANAGRA")
+                                        If f Is Nothing Then Return
+                                        nRighe.Add(f.Controls.OfType(Of DataGridView).Single.RowCount)
+                                        f.Controls.OfType(Of TextBox).Single.Text = "bianchi"
+                                        nRighe.Add(f.Controls.OfType(Of DataGridView).Single.RowCount)
+                                        f.Close()
+                                      End Sub
+          AddHandler Application.Idle, leggi
+          frm.edEt_conto.Focus()
+          frm.tlbZoom.PerformClick()
+          RemoveHandler Application.Idle, leggi
+          Assert.Equal("0", frm.edEt_conto.Text)
+          Assert.Equal({4, 1}, nRighe)
+          frm.Close()
+        End Sub)
   End Sub
 
   <Fact>
@@ -119,6 +157,11 @@ Public Class CodiciTest
             Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:") AndAlso m.Contains("destinazione"))
             Assert.Equal({"ZOOMDESTDIV:1003"}, zoom)
             Assert.Equal("1", Testa(frm, "et_coddest"))
+            ' The code shows: nothing covers it, neither the field's zoom button nor the label beside it (the field is on a later tab).
+            Dim pt As New Drawing.Point(frm.edEt_coddest.GetPositionFromCharIndex(0).X + 2, frm.edEt_coddest.Height \ 2)
+            Assert.Equal("1", frm.edEt_coddest.Text)
+            Assert.Null(frm.edEt_coddest.GetChildAtPoint(pt))
+            Assert.Same(frm.edEt_coddest, frm.edEt_coddest.Parent.GetChildAtPoint(pt + New Drawing.Size(frm.edEt_coddest.Location)))
             Assert.Equal("Verdi - Magazzino", Testa(frm, "xx_coddest"))
             Assert.Empty(note)
             ' Rossi has notes, and so has its destination.
