@@ -249,20 +249,11 @@ Public Class NTSTextBoxData
     Return CLN__STD.NTSCDate(o).ToShortDateString
   End Function
 
-  ''' <summary>The date, DBNull when empty (NTSTextDB gives the empty date 01/01/1900).</summary>
+  ''' <summary>The date, DBNull when empty.</summary>
   Public Overrides Function NTSParseText(ByVal s As String) As Object
     If s.Trim = "" Then Return DBNull.Value
     Return CLN__STD.NTSCDate(s)
   End Function
-
-  Public Shadows Property NTSTextDB As Object
-    Get
-      Return CLN__STD.NTSCDate(Text)
-    End Get
-    Set(ByVal value As Object)
-      MyBase.NTSTextDB = value
-    End Set
-  End Property
 
   Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
     Dim d As Date
@@ -298,20 +289,11 @@ Public Class NTSCheckBox
   Inherits CheckBox
   Public NTSCheckValue As String = "S", NTSUnCheckValue As String = "N"
   Public strNomeCampo As String = ""
-  Public ReadOnly NTSText As New NTSCheckText(Me)
+  Public ReadOnly NTSText As New NTSCheckText
   Public ReadOnly Properties As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
 
   Public Class NTSCheckText
     Public NTSDbField As String = ""
-    Private ReadOnly ck As NTSCheckBox
-    Public Sub New(ByVal oCk As NTSCheckBox)
-      ck = oCk
-    End Sub
-    Public ReadOnly Property Text As String
-      Get
-        Return ck.NTSValue
-      End Get
-    End Property
   End Class
 
   Public Sub New()

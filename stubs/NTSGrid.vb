@@ -7,7 +7,6 @@
 
 Namespace Global.DevExpress.XtraGrid
   Public Enum ColumnFilterMode
-    Value
     DisplayText
   End Enum
 
@@ -20,21 +19,15 @@ Namespace Global.DevExpress.XtraGrid
   Namespace Views.Grid
     Public Enum GroupFooterShowMode
       Hidden
-      VisibleIfExpanded
-      VisibleAlways
     End Enum
 
     Public Enum NewItemRowPosition
-      None
-      Top
       Bottom
     End Enum
   End Namespace
 
   Namespace Views.Base
     Public Enum ShowFilterPanelMode
-      [Default]
-      ShowAlways
       Never
     End Enum
 

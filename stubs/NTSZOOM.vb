@@ -41,9 +41,6 @@ Public Class NTSZOOM
       Case "ZOOMCLIBANC"
         carica = Function(f) Lista(f, "SELECT ab_abi, ab_cab, ab_banc1, ab_banc2 FROM anagbanc WHERE codditt = @p0 AND ab_conto = @p1 ORDER BY ab_abi, ab_cab", _
                            strDitta, CLN__STD.NTSCInt(strIn))
-      Case "ZOOMDITTE"
-        carica = Function(f) CLE__MENU.ElencoDitte()
-        strCod = "codditt"
       Case "ZOOMMOVATT"
         carica = Function(f) ListaAttivita(f, strDitta, oPar)
         bMulti = oPar.bFlag1
@@ -156,6 +153,8 @@ Public Class NTSZOOM
   Private Shared Function Lista(ByVal strFiltro As String, ByVal strSql As String, ByVal ParamArray args() As Object) As DataTable
     Dim aParole As String() = strFiltro.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries). _
       Select(Function(w) "%" & w.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_") & "%").ToArray
-    Return CLN__DB.Query("SELECT * FROM (" & strSql & ") z WHERE CAST(z AS text) ILIKE ALL (@p" & args.Length.ToString & ")", args.Concat({aParole}).ToArray)
+    Dim i As Integer = strSql.LastIndexOf(" ORDER BY ")
+    Return CLN__DB.Query("SELECT * FROM (" & strSql.Substring(0, i) & ") z WHERE CAST(z AS text) ILIKE ALL (@p" & args.Length.ToString & ")" & strSql.Substring(i), _
+                         args.Concat({aParole}).ToArray)
   End Function
 End Class
