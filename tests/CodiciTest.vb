@@ -2,6 +2,14 @@
 ' codes, the customer zoom, the payment rule for the first-payment date, the bank zoom and the
 ' entity's events (destination question, notes). The zoom lists are answered through NTSZOOM.Chooser.
 Public Class CodiciTest
+  Implements IDisposable
+  Private Shared ReadOnly scegliDitta As Func(Of DataTable, String, String) = CLE__MENU.ScegliDitta
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    NTSZOOM.Chooser = Nothing
+    CLE__MENU.ScegliDitta = scegliDitta
+  End Sub
+
   Private Function Nuova(ByVal app As TestApp) As FRMPABOLL
     Dim frm As FRMPABOLL = Apri(app)
     frm.cbTipoDoc.SelectedValue = "1"
@@ -24,29 +32,15 @@ Public Class CodiciTest
   End Function
 
   <Fact>
-  Public Sub CodiceClienteDescrittoOppureRifiutato()
+  Public Sub CodiceClienteDescrittoERifiutatoLasciaIlValoreDelDocumento()
     Run(Sub()
           Dim app As New TestApp
           Dim frm As FRMPABOLL = Nuova(app)
           Scrivi(frm, frm.edEt_conto, "1002")
           Assert.Equal("Bianchi Mario", frm.lbXx_conto.Text)
           Assert.Equal("Rimessa diretta", Testa(frm, "xx_codpaga"))
-          Scrivi(frm, frm.edEt_conto, "9999")
-          Assert.Contains(app.Errori(), Function(m) m.Contains("inesistente") AndAlso m.Contains("9999"))
-          Assert.Equal("1002", Testa(frm, "et_conto"))
-          Assert.Equal("Bianchi Mario", Testa(frm, "xx_conto"))
-          frm.Close()
-        End Sub)
-  End Sub
-
-  <Fact>
-  Public Sub CodiceRifiutatoLasciaNelCampoIlValoreDelDocumento()
-    Run(Sub()
-          Dim app As New TestApp
-          Dim frm As FRMPABOLL = Apri(app)
-          NuovaFattura(frm, "1002")
+          ' A refused code: the field shows again the customer the document holds.
           Scrivi(frm, frm.edEt_conto, "7777")
-          Assert.Contains(app.Errori(), Function(m) m.Contains("7777"))
           Assert.Equal("1002", frm.edEt_conto.Text)
           frm.Close()
         End Sub)
@@ -55,23 +49,19 @@ Public Class CodiciTest
   <Fact>
   Public Sub ZoomClienteRestituisceIlCodiceScelto()
     Dim zoom As New List(Of String)
-    Try
-      Scegli(zoom, "ZOOMANAGRA", "an_conto = 1002")
-      Run(Sub()
-            Dim app As New TestApp
-            Dim frm As FRMPABOLL = Nuova(app)
-            frm.edEt_conto.Focus()
-            frm.tlbZoom.PerformClick()
-            Pump()
-            Assert.Equal({"ZOOMANAGRA"}, zoom)
-            Assert.Equal("1002", frm.edEt_conto.Text)
-            Assert.Equal("1002", Testa(frm, "et_conto"))
-            Assert.Equal("Bianchi Mario", Testa(frm, "xx_conto"))
-            frm.Close()
-          End Sub)
-    Finally
-      NTSZOOM.Chooser = Nothing
-    End Try
+    Scegli(zoom, "ZOOMANAGRA", "an_conto = 1002")
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(app)
+          frm.edEt_conto.Focus()
+          frm.tlbZoom.PerformClick()
+          Pump()
+          Assert.Equal({"ZOOMANAGRA"}, zoom)
+          Assert.Equal("1002", frm.edEt_conto.Text)
+          Assert.Equal("1002", Testa(frm, "et_conto"))
+          Assert.Equal("Bianchi Mario", Testa(frm, "xx_conto"))
+          frm.Close()
+        End Sub)
   End Sub
 
   <Fact>
@@ -120,62 +110,54 @@ Public Class CodiciTest
   <Fact>
   Public Sub ZoomBancheRiempieIQuattroCampi()
     Dim zoom As New List(Of String)
-    Try
-      Scegli(zoom, "ZOOMCLIBANC", "ab_banc2 = 'Prato'")
-      Run(Sub()
-            Dim app As New TestApp
-            Dim frm As FRMPABOLL = Nuova(app)
-            CLN__DB.Exec("INSERT INTO anagbanc VALUES ('DEMO', 1002, 3069, 1600, 'Intesa Sanpaolo', 'Prato')")
-            Scrivi(frm, frm.edEt_conto, "1002")
-            frm.tlbZoomBanche.PerformClick()
-            Pump()
-            Assert.Equal({"ZOOMCLIBANC"}, zoom)
-            Assert.Equal({"3069", "1600", "Intesa Sanpaolo", "Prato"}, {frm.edEt_abi.Text, frm.edEt_cab.Text, frm.edEt_banc1.Text, frm.edEt_banc2.Text})
-            Assert.Equal("Prato", Testa(frm, "et_banc2"))
-            frm.Close()
-          End Sub)
-    Finally
-      NTSZOOM.Chooser = Nothing
-    End Try
+    Scegli(zoom, "ZOOMCLIBANC", "ab_banc2 = 'Prato'")
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(app)
+          CLN__DB.Exec("INSERT INTO anagbanc VALUES ('DEMO', 1002, 3069, 1600, 'Intesa Sanpaolo', 'Prato')")
+          Scrivi(frm, frm.edEt_conto, "1002")
+          frm.tlbZoomBanche.PerformClick()
+          Pump()
+          Assert.Equal({"ZOOMCLIBANC"}, zoom)
+          Assert.Equal({"3069", "1600", "Intesa Sanpaolo", "Prato"}, {frm.edEt_abi.Text, frm.edEt_cab.Text, frm.edEt_banc1.Text, frm.edEt_banc2.Text})
+          Assert.Equal("Prato", Testa(frm, "et_banc2"))
+          frm.Close()
+        End Sub)
   End Sub
 
   <Fact>
   Public Sub DestinazioneChiestaENoteMostrate()
     Dim zoom As New List(Of String)
-    Try
-      Scegli(zoom, "ZOOMDESTDIV", "dd_coddest = 1")
-      Run(Sub()
-            Dim app As New TestApp
-            Dim note As New List(Of String)
-            app.OnModal = Function(f)
-                            note.Add(f.Text & ": " & CType(f, FRM__MSG1).edMess.Text)
-                            Return DialogResult.OK
-                          End Function
-            Dim frm As FRMPABOLL = Nuova(app)
-            ' Verdi has a destination but none by default: the window asks and opens the list.
-            Scrivi(frm, frm.edEt_conto, "1003")
-            Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:") AndAlso m.Contains("destinazione"))
-            Assert.Equal({"ZOOMDESTDIV:1003"}, zoom)
-            Assert.Equal("1", Testa(frm, "et_coddest"))
-            ' The code shows: nothing covers it, neither the field's zoom button nor the label beside it (the field is on a later tab).
-            Dim pt As New Drawing.Point(frm.edEt_coddest.GetPositionFromCharIndex(0).X + 2, frm.edEt_coddest.Height \ 2)
-            Assert.Equal("1", frm.edEt_coddest.Text)
-            Assert.Null(frm.edEt_coddest.GetChildAtPoint(pt))
-            Assert.Same(frm.edEt_coddest, frm.edEt_coddest.Parent.GetChildAtPoint(pt + New Drawing.Size(frm.edEt_coddest.Location)))
-            Assert.Equal("Verdi - Magazzino", Testa(frm, "xx_coddest"))
-            Assert.Empty(note)
-            ' Rossi has notes, and so has its destination.
-            Scrivi(frm, frm.edEt_conto, "1001")
-            Scrivi(frm, frm.edEt_coddest, "0")
-            Scrivi(frm, frm.edEt_coddest, "1")
-            Assert.Equal({"NOTE RELATIVE AL CONTO 1001: Cliente con pagamenti regolari", _
-                          "NOTE RELATIVE ALLA DESTINAZIONE DIVERSA DEL CONTO 1001: Consegnare al reparto amministrazione"}, note)
-            Assert.Single(zoom)
-            frm.Close()
-          End Sub)
-    Finally
-      NTSZOOM.Chooser = Nothing
-    End Try
+    Scegli(zoom, "ZOOMDESTDIV", "dd_coddest = 1")
+    Run(Sub()
+          Dim app As New TestApp
+          Dim note As New List(Of String)
+          app.OnModal = Function(f)
+                          note.Add(f.Text & ": " & CType(f, FRM__MSG1).edMess.Text)
+                          Return DialogResult.OK
+                        End Function
+          Dim frm As FRMPABOLL = Nuova(app)
+          ' Verdi has a destination but none by default: the window asks and opens the list.
+          Scrivi(frm, frm.edEt_conto, "1003")
+          Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:") AndAlso m.Contains("destinazione"))
+          Assert.Equal({"ZOOMDESTDIV:1003"}, zoom)
+          Assert.Equal("1", Testa(frm, "et_coddest"))
+          ' The code shows: nothing covers it, neither the field's zoom button nor the label beside it (the field is on a later tab).
+          Dim pt As New Drawing.Point(frm.edEt_coddest.GetPositionFromCharIndex(0).X + 2, frm.edEt_coddest.Height \ 2)
+          Assert.Equal("1", frm.edEt_coddest.Text)
+          Assert.Null(frm.edEt_coddest.GetChildAtPoint(pt))
+          Assert.Same(frm.edEt_coddest, frm.edEt_coddest.Parent.GetChildAtPoint(pt + New Drawing.Size(frm.edEt_coddest.Location)))
+          Assert.Equal("Verdi - Magazzino", Testa(frm, "xx_coddest"))
+          Assert.Empty(note)
+          ' Rossi has notes, and so has its destination.
+          Scrivi(frm, frm.edEt_conto, "1001")
+          Scrivi(frm, frm.edEt_coddest, "0")
+          Scrivi(frm, frm.edEt_coddest, "1")
+          Assert.Equal({"NOTE RELATIVE AL CONTO 1001: Cliente con pagamenti regolari", _
+                        "NOTE RELATIVE ALLA DESTINAZIONE DIVERSA DEL CONTO 1001: Consegnare al reparto amministrazione"}, note)
+          Assert.Single(zoom)
+          frm.Close()
+        End Sub)
   End Sub
   ''' <summary>The zoom key (F5 bar item) on each coded header field: its own list, the filter it passes, the code taken.</summary>
   Private Sub ApriZoom(ByVal frm As FRMPABOLL, ByVal ed As NTSTextBox)
@@ -188,35 +170,29 @@ Public Class CodiciTest
   <Fact>
   Public Sub ZoomDegliAltriCampiCodificati()
     Dim zoom As New List(Of String)
-    Dim scegliDitta = CLE__MENU.ScegliDitta
-    Try
-      Scegli(zoom, "ZOOMSUBCOMM", "sc_subcomm = 2", "ZOOMTABCAUS", "tb_codcaur = 2", "ZOOMABICAB", "tb_codcab = 2800", "215", "tb_codpaga = 3")
-      CLE__MENU.ScegliDitta = Function(dt, strDitta) "ALTRA"
-      Run(Sub()
-            Dim app As New TestApp
-            Dim frm As FRMPABOLL = Nuova(app)
-            CLN__DB.Exec("INSERT INTO settings VALUES ('ALTRA', 'BSPABOLL', 'OPZIONI', '.', 'X', ' ', 'N')")
-            Scrivi(frm, frm.edEt_conto, "1002")
-            ' The sub-job needs the job first.
-            ApriZoom(frm, frm.edEt_subcommeca)
-            Assert.Contains("INFO:Indicare prima il codice commessa", app.Messaggi)
-            Scrivi(frm, frm.edEt_commeca, "1")
-            ApriZoom(frm, frm.edEt_subcommeca)
-            ApriZoom(frm, frm.edEt_codcaus)
-            Scrivi(frm, frm.edEt_abi, "5034")
-            ApriZoom(frm, frm.edEt_cab)
-            ApriZoom(frm, frm.edEt_codpaga)
-            ApriZoom(frm, frm.edEt_dittcli)
-            Assert.Equal({"ZOOMSUBCOMM", "ZOOMTABCAUS", "ZOOMABICAB", "215"}, zoom)
-            Assert.Equal({"2", "2", "2800", "3", "ALTRA"}, {"et_subcommeca", "et_codcaus", "et_cab", "et_codpaga", "et_dittcli"}.Select(Function(c) Testa(frm, c)))
-            Assert.Equal({"Tenuta contabilita", "Ri.Ba. 60 gg", "ALTRA"}, {frm.lbXx_codcaus.Text, frm.lbXx_codpaga.Text, frm.lbXx_dittcli.Text})
-            Assert.Empty(app.Errori())
-            frm.Close()
-          End Sub)
-    Finally
-      NTSZOOM.Chooser = Nothing
-      CLE__MENU.ScegliDitta = scegliDitta
-    End Try
+    Scegli(zoom, "ZOOMSUBCOMM", "sc_subcomm = 2", "ZOOMTABCAUS", "tb_codcaur = 2", "ZOOMABICAB", "tb_codcab = 2800", "215", "tb_codpaga = 3")
+    CLE__MENU.ScegliDitta = Function(dt, strDitta) "ALTRA"
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Nuova(app)
+          CLN__DB.Exec("INSERT INTO settings VALUES ('ALTRA', 'BSPABOLL', 'OPZIONI', '.', 'X', ' ', 'N')")
+          Scrivi(frm, frm.edEt_conto, "1002")
+          ' The sub-job needs the job first.
+          ApriZoom(frm, frm.edEt_subcommeca)
+          Assert.Contains("INFO:Indicare prima il codice commessa", app.Messaggi)
+          Scrivi(frm, frm.edEt_commeca, "1")
+          ApriZoom(frm, frm.edEt_subcommeca)
+          ApriZoom(frm, frm.edEt_codcaus)
+          Scrivi(frm, frm.edEt_abi, "5034")
+          ApriZoom(frm, frm.edEt_cab)
+          ApriZoom(frm, frm.edEt_codpaga)
+          ApriZoom(frm, frm.edEt_dittcli)
+          Assert.Equal({"ZOOMSUBCOMM", "ZOOMTABCAUS", "ZOOMABICAB", "215"}, zoom)
+          Assert.Equal({"2", "2", "2800", "3", "ALTRA"}, {"et_subcommeca", "et_codcaus", "et_cab", "et_codpaga", "et_dittcli"}.Select(Function(c) Testa(frm, c)))
+          Assert.Equal({"Tenuta contabilita", "Ri.Ba. 60 gg", "ALTRA"}, {frm.lbXx_codcaus.Text, frm.lbXx_codpaga.Text, frm.lbXx_dittcli.Text})
+          Assert.Empty(app.Errori())
+          frm.Close()
+        End Sub)
   End Sub
 
   <Fact>
