@@ -1,11 +1,14 @@
-' Printing and the other programs the window calls (issue 7): report engine, Word and PDF,
-' account summary, F24 and the tool programs, through FRMPABOLL as the host opens it.
+' Printing and the other programs the window calls: report engine, Word and PDF, printer setup,
+' account summary, F24, a tool program and the help, through FRMPABOLL as the host opens it.
 Public Class StampaTest
   Implements IDisposable
   Private Shared ReadOnly strCartella As String = IO.Path.Combine(IO.Path.GetTempPath(), "sytavan_stampa_test")
 
+  Private Shared ReadOnly scegliStampante As Func(Of IWin32Window, String) = CLE__MENU.ScegliStampante
+
   Public Sub Dispose() Implements IDisposable.Dispose
     NTSZOOM.Chooser = Nothing
+    CLE__MENU.ScegliStampante = scegliStampante
     CLE__MENU.MostraFinestre = True
   End Sub
 
@@ -181,22 +184,17 @@ Public Class StampaTest
 
   <Fact>
   Public Sub ImpostaStampanteTieneLaSceltaEAnnullaNo()
-    Dim scegli As Func(Of IWin32Window, String) = CLE__MENU.ScegliStampante
-    Try
-      Run(Sub()
-            Dim app As New TestApp
-            Dim frm As FRMPABOLL = Fattura(app)
-            CLE__MENU.ScegliStampante = Function(w) "Ufficio"
-            Clic(frm.tlbImpostaStampante)
-            CLE__MENU.ScegliStampante = Function(w) ""
-            Clic(frm.tlbImpostaStampante)
-            Clic(frm.tlbStampa)
-            Assert.Empty(app.Errori())
-            Assert.Equal("Ufficio", frm.oMenu.LavoriStampa.Single().strStampante)
-            frm.Close()
-          End Sub)
-    Finally
-      CLE__MENU.ScegliStampante = scegli
-    End Try
+    Run(Sub()
+          Dim app As New TestApp
+          Dim frm As FRMPABOLL = Fattura(app)
+          CLE__MENU.ScegliStampante = Function(w) "Ufficio"
+          Clic(frm.tlbImpostaStampante)
+          CLE__MENU.ScegliStampante = Function(w) ""
+          Clic(frm.tlbImpostaStampante)
+          Clic(frm.tlbStampa)
+          Assert.Empty(app.Errori())
+          Assert.Equal("Ufficio", frm.oMenu.LavoriStampa.Single().strStampante)
+          frm.Close()
+        End Sub)
   End Sub
 End Class
