@@ -80,7 +80,7 @@ Partial Public Class CLE__MENU
       If frm.ShowDialog() <> DialogResult.OK Then Return
       For Each fi As FieldInfo In campi
         Dim ctl As Control = frm.Controls(fi.Name)
-        fi.SetValue(oParam, If(TypeOf ctl Is CheckBox, CType(ctl, CheckBox).Checked, Convert.ChangeType(ctl.Text, fi.FieldType, CultureInfo.InvariantCulture)))
+        fi.SetValue(oParam, If(TypeOf ctl Is CheckBox, CType(ctl, CheckBox).Checked, Convert.ChangeType(If(ctl.Text = "" AndAlso fi.FieldType IsNot GetType(String), "0", ctl.Text), fi.FieldType, CultureInfo.InvariantCulture)))
       Next
     End Using
   End Sub
