@@ -35,7 +35,7 @@ Partial Public Class CLEPABOLL
     If dttET.Rows.Count = 0 Then Return False
     dr = dttET.Rows(0)
     CalcolaTotali()
-    If Enumerable.Range(1, 5).Sum(Function(i) CLN__STD.NTSCDec(dr("et_impsca_" & i.ToString))) = dTotDaPagare Then
+    If SommaScadenze(dr) = dTotDaPagare Then
       For n = 1 To 5
         If CLN__STD.NTSCInt(dr("et_tippaga_" & n.ToString)) <> 0 Then Return True
       Next
@@ -65,6 +65,11 @@ Partial Public Class CLEPABOLL
       End If
     Next
     Return True
+  End Function
+
+  ''' <summary>What the five instalments of the header add up to.</summary>
+  Private Function SommaScadenze(ByVal dr As DataRow) As Decimal
+    Return Enumerable.Range(1, 5).Sum(Function(i) CLN__STD.NTSCDec(dr("et_impsca_" & i.ToString)))
   End Function
 #End Region
 

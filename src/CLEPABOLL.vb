@@ -328,7 +328,7 @@ Partial Public Class CLEPABOLL
       CalcolaTotali()
       If CLN__STD.NTSCStr(dr!et_flfatt) = "S" AndAlso CLN__STD.NTSCStr(dr!et_tiporkfat).Trim = "" Then dr!et_tiporkfat = strTiporkfat
       ' The instalments follow the amount to pay; those set by hand stay while they add up to it.
-      If Enumerable.Range(1, 5).Sum(Function(i) CLN__STD.NTSCDec(dr("et_impsca_" & i.ToString))) <> dTotDaPagare Then ApriScadenze()
+      If SommaScadenze(dr) <> dTotDaPagare Then ApriScadenze()
     End If
     Dim oKey() As Object = {strDittaCorrente, CLN__STD.NTSCStr(dr!et_tipork), CLN__STD.NTSCInt(dr!et_anno), Serie(CLN__STD.NTSCStr(dr!et_serie)), CLN__STD.NTSCInt(dr!et_numdoc)}
     Const strWT As String = " WHERE codditt = @p0 AND et_tipork = @p1 AND et_anno = @p2 AND et_serie = @p3 AND et_numdoc = @p4"
