@@ -60,12 +60,13 @@ Public Class NTSZOOM
         strCod = a(1)
     End Select
 
-    Dim dt As DataTable = carica("")
+    Dim dt As DataTable = Nothing
     Dim drScelte As DataRow()
     If Chooser IsNot Nothing Then
+      dt = carica("")
       drScelte = Chooser(strZoom.ToUpper, dt, oPar)
     Else
-      drScelte = MostraLista(strZoom, carica, oPar, strFast, bMulti)
+      drScelte = MostraLista(strZoom, carica, oPar, strFast, bMulti, dt)
     End If
 
     Select Case strZoom.ToUpper
@@ -114,8 +115,12 @@ Public Class NTSZOOM
     Return dt
   End Function
 
-  ''' <summary>The list window: a filter (prefilled by the fast zoom; a zero code filters nothing), the grid, OK and Cancel.</summary>
-  Private Shared Function MostraLista(ByVal strZoom As String, ByVal carica As Func(Of String, DataTable), ByVal oPar As CLE__PATB, ByVal strFast As String, ByVal bMulti As Boolean) As DataRow()
+  ''' <summary>
+  ''' The list window: a filter (prefilled by the fast zoom; a zero code filters nothing), the grid, OK and Cancel.
+  ''' dtLista gets the list the choice was made in.
+  ''' </summary>
+  Private Shared Function MostraLista(ByVal strZoom As String, ByVal carica As Func(Of String, DataTable), ByVal oPar As CLE__PATB, ByVal strFast As String, _
+                                      ByVal bMulti As Boolean, ByRef dtLista As DataTable) As DataRow()
     Dim dt As DataTable = Nothing
     Using frm As New Form, edFiltro As New TextBox, gr As New DataGridView, ok As New Button, ko As New Button, ckLiv2 As New CheckBox
       frm.Text = "Zoom " & strZoom : frm.ClientSize = New Size(640, 420) : frm.StartPosition = FormStartPosition.CenterScreen
@@ -145,6 +150,7 @@ Public Class NTSZOOM
       If l.Count = 0 AndAlso gr.CurrentRow IsNot Nothing Then l.Add(CType(gr.CurrentRow.DataBoundItem, DataRowView).Row)
       If l.Count = 0 AndAlso Not bMulti Then Return Nothing
       l.Sort(Function(a, b) dt.Rows.IndexOf(a).CompareTo(dt.Rows.IndexOf(b)))
+      dtLista = dt
       Return l.ToArray
     End Using
   End Function
