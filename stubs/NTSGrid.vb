@@ -754,6 +754,14 @@ Public Class NTSGrid
     Return True
   End Function
 
+  ''' <summary>The window's bar shortcuts (the row commands) work in the grid too: Mono's grid keeps its keys from the window's key preview.</summary>
+  Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+    Dim it As DevExpress.XtraBars.BarItem = NTSBarManager.NTSFindShortcut(FindForm(), keyData)
+    If it Is Nothing Then Return MyBase.ProcessCmdKey(msg, keyData)
+    it.PerformClick()
+    Return True
+  End Function
+
   Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
     Return (keyData = Keys.Enter AndAlso Invio()) OrElse MyBase.ProcessDialogKey(keyData)
   End Function

@@ -184,9 +184,9 @@ Public Class RigheTest
           frm.grvRighe.SetFocusedValue("ONOR")
           frm.tlbRecordRipristina.PerformClick()
           Assert.Equal(2, frm.oCleBoll.dttEC.Rows.Count)
-          ' Delete of the first row: totals follow, the save drops it.
+          ' Delete of the first row with its shortcut pressed in the grid: totals follow, the save drops it.
           frm.grvRighe.FocusedRowHandle = 0
-          frm.tlbRecordCancella.PerformClick()
+          frm.grRighe.PreProcessMessage(Message.Create(frm.grRighe.Handle, &H100, New IntPtr(Keys.Shift Or Keys.F4), IntPtr.Zero))
           Assert.Contains(app.Messaggi, Function(m) m.StartsWith("ASK:Confermi la cancellazione"))
           Assert.Equal(500D, CDec(frm.oCleBoll.dttET.Rows(0)!et_compens))
           Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 50D))
