@@ -194,9 +194,10 @@ Partial Public Class FRMPABOLL
 
                 If Not oCleBoll.RecordSalva(dcBollRighe.Position, False, drBoll) Then
                     grRighe.Focus()
+                    Exit Sub
                 End If
                 ' AcceptChanges marks every CORPO row as Unchanged, so later RowState checks find
-                ' no pending edits.
+                ' no pending edits; a row that failed its save above keeps its edits.
                 dsBoll.Tables("CORPO").AcceptChanges()
 
             Catch ex

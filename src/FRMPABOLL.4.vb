@@ -341,7 +341,7 @@ Partial Public Class FRMPABOLL
         '
         'edEt_numregef
         '
-        Me.edEt_numregef.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edEt_numregef.Cursor = System.Windows.Forms.Cursors.Default
         Me.edEt_numregef.Enabled = False
         Me.edEt_numregef.Location = New System.Drawing.Point(178, 45)
         Me.edEt_numregef.Name = "edEt_numregef"
@@ -527,7 +527,7 @@ Partial Public Class FRMPABOLL
         '
         'edEt_alffat
         '
-        Me.edEt_alffat.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edEt_alffat.Cursor = System.Windows.Forms.Cursors.Default
         Me.edEt_alffat.Location = New System.Drawing.Point(151, 23)
         Me.edEt_alffat.Name = "edEt_alffat"
         Me.edEt_alffat.NTSDbField = ""

@@ -223,7 +223,7 @@ Partial Public Class FRMPABOLL
         Me.lbEt_cab.Text = "Codice CAB"
         Me.lbEt_cab.Tooltip = ""
         Me.lbEt_cab.UseMnemonic = False
-        Me.edEt_cab.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edEt_cab.Cursor = System.Windows.Forms.Cursors.Default
         Me.edEt_cab.Location = New System.Drawing.Point(138, 377)
         Me.edEt_cab.Name = "edEt_cab"
         Me.edEt_cab.NTSDbField = ""

@@ -319,7 +319,7 @@ Partial Public Class FRMPABOLL
         '
         'edEt_commeca
         '
-        Me.edEt_commeca.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edEt_commeca.Cursor = System.Windows.Forms.Cursors.Default
         Me.edEt_commeca.Location = New System.Drawing.Point(104, 45)
         Me.edEt_commeca.Name = "edEt_commeca"
         Me.edEt_commeca.NTSDbField = ""
@@ -423,7 +423,7 @@ Partial Public Class FRMPABOLL
         '
         'edEt_cascom
         '
-        Me.edEt_cascom.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.edEt_cascom.Cursor = System.Windows.Forms.Cursors.Default
         Me.edEt_cascom.Location = New System.Drawing.Point(135, 69)
         Me.edEt_cascom.Name = "edEt_cascom"
         Me.edEt_cascom.NTSDbField = ""

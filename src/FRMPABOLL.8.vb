@@ -129,7 +129,7 @@ Partial Public Class FRMPABOLL
         ' The payload starts at index 11, one separator character after the 10-character key.
         Select Case strEventi(i).Substring(0, 10)
           Case "PRINTWORD:"
-            Me.Text = oApp.Tr(Me, 127826697267656250, "Elaborazione documento ") & e.TipoEvento.Substring(10)
+            Me.Text = oApp.Tr(Me, 127826697267656250, "Elaborazione documento ") & strEventi(i).Substring(10)
 
           Case "edDtPrimoP"
             ' Character 11 is a flag. "N" only disables the payment date; any other value goes
@@ -307,7 +307,7 @@ Partial Public Class FRMPABOLL
           ' strParam is split on ";", and the first field chooses the action. Any value other than
           ' NUOV or NUOD is handled as an open request.
           Select Case strTmp(0)
-            Case "NUOV" 'NUOV;TipoDoc;Serie;IntNet;TIPOBF;COMMESSA;CODPAGA
+            Case "NUOV" 'NUOV;TipoDoc;Serie;IntNet;TIPOBF;COMMESSA;CODPAGA[;RIFERIM]
               If Me.tlbNuovo.Visible And Me.tlbNuovo.Enabled Then
                 ' A type of "U" is mapped to "T". A type not found in the combo's data source ends
                 ' the call without creating or opening anything.
@@ -328,8 +328,8 @@ Partial Public Class FRMPABOLL
                   edEt_conto.Text = NTSCInt(strTmp(3)).ToString
                   edEt_tipobf.Text = NTSCInt(strTmp(4)).ToString
                   edEt_commeca.Text = NTSCInt(strTmp(5)).ToString
-                  edEt_codpaga.Text = NTSCInt(strTmp(7)).ToString
-                  edEt_riferim.Text = strTmp(8)
+                  edEt_codpaga.Text = NTSCInt(strTmp(6)).ToString
+                  If strTmp.Length > 7 Then edEt_riferim.Text = strTmp(7)
 
                   '-Carica righe Documento
                   oApp.MsgBoxErr("Messaggio per programmatore: caricare/proporre righe documento da motrans ...")
@@ -444,8 +444,8 @@ Partial Public Class FRMPABOLL
       If strTmp = "" Then strTmp = " "
       ' "?" means the type forces no series. A forced series is written into the field and the
       ' field is locked.
-      If strTmp <> "?" And strTmp.ToUpper <> edSerieDoc.Text Then
-        edSerieDoc.Text = strTmp.ToUpper
+      If strTmp <> "?" Then
+        If strTmp.ToUpper <> edSerieDoc.Text Then edSerieDoc.Text = strTmp.ToUpper
         edSerieDoc.Enabled = False
       Else
         edSerieDoc.Enabled = True

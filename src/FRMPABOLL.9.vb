@@ -213,7 +213,7 @@ Partial Public Class FRMPABOLL
                         NTSCInt(edAnnoDoc.Text), _
                         edSerieDoc.Text, _
                         NTSCInt(edNumDoc.Text), _
-                        dsBoll) = False Then Exit Sub
+                        dsBoll) = False Then bInLoadDoc = False : Exit Sub
 
             ' Accepting changes right after loading keeps the loaded rows from counting as pending
             ' edits.
@@ -341,6 +341,8 @@ Partial Public Class FRMPABOLL
                     frmMessaggio.ShowDialog()
                     frmMessaggio.Dispose()
                     frmMessaggio = Nothing
+                Else
+                    frmMessaggio.Dispose()
                 End If
                 'Devo controllare se c'è la destinazione diversa da 0 e quindi se le note relative sono diverse da blank:
                 If NTSCInt(oCleBoll.dttET.Rows(0).Item("et_coddest")) <> 0 Then 'devo controllare se devo visualizzare le note relative alla destinazione

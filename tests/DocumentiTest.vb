@@ -101,6 +101,10 @@ Public Class DocumentiTest
           Assert.Equal("A", frm.edSerieDoc.Text)
           Assert.Equal("1", frm.edNumDoc.Text)
           frm.tlbRipristina.PerformClick()
+          ' Back on type 1 with its series already in the field: the field stays locked.
+          frm.cbTipoDoc.SelectedValue = "3"
+          frm.cbTipoDoc.SelectedValue = "1"
+          Assert.False(frm.edSerieDoc.Enabled)
           frm.Close()
         End Sub)
   End Sub

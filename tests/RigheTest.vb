@@ -125,6 +125,13 @@ Public Class RigheTest
           app.Messaggi.Clear()
           Assert.False(Riga(frm, "ec_codvpar", "ONOR"))
           Assert.Contains(app.Errori(), Function(m) m.Contains("Valore"))
+          ' Leaving the grid keeps the refused row pending: the save asks for it again.
+          frm.edEt_datdoc.Focus()
+          Pump()
+          app.Messaggi.Clear()
+          frm.tlbSalva.PerformClick()
+          Assert.Contains(app.Errori(), Function(m) m.Contains("Valore"))
+          frm.grRighe.Focus()
           frm.tlbRecordRipristina.PerformClick()
           app.Messaggi.Clear()
           Assert.False(Riga(frm, "ec_descr", "Senza voce", "ec_valore", 10D))

@@ -149,11 +149,12 @@ Public Class StrumentiTest
           frm.Close()
           Assert.True(frm.IsDisposed)
           Assert.Empty(app.Errori())
-          frm = Apri(app, "NUOV;1; ;1002;1;1;;2;RIF7")
+          ' The seven-field form, without the reference.
+          frm = Apri(app, "NUOV;1; ;1002;1;1;2")
           Assert.Equal("2", frm.edNumDoc.Text)
           Assert.Equal("1002", frm.edEt_conto.Text)
-          Assert.Equal("RIF7", frm.edEt_riferim.Text)
           Assert.Equal(2, CInt(frm.oCleBoll.dttET.Rows(0)!et_codpaga))
+          Assert.DoesNotContain(app.Messaggi, Function(m) m.Contains("Index"))
           frm.Close()
           app.Messaggi.Clear()
           frm = Apri(app, "NUOD;1;2025;1002")
@@ -173,7 +174,7 @@ Public Class StrumentiTest
           Assert.DoesNotContain(app.Messaggi, Function(m) m.StartsWith("ASK:"))
           ' The payment passed is set after the customer (whose own payment is 3) and is the one saved.
           app.Risposte.Enqueue(DialogResult.No)
-          frm = Riapri(app, "NUOV;3; ;1003;2;2;;1;Rif. pratica 88")
+          frm = Riapri(app, "NUOV;3; ;1003;2;2;1;Rif. pratica 88")
           Assert.True(Riga(frm, "ec_codvpar", "ONOR", "ec_valore", 100D))
           frm.tlbSalva.PerformClick()
           Assert.Equal(1, CInt(Valore("SELECT et_codpaga FROM testparc WHERE et_tipork = '3' AND et_riferim = 'Rif. pratica 88'")))
