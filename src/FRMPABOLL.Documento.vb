@@ -23,7 +23,7 @@ Partial Public Class FRMPABOLL
 
 #Region " DATE INSERIMENTO"
 
-    Public Overridable Sub edAlfdoc_ValidatedAndChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edSerieDoc.ValidatedAndChanged
+    Public Overridable Sub edSerieDoc_ValidatedAndChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edSerieDoc.ValidatedAndChanged
         Dim stralfRc As String = ""
         Try
             ' The series is cut to its maximum length and uppercased before anything compares it.

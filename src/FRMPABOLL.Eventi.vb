@@ -282,7 +282,7 @@ Partial Public Class FRMPABOLL
 
 
   '-Evento lanciando all'apertura della forma prima di passare il controllo alla prima applicazione
-  Public Overridable Sub FRMVEBOLL_ActivatedFirst(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ActivatedFirst
+  Public Overridable Sub FRMPABOLL_ActivatedFirst(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ActivatedFirst
     Dim strTmp() As String
 
     Try
@@ -477,7 +477,7 @@ Partial Public Class FRMPABOLL
     End Try
   End Sub
 
-  Public Overridable Sub edAlfdoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles edSerieDoc.TextChanged
+  Public Overridable Sub edSerieDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles edSerieDoc.TextChanged
     Try
       ' An empty series becomes a single space. The assignment fires TextChanged again, but the
       ' text is no longer empty, so the loop stops there.
