@@ -3,7 +3,6 @@ Partial Public Class FRMPABOLL
   Inherits FRM__CHIL
 
   Public Overridable Function VisualizzaF24() As Boolean
-    Dim cErrMsg As String
     Dim dc As CLE__CLDP = Nothing
 
     Try
@@ -20,14 +19,13 @@ Partial Public Class FRMPABOLL
       Return True
 
     Catch ex As Exception
-      cErrMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
     ' False is returned only when an exception was handled.
     Return False
   End Function
 
   Public Overridable Function SelezionaAttivita(ByVal bSeleziona As Boolean) As Boolean
-    Dim cErrMsg As String
     Dim oPar As New CLE__PATB
     Dim bLiv2 As Boolean
 
@@ -51,22 +49,22 @@ Partial Public Class FRMPABOLL
       If bSeleziona = False And grvRighe.NTSGetCurrentDataRow() Is Nothing Then Return True
       ' Without selection, the lookup opens only for a current row whose ec_riga is not zero;
       ' otherwise nothing happens and True is returned.
-      If (bSeleziona = True OrElse NTSCInt(grvRighe.NTSGetCurrentDataRow().Item("ec_riga")) <> 0) = False Then Return True
+      If Not (bSeleziona OrElse NTSCInt(grvRighe.NTSGetCurrentDataRow().Item("ec_riga")) <> 0) Then Return True
 
-      If (grvRighe.NTSGetCurrentDataRow() Is Nothing) = False Then
+      If grvRighe.NTSGetCurrentDataRow() IsNot Nothing Then
         ' The current row is saved before the lookup opens; if that save fails, the whole step is
         ' abandoned.
         If oCleBoll.RecordSalva(dcBollRighe.Position, False, Nothing) = False Then Return False
       End If
 
       ' With no current row, bLiv2 is True.
-      bLiv2 = IIf(grvRighe.NTSGetCurrentDataRow() Is Nothing, True, False)
+      bLiv2 = grvRighe.NTSGetCurrentDataRow() Is Nothing
 
       oPar.strTipo = cbTipoDoc.SelectedValue
       oPar.nAnno = NTSCInt(edAnnoDoc.Text)
       oPar.strCin = edSerieDoc.Text
       oPar.lNumreg = NTSCInt(edNumDoc.Text)
-      If (grvRighe.NTSGetCurrentDataRow() Is Nothing) = False Then
+      If grvRighe.NTSGetCurrentDataRow() IsNot Nothing Then
         oPar.nFase = NTSCInt(grvRighe.NTSGetCurrentDataRow().Item("ec_riga"))
       End If
       oPar.strDatreg = edEt_datdoc.Text
@@ -79,8 +77,8 @@ Partial Public Class FRMPABOLL
 
       ' After the lookup, oParam is read as a DataTable; rows are imported only in selection mode
       ' and only when it holds any.
-      If (oPar.oParam Is Nothing) Then Return True
-      If (bSeleziona = True) = False Then Return True
+      If oPar.oParam Is Nothing Then Return True
+      If Not bSeleziona Then Return True
       If CType(oPar.oParam, DataTable).Rows.Count = 0 Then Return True
 
       oCleBoll.ImportaAttivita(bLiv2, grvRighe.NTSGetCurrentDataRow(), oPar.bLiv2, CType(oPar.oParam, DataTable))
@@ -92,7 +90,7 @@ Partial Public Class FRMPABOLL
 
 
     Catch ex As Exception
-      cErrMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
     Return False
   End Function

@@ -14,9 +14,6 @@ Partial Public Class FRMPABOLL
 #End Region
 
     Public Overridable Sub ckEt_vistato_CheckedChanged(sender As Object, e As System.EventArgs) Handles ckEt_vistato.CheckedChanged
-        Dim ex As Exception
-        Dim strRet As String
-
         Try
             If ckEt_vistato.Checked() Then
                 GctlSetVisEnab(edEt_pagato, False)
@@ -38,8 +35,8 @@ Partial Public Class FRMPABOLL
                 End If
             End If
 
-        Catch ex
-            strRet = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -52,14 +49,12 @@ Partial Public Class FRMPABOLL
             ' Any change to this field marks the header as modified.
             oCleBoll.bHasChangesET = True
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub tsBoll_SelectedPageChanged(sender As System.Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tsBoll.SelectedPageChanged
         Try
-            Dim ex As Exception
-            Dim strRet As String
             Dim drCorpo As DataRow
 
             Try
@@ -117,8 +112,8 @@ Partial Public Class FRMPABOLL
                     tlbRecordRipristina.Enabled = False
                 End If
 
-            Catch ex
-                strRet = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Catch ex As Exception
+                GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             End Try
         Finally
             Me.Cursor = Cursors.Default
@@ -144,14 +139,14 @@ Partial Public Class FRMPABOLL
             ' named cbEt_tippaga_N, edEt_datsca_N and edEt_impsca_N. If a name is missing, an
             ' exception goes to GestError, and the slots copied before it stay written in dttET.
             For i = 1 To 5
-                oCleBoll.dttET.Rows(0).Item("et_tippaga_" & i.ToString) = NTSCInt(CType(CType(frmScadenze.pnSpese.Controls("cbEt_tippaga_" & i.ToString), Control), NTSComboBox).SelectedValue)
+                oCleBoll.dttET.Rows(0).Item("et_tippaga_" & i.ToString) = NTSCInt(CType(frmScadenze.pnSpese.Controls("cbEt_tippaga_" & i.ToString), NTSComboBox).SelectedValue)
                 ' An empty due date is stored as DBNull rather than an empty string.
-                If CType(CType(frmScadenze.pnSpese.Controls("edEt_datsca_" & i.ToString), Control), NTSTextBoxData).Text = "" Then
+                If CType(frmScadenze.pnSpese.Controls("edEt_datsca_" & i.ToString), NTSTextBoxData).Text = "" Then
                     oCleBoll.dttET.Rows(0).Item("et_datsca_" & i.ToString) = DBNull.Value
                 Else
-                    oCleBoll.dttET.Rows(0).Item("et_datsca_" & i.ToString) = CType(CType(frmScadenze.pnSpese.Controls("edEt_datsca_" & i.ToString), Control), NTSTextBoxData).Text
+                    oCleBoll.dttET.Rows(0).Item("et_datsca_" & i.ToString) = CType(frmScadenze.pnSpese.Controls("edEt_datsca_" & i.ToString), NTSTextBoxData).Text
                 End If
-                oCleBoll.dttET.Rows(0).Item("et_impsca_" & i.ToString) = NTSCDec(CType(CType(frmScadenze.pnSpese.Controls("edEt_impsca_" & i.ToString), Control), NTSTextBoxNum).Text)
+                oCleBoll.dttET.Rows(0).Item("et_impsca_" & i.ToString) = NTSCDec(CType(frmScadenze.pnSpese.Controls("edEt_impsca_" & i.ToString), NTSTextBoxNum).Text)
             Next i
             ' This flag is set only after all five slots are copied.
             oCleBoll.bModifCastScad = True
@@ -160,7 +155,7 @@ Partial Public Class FRMPABOLL
             frmScadenze.Dispose()
             frmScadenze = Nothing
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             If Not frmScadenze Is Nothing Then
                 frmScadenze.Dispose()
@@ -175,14 +170,12 @@ Partial Public Class FRMPABOLL
         Try
             AbilitaDisabilitaColonneGriglia()
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub grRighe_Leave(sender As Object, e As System.EventArgs) Handles grRighe.Leave
         Try
-            Dim ex As Exception
-            Dim strRet As String
             Dim drBoll As DataRow
             Try
                 Me.Cursor = Cursors.WaitCursor
@@ -200,8 +193,8 @@ Partial Public Class FRMPABOLL
                 ' no pending edits; a row that failed its save above keeps its edits.
                 dsBoll.Tables("CORPO").AcceptChanges()
 
-            Catch ex
-                strRet = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Catch ex As Exception
+                GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             End Try
         Finally
             Me.Cursor = Cursors.Default
@@ -210,20 +203,17 @@ Partial Public Class FRMPABOLL
 
     Public Overridable Sub grvRighe_NTSCellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles grvRighe.NTSCellValueChanged
         Dim strGridCol As String = ""
-        Dim cQtaUM As Decimal = 0
         Try
             strGridCol = grvRighe.FocusedColumn.Name
             Select Case strGridCol.ToUpper
             End Select
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub grvRighe_NTSBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvRighe.NTSBeforeRowUpdate
         Try
-            Dim ex As Exception
-            Dim strRet As String
             Dim drBoll As DataRow
 
             Try
@@ -235,8 +225,8 @@ Partial Public Class FRMPABOLL
                     e.Allow = False
                 End If
 
-            Catch ex
-                strRet = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Catch ex As Exception
+                GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             End Try
         Finally
             Me.Cursor = Cursors.Default
@@ -260,7 +250,7 @@ Partial Public Class FRMPABOLL
             GrvRighe_RowColChange()
 
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -269,7 +259,7 @@ Partial Public Class FRMPABOLL
             GrvRighe_RowColChange()
             If NTSCInt(edNumDoc.Text) = 0 Then Exit Sub
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -280,7 +270,7 @@ Partial Public Class FRMPABOLL
             AbilitaDisabilitaColonneGriglia()
             Return True
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
 
@@ -313,7 +303,7 @@ Partial Public Class FRMPABOLL
 
             Return True
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
 
@@ -350,7 +340,7 @@ Partial Public Class FRMPABOLL
             End If
             Return True
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
 
@@ -408,7 +398,7 @@ Partial Public Class FRMPABOLL
 
             Return True
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
 
@@ -452,7 +442,7 @@ Partial Public Class FRMPABOLL
             Next i
 
         Catch ex As Exception
-            Dim strRet As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

@@ -30,7 +30,6 @@ Partial Public Class FRMPABOLL
             End If
         End If
         MyBase.Dispose(disposing)
-        Exit Sub
 
     End Sub
 

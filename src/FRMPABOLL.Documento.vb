@@ -39,7 +39,7 @@ Partial Public Class FRMPABOLL
             edNumDoc.Text = "0"
 
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Sub
         End Try
     End Sub
@@ -56,12 +56,11 @@ Partial Public Class FRMPABOLL
                 NTSKeyDownEnterNotEmulateTabNow()
             End If
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub tlbNuovo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbNuovo.ItemClick
-        Dim strmsg As String = ""
         Dim frmZoom As FRMPASEDO = Nothing
         Dim dPar As CLE__CLDP = Nothing
         Dim lNumDoc As Integer = 0
@@ -86,9 +85,7 @@ Partial Public Class FRMPABOLL
                 edSerieDoc.Text = strSerieSoloDoc.ToUpper
                 edNumDoc.Text = "0"
             End If
-            lNumDoc = NTSCInt(edNumDoc.Text)
-            strmsg = cbTipoDoc.SelectedValue
-            lNumDoc = oCleBoll.LegNuma(strmsg, edSerieDoc.Text, NTSCInt(edAnnoDoc.Text))
+            lNumDoc = oCleBoll.LegNuma(cbTipoDoc.SelectedValue, edSerieDoc.Text, NTSCInt(edAnnoDoc.Text))
             ' LegNuma returning 0 means numbering is not active for this type, series and year, so
             ' nothing is created.
             If lNumDoc = 0 Then
@@ -106,7 +103,7 @@ Partial Public Class FRMPABOLL
             If dsBoll.Tables("TESTA").Columns.Count = 0 Then
                 If oCleBoll.ApriDoc(DittaCorrente, True, "1", 0, " ", 0, dsBoll) = False Then Exit Sub
             End If
-            If oCleBoll.NuovoDocumento(DittaCorrente, cbTipoDoc.SelectedValue, NTSCInt(edAnnoDoc.Text), edSerieDoc.Text, NTSCInt((edNumDoc.Text))) = False Then
+            If oCleBoll.NuovoDocumento(DittaCorrente, cbTipoDoc.SelectedValue, NTSCInt(edAnnoDoc.Text), edSerieDoc.Text, NTSCInt(edNumDoc.Text)) = False Then
                 Exit Sub
             End If
             dsBoll.Tables("TESTA").AcceptChanges()
@@ -162,7 +159,7 @@ Partial Public Class FRMPABOLL
                 grRighe.Focus()
             End If
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' bInLoadDoc is cleared here on every exit path, including the early Exit Sub calls
             ' above.
@@ -174,9 +171,7 @@ Partial Public Class FRMPABOLL
     End Sub
 
     Public Overridable Sub tlbApri_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbApri.ItemClick
-        Dim strStatoProt As String = ""
         Dim strValore As String = ""
-        Dim arrDatiDoc() As String = Nothing
         Dim lNumDoc As Integer = 0
         Dim strSerieSoloDoc As String = ""
         Dim dt As New DataTable
@@ -285,7 +280,6 @@ Partial Public Class FRMPABOLL
                         End If
                         strmsg = strmsg & oApp.Tr(Me, 129506933463383324, _
                             vbCrLf & "Inserire la Password per sbloccare l'apertura:")
-                        strValore = ""
                         strValore = oApp.InputBoxNew(strmsg, "", True)
                         If strValore <> "" Then
                             ' The input is compared case-insensitively with the company's
@@ -329,7 +323,6 @@ Partial Public Class FRMPABOLL
             ' Notes are shown only when strVisNoteContoApertura is "S". Account notes are taken
             ' from row 0 of dttEt_conto and shown only if not blank.
             If oCleBoll.strVisNoteContoApertura = "S" Then
-                frmMessaggio = Nothing
                 frmMessaggio = NTSNewFormModal("FRM__MSG1")
                 frmMessaggio.Init(oMenu, Nothing, DittaCorrente, Nothing)
                 frmMessaggio.cmdZoom.Visible = False
@@ -372,7 +365,7 @@ Partial Public Class FRMPABOLL
             oCleBoll.bHasChangesET = False
         Catch ex As Exception
             bInLoadDoc = False
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -383,13 +376,12 @@ Partial Public Class FRMPABOLL
             Salva(0, False)
             VisualizzaF24()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub tlbCancella_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbCancella.ItemClick
         Dim Ris As DialogResult
-        Dim sMsg As String = ""
         Try
             Ris = oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 127791958837031250, "Cancellare il documento?"))
             Select Case Ris
@@ -416,7 +408,7 @@ Partial Public Class FRMPABOLL
                     edNumDoc.SelectAll()
             End Select
         Catch ex As Exception
-            sMsg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -426,7 +418,7 @@ Partial Public Class FRMPABOLL
         Try
             RipristinaDocumento()
         Catch ex As Exception
-            Dim sMsg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

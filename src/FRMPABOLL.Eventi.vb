@@ -102,7 +102,7 @@ Partial Public Class FRMPABOLL
 
     Catch ex As Exception
       ' Errors are logged and shown, not rethrown, so the form stays open with whatever was bound.
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -198,7 +198,7 @@ Partial Public Class FRMPABOLL
       Next
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -207,8 +207,6 @@ Partial Public Class FRMPABOLL
 
 #Region " OVERRIDES eventi form "
   Public Overridable Sub FRMPABOLL_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-    Dim strFunction As String = ""
-
     Try
       Me.Cursor = Cursors.WaitCursor
 
@@ -274,7 +272,7 @@ Partial Public Class FRMPABOLL
       SetStato(0, False)
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       Me.Cursor = Cursors.Default
     End Try
@@ -373,7 +371,7 @@ Partial Public Class FRMPABOLL
       End If
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
     End Try
   End Sub
@@ -406,7 +404,7 @@ Partial Public Class FRMPABOLL
       End If
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -420,7 +418,7 @@ Partial Public Class FRMPABOLL
       Return MyBase.NTSGetDataAutocompletamento(strTabName, strDescr, IsCrmUser, dsOut)
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
     End Try
   End Function
@@ -464,7 +462,7 @@ Partial Public Class FRMPABOLL
       ' Autocompletion follows the currently selected document type.
       NTSGetDataAutocompletamentoTipork = cbTipoDoc.SelectedValue
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -473,7 +471,7 @@ Partial Public Class FRMPABOLL
       'Forza Nuovo documento.
       edNumDoc.Text = "0"
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -483,7 +481,7 @@ Partial Public Class FRMPABOLL
       ' text is no longer empty, so the loop stops there.
       If edSerieDoc.Text = "" Then edSerieDoc.Text = " "
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 

@@ -73,7 +73,6 @@ Partial Public Class FRMPABOLL
 
         Dim strErr As String
         Dim oObj As Object
-        Dim strMessage As String = ""
 
         Try
             ' In oApp e oMenu  punto all'oggetto app inistanziato da BE
@@ -123,7 +122,7 @@ Partial Public Class FRMPABOLL
         Catch ex As Exception
             ' After the error is handled, the function ends without a Return, so it yields the
             ' Boolean default, False.
-            strMessage = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Function

@@ -30,7 +30,6 @@ Partial Public Class FRMPABOLL
         Dim DtTpRigaPrt As New DataTable
         Dim DtTpFtAcc As New DataTable
         Dim DtTrpPrz As New DataTable
-        Dim nIdx As Integer = 0
 
         Try
             ' Any failure while assigning glyph paths is swallowed here, so the rest of the setup
@@ -197,7 +196,7 @@ Partial Public Class FRMPABOLL
             edEt_coddest.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129645472714022481, "Destinazione diversa"), 8)
             ' Links the destination lookup to the customer code field edEt_conto. It must follow
             ' the NTSSetParamTabe call for edEt_coddest.
-            CType(edEt_coddest, NTSTextBox).CliePerDestdiv = edEt_conto
+            edEt_coddest.CliePerDestdiv = edEt_conto
 
             edEt_banc2.NTSSetParam(oMenu, oApp.Tr(Me, 129642919550413937, "Banca2"), 50)
             edEt_cab.NTSSetParamTabe(oMenu, oApp.Tr(Me, 129642919550570188, "Codice CAB"), 49)
@@ -235,7 +234,7 @@ Partial Public Class FRMPABOLL
             edEt_conto.nMaxLen = 11
             ' The 11-character limit is set both on the wrapper (nMaxLen) and on the underlying
             ' DevExpress editor's MaxLength. Keep the two equal when changing either.
-            CType(edEt_conto.Properties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).MaxLength = 11
+            edEt_conto.Properties.MaxLength = 11
 
             ' Search fields for opening a document. The year range matches edEt_annoc, and the
             ' number range matches edEt_numpar.
@@ -330,9 +329,9 @@ Partial Public Class FRMPABOLL
             ' Modifiche per gestione zoom doppio click
             ' 2009 01 20
             ' ******************************************************************************
-            CType(edNumDoc, NTSTextBox).NTSForzaVisZoom = True
+            edNumDoc.NTSForzaVisZoom = True
             ' The customer-company field opens the ZOOMDITTE lookup.
-            CType(edEt_dittcli, NTSTextBox).NTSSetParamZoom("ZOOMDITTE")
+            edEt_dittcli.NTSSetParamZoom("ZOOMDITTE")
 
             ' ******************************************************************************
             ' Metto i campi in Stello giallo se richiesti
@@ -358,7 +357,7 @@ Partial Public Class FRMPABOLL
             Cursor = Cursors.Default
             ' The wait cursor is reset before the error is handled, so it does not stay on while
             ' the error is reported. The returned text is not used further here.
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
         ' Closes the bracket opened at the top. It must stay outside the Try so it is reached on

@@ -50,7 +50,7 @@ Partial Public Class FRMPABOLL
             Call grvRighe.NTSMoveFirstRowColunn()
 
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' Clears the copy on every path, including after an exception.
             dtOriginal.Clear()
@@ -70,7 +70,7 @@ Partial Public Class FRMPABOLL
             tlbOrdinaRigheDescrizione.Down = False
             tlbOrdinaRigheCommessa.Down = False
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -81,7 +81,7 @@ Partial Public Class FRMPABOLL
             tlbOrdinaRigheDescrizione.Down = False
             tlbOrdinaRigheCommessa.Down = False
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -92,7 +92,7 @@ Partial Public Class FRMPABOLL
             tlbOrdinaRigheRiga.Down = False
             tlbOrdinaRigheCommessa.Down = False
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -103,7 +103,7 @@ Partial Public Class FRMPABOLL
             tlbOrdinaRigheRiga.Down = False
             tlbOrdinaRigheDescrizione.Down = False
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -129,7 +129,7 @@ Partial Public Class FRMPABOLL
 
             RipristinaDocumento = True
         Catch ex As Exception
-            Dim sErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -164,7 +164,7 @@ Partial Public Class FRMPABOLL
 
             Ripristina = True
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             oCleBoll.bInUnload = False
         End Try
@@ -307,7 +307,7 @@ Partial Public Class FRMPABOLL
 
             Salva = True
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -318,8 +318,6 @@ Partial Public Class FRMPABOLL
     ''' is loaded and the key fields are locked.
     ''' </summary>
     Public Overridable Sub SetStato(ByVal nStato As Integer, Optional ByVal bRicaricaGctlInStato1 As Boolean = True)
-        Dim nnnn As Integer = 0
-
         Try
             Select Case nStato
                 Case 0
@@ -440,7 +438,7 @@ Partial Public Class FRMPABOLL
             grvRighe.FocusedColumn = ec_codvpar
 
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -559,7 +557,7 @@ Partial Public Class FRMPABOLL
             End If
 
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -578,7 +576,7 @@ Partial Public Class FRMPABOLL
             End If
 
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -610,7 +608,7 @@ Partial Public Class FRMPABOLL
                 End If
             End If
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -646,7 +644,7 @@ Partial Public Class FRMPABOLL
             End If
 
         Catch ex As Exception
-            Dim sMsg As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' Cleared again here so the lookup table is also emptied when the lookup throws.
             dtTab.Clear()

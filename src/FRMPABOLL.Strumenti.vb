@@ -69,7 +69,7 @@ Partial Public Class FRMPABOLL
     Catch ex As Exception
       ' Errors are reported through the shared handler and not rethrown, so the toolbar action
       ' simply ends.
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -98,7 +98,7 @@ Partial Public Class FRMPABOLL
       End If
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -131,7 +131,7 @@ Partial Public Class FRMPABOLL
       lRigaCopiata = CLN__STD.NTSCInt(Me.grvRighe.NTSGetCurrentDataRow().Item("ec_riga"))
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -143,7 +143,6 @@ Partial Public Class FRMPABOLL
   Public Overridable Sub tlbIncollaRiga_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbIncollaRiga.ItemClick
 
     Dim dttmpRowsArt() As DataRow = Nothing
-    Dim nContaRighe As Integer = 0
     Dim oRowCopiata As DataRow
     Try
       ' Zero means nothing has been copied yet. The number is not reset after a paste, so the same
@@ -212,7 +211,7 @@ Partial Public Class FRMPABOLL
 
       grvRighe.MoveLast()
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       oCleBoll.bInIncollaRiga = False
     End Try
@@ -283,7 +282,7 @@ Partial Public Class FRMPABOLL
 
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       Me.Cursor = Cursors.Default
     End Try
@@ -309,8 +308,6 @@ Partial Public Class FRMPABOLL
       ' Commits the value of the active editor before the note is read from the grid.
       ValidaLastControl()
 
-      oFrm = Nothing
-
       oFrm = CType(Me.NTSNewFormModal("FRM__MSG1"), FRM__MSG1)
       oFrm.Init(oMenu, Nothing, DittaCorrente, Nothing)
 
@@ -330,7 +327,7 @@ Partial Public Class FRMPABOLL
       oFrm = Nothing
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -341,7 +338,7 @@ Partial Public Class FRMPABOLL
       SelezionaAttivita(False)
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -353,7 +350,7 @@ Partial Public Class FRMPABOLL
       SelezionaAttivita(True)
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -366,7 +363,6 @@ Partial Public Class FRMPABOLL
 
     Dim oPar As New CLE__PATB
     Dim dttmpTab As New DataTable
-    Dim dttmpvpar() As DataRow = Nothing
 
     Try
       ' Advances can be linked only to documents that are not themselves advance invoices and
@@ -426,7 +422,7 @@ Partial Public Class FRMPABOLL
 
       Me.grvRighe.NTSNuovo("")
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       Me.Cursor = Cursors.Default
     End Try
@@ -451,7 +447,7 @@ Partial Public Class FRMPABOLL
       oApp.MsgBoxInfo(oApp.Tr(Me, 128521248721816000, "Configurazioni della Personalizzazione parcellazione e Registro di Business ricaricate"))
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       Me.Cursor = Cursors.Default
     End Try
@@ -466,7 +462,7 @@ Partial Public Class FRMPABOLL
                  Nothing, "", True, True)
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -479,7 +475,7 @@ Partial Public Class FRMPABOLL
                  Nothing, "", True, True)
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
@@ -492,7 +488,7 @@ Partial Public Class FRMPABOLL
                  Nothing, "", True, True)
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
 
   End Sub
