@@ -70,7 +70,7 @@ Partial Public Class FRMPABOLL
             If Salva(-1, False) = False Then
                 Exit Sub
             End If
-            SetStato(0, False)
+            SetStato(ENUM__STATO.Visibile, False)
             edSerieDoc.Text = edSerieDoc.Text.ToUpper
             ValidaLastControl()
             'Devo verificare se le nuove fatture di vendita devono appartenere ad una serie determinata
@@ -125,7 +125,7 @@ Partial Public Class FRMPABOLL
                 frmZoom.InitEntity(oCleBoll)
                 frmZoom.Text = oApp.Tr(Me, 129690165737455016, "Seleziona documenti di tipo 'Fattura'")
                 frmZoom.ShowDialog()
-                ' If the dialog is cancelled the method exits before SetStato(1), so the form
+                ' If the dialog is cancelled the method exits before SetStato(ENUM__STATO.Modifica), so the form
                 ' never enters edit state.
                 If Not dPar.bPar1 Then
                     Exit Sub
@@ -141,7 +141,7 @@ Partial Public Class FRMPABOLL
                     oCleBoll.dttET.Rows(0).Item("et_conto") = NTSCInt(dPar.dPar1)
                 End If
             End If
-            SetStato(1, False)
+            SetStato(ENUM__STATO.Modifica, False)
             AbilitaDisabilitaControlli(False)
             ' A linked fee notice takes its account from the invoice, so the account field is
             ' locked.
@@ -182,7 +182,7 @@ Partial Public Class FRMPABOLL
             If Salva(-1, False) = False Then
                 Exit Sub
             End If
-            SetStato(0, False)
+            SetStato(ENUM__STATO.Visibile, False)
             edSerieDoc.Text = edSerieDoc.Text.ToUpper
             ValidaLastControl()
             'Devo verificare se le nuove fatture di vendita devono appartenere ad una serie determinata
@@ -227,7 +227,7 @@ Partial Public Class FRMPABOLL
             dcBollRighe.DataSource = dsBoll.Tables("CORPO")
             grRighe.DataSource = dcBollRighe
             SetUnboundFiled(0)
-            SetStato(1, False)
+            SetStato(ENUM__STATO.Modifica, False)
             AbilitaDisabilitaControlli(False)
             ' The account field is locked only when dttEC has rows.
             If oCleBoll.dttEC.Rows.Count = 0 Then
@@ -401,7 +401,7 @@ Partial Public Class FRMPABOLL
                     If oCleBoll.SalvaDocumento("D") = False Then Exit Sub
                     'setto lo stato a browse nella toolbar
                     oCleBoll.bInUnload = False
-                    SetStato(0, False)
+                    SetStato(ENUM__STATO.Visibile, False)
                     ' After deletion the number is reset to 0 and selected, ready for the next
                     ' entry.
                     edNumDoc.Text = "0"

@@ -238,7 +238,7 @@ Partial Public Class FRMPABOLL
       dcBollRighe.DataSource = dsBoll.Tables("CORPO")
 
       'SetStato
-      SetStato(0, False)
+      SetStato(ENUM__STATO.Visibile, False)
 
 
       '###LEGGIMI: Init valori
@@ -269,7 +269,7 @@ Partial Public Class FRMPABOLL
       GctlSetRoules()
 
       ' SetStato runs again after the document-type rules have been applied.
-      SetStato(0, False)
+      SetStato(ENUM__STATO.Visibile, False)
 
     Catch ex As Exception
       CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

@@ -156,7 +156,7 @@ Partial Public Class FRMPABOLL
 
             Call GctlSaveConfigGrid()
 
-            Call SetStato(0, False)
+            Call SetStato(ENUM__STATO.Visibile, False)
             oCleBoll.bInUnload = False
 
             edNumDoc.Text = "0"
@@ -259,7 +259,7 @@ Partial Public Class FRMPABOLL
                     End If
 
                     Call GctlSaveConfigGrid()
-                    Call SetStato(0, False)
+                    Call SetStato(ENUM__STATO.Visibile, False)
 
                     edNumDoc.Text = "0"
                     edNumDoc.SelectAll()
@@ -267,7 +267,7 @@ Partial Public Class FRMPABOLL
             Else
                 If bRicerca = False Then
                     Call GctlSaveConfigGrid()
-                    Call SetStato(0, False)
+                    Call SetStato(ENUM__STATO.Visibile, False)
 
                     edNumDoc.Text = "0"
                     edNumDoc.SelectAll()
@@ -275,7 +275,7 @@ Partial Public Class FRMPABOLL
             End If
 
             If bRicerca = True Then
-                Call SetStato(1, False)
+                Call SetStato(ENUM__STATO.Modifica, False)
 
                 NTSFormClearDataBinding(Me)
 
@@ -320,7 +320,7 @@ Partial Public Class FRMPABOLL
     Public Overridable Sub SetStato(ByVal nStato As Integer, Optional ByVal bRicaricaGctlInStato1 As Boolean = True)
         Try
             Select Case nStato
-                Case 0
+                Case ENUM__STATO.Visibile
                     Me.tsBoll.SelectedTabPageIndex = 0
                     tsBoll.Visible = False
                     pnTestataClforn.Visible = False
@@ -380,7 +380,7 @@ Partial Public Class FRMPABOLL
                     grvRighe.NTSAllowUpdate = True
                     grvRighe.NTSAllowDelete = True
 
-                Case 1
+                Case ENUM__STATO.Modifica
                     pnTestataClforn.Visible = True
                     tsBoll.Visible = True
 
