@@ -41,6 +41,7 @@ End Class
 Public Module Ui
   Private ctl As Control
   Private pronto As New ManualResetEvent(False)
+  Private uiThread As Thread
 
   ''' <summary>Starts the UI thread once (not from a type initializer: the thread reads this module).</summary>
   Private Sub Avvia()
@@ -51,13 +52,28 @@ Public Module Ui
                           ctl = c
                           pronto.Set()
                           Application.Run()
+                          c.Dispose()
                         End Sub)
     t.IsBackground = True
     t.SetApartmentState(ApartmentState.STA)
     t.Start()
     pronto.WaitOne()
+    uiThread = t
+    AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf Ferma
     CLN__DB.ConnectionString = If(Environment.GetEnvironmentVariable("SYTAVAN_TEST_DB"), _
       "Host=localhost;Username=sytavan;Password=sytavan;Database=sytavan_test")
+  End Sub
+
+  ''' <summary>Ends the message loop before the runner unloads the tests, so no window is painting
+  ''' while the UI thread is aborted (that made the unload time out now and then).</summary>
+  Private Sub Ferma(ByVal sender As Object, ByVal e As EventArgs)
+    ctl.Invoke(New MethodInvoker(Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     f.Dispose()
+                                   Next
+                                   Application.ExitThread()
+                                 End Sub))
+    uiThread.Join(5000)
   End Sub
 
   ''' <summary>Runs the test body on the UI thread; its exceptions reach the test.</summary>
