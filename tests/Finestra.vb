@@ -67,12 +67,12 @@ Public Module Ui
   ''' <summary>Ends the message loop before the runner unloads the tests, so no window is painting
   ''' while the UI thread is aborted (that made the unload time out now and then).</summary>
   Private Sub Ferma(ByVal sender As Object, ByVal e As EventArgs)
-    ctl.Invoke(New MethodInvoker(Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                     f.Dispose()
-                                   Next
-                                   Application.ExitThread()
-                                 End Sub))
+    Run(Sub()
+          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+          Next
+          Application.ExitThread()
+        End Sub)
     uiThread.Join(5000)
   End Sub
 
