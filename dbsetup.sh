@@ -5,7 +5,8 @@
 set -e
 cd "$(dirname "$0")"
 DB=${1:-sytavan}
-pg_lsclusters -h | grep -q online || pg_ctlcluster 15 main start
+# A socket lock left by a server that is no longer running (e.g. after a restart) is removed first.
+pg_lsclusters -h | grep -q online || { rm -f /var/run/postgresql/.s.PGSQL.5432.lock; pg_ctlcluster 15 main start; }
 q() { su postgres -c "psql -tAc \"$1\""; }
 q "select 1 from pg_roles where rolname='sytavan'" | grep -q 1 || q "create role sytavan login password 'sytavan' createdb"
 [ "$2" = "--fresh" ] && su postgres -c "dropdb --if-exists $DB"
